@@ -1,0 +1,5 @@
+''' <summary>
+''' This class declares no members.
+''' </summary>
+Public Class UserInterface
+End Class
