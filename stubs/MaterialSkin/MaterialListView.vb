@@ -1,0 +1,42 @@
+' Stand-in for MaterialSkin.Controls.MaterialListView: a plain ListView that, being owner-drawn, lays HeaderBackground under its headers and RowBackground / RowAlternateBackground under odd / even rows.
+Namespace MaterialSkin.Controls
+
+    Public Class MaterialListView
+        Inherits ListView
+
+        Public Property Depth As Integer
+        Public Property MouseState As MouseState
+        Public Property MouseLocation As Point
+        Public Property HeaderBackground As Image
+        Public Property RowBackground As Image
+        Public Property RowAlternateBackground As Image
+
+        Protected Overrides Sub OnDrawColumnHeader(e As DrawListViewColumnHeaderEventArgs)
+            If HeaderBackground Is Nothing Then
+                e.DrawDefault = True
+            Else
+                e.Graphics.DrawImage(HeaderBackground, e.Bounds)
+                TextRenderer.DrawText(e.Graphics, e.Header.Text, Font, e.Bounds, ForeColor, TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
+            End If
+            MyBase.OnDrawColumnHeader(e)
+        End Sub
+
+        Protected Overrides Sub OnDrawItem(e As DrawListViewItemEventArgs)
+            ' In Details view the cells are drawn one by one below.
+            e.DrawDefault = (View <> View.Details)
+            MyBase.OnDrawItem(e)
+        End Sub
+
+        Protected Overrides Sub OnDrawSubItem(e As DrawListViewSubItemEventArgs)
+            Dim rowImage As Image = If(e.ItemIndex Mod 2 = 0, RowBackground, RowAlternateBackground)
+            If rowImage Is Nothing OrElse e.Item.Selected Then
+                e.DrawDefault = True
+            Else
+                e.Graphics.DrawImage(rowImage, e.Bounds)
+                TextRenderer.DrawText(e.Graphics, e.SubItem.Text, e.SubItem.Font, e.Bounds, e.SubItem.ForeColor, TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
+            End If
+            MyBase.OnDrawSubItem(e)
+        End Sub
+    End Class
+
+End Namespace
