@@ -41,4 +41,24 @@ Partial Public NotInheritable Class CpuSocketCatalog
 
         items.Add(socketName.Trim())
     End Sub
+
+    ''' <summary>
+    ''' Known models and their sockets, keyed through NormalizeName as GetSocketName looks them up.
+    ''' A model made for more than one socket is added once per socket.
+    ''' </summary>
+    Private Shared Function BuildCatalog() As Dictionary(Of String, List(Of String))
+        Dim data As New Dictionary(Of String, List(Of String))()
+        AddEntry(data, NormalizeName("Core 2 Duo E8400"), "LGA775")
+        AddEntry(data, NormalizeName("Core i7-920"), "LGA1366")
+        AddEntry(data, NormalizeName("Core i5-2500K"), "LGA1155")
+        AddEntry(data, NormalizeName("Core i7-4770"), "LGA1150")
+        AddEntry(data, NormalizeName("Core i9-12900K"), "LGA1700")
+        AddEntry(data, NormalizeName("Athlon 64 3200+"), "754")
+        AddEntry(data, NormalizeName("Athlon 64 3200+"), "939")
+        AddEntry(data, NormalizeName("Athlon 5350"), "AM1")
+        AddEntry(data, NormalizeName("FX-8350"), "AM3+")
+        AddEntry(data, NormalizeName("Ryzen 7 5800X"), "AM4")
+        AddEntry(data, NormalizeName("Ryzen 9 7950X"), "AM5")
+        Return data
+    End Function
 End Class
