@@ -2,13 +2,13 @@ using System;
 using System.Windows.Forms;
 using System.Drawing;
 
-namespace Skins
+namespace Skinning
 {
     /// <summary>
     /// Loads one skin's images from "&lt;AppPath&gt;skins\&lt;skin name&gt;\" and applies them,
     /// with colours and sizes, to named controls on the main disk-information form.
     /// </summary>
-    public class SkinLoader
+    public class SkinManager
     {
         private string _AppPath;
 
@@ -26,7 +26,7 @@ namespace Skins
             set { _SkinNameStr = value; }
         }
 
-        private skn_e_SkinName _SkinName = skn_e_SkinName.DefaultDST;
+        private skn_e_SkinName _SkinName = skn_e_SkinName.None;
 
         public skn_e_SkinName SkinName
         {
@@ -54,10 +54,10 @@ namespace Skins
 
         /// <summary>
         /// AppPath is joined straight onto "skins\", so it must end with a path separator. For
-        /// example, "C:\App\" gives "C:\App\skins\ModernVintage\TSSL.gif". A missing TSSL image
+        /// example, "C:\App\" gives "C:\App\skins\Dark\TSSL.gif". A missing TSSL image
         /// throws out of the constructor.
         /// </summary>
-        public SkinLoader(string TheAppPathStr, skn_e_SkinName TheSkin)
+        public SkinManager(string TheAppPathStr, skn_e_SkinName TheSkin)
         {
             AppPath = TheAppPathStr;
             SkinName = TheSkin;
@@ -80,10 +80,10 @@ namespace Skins
         }
 
         /// <summary>
-        /// This leaves AppPath and all images null and SkinName at DefaultDST. ChangeSkin would
+        /// This leaves AppPath and all images null and SkinName at None (no skin). ChangeSkin would
         /// then build paths starting with "skins\".
         /// </summary>
-        public SkinLoader()
+        public SkinManager()
         {
         }
 
@@ -125,7 +125,7 @@ namespace Skins
             }
           
                 SS = ((StatusStrip)(GetControlByName("SSLog", FA)));
-                if ((SkinName) != skn_e_SkinName.DefaultDST)
+                if ((SkinName) != skn_e_SkinName.Standard)
                 {
                     // Windows accepts both "/" and "\" as separators, so the mixed separators here
                     // still resolve to the skin folder.
@@ -134,19 +134,19 @@ namespace Skins
                 else { SS.BackgroundImage = null; }
 
             // The default skin clears this background instead of loading TSSL.gif.
-            GetToolStripStatusLabelByName("TSSL", SS).BackgroundImage = (SkinName != skn_e_SkinName.DefaultDST) ? System.Drawing.Image.FromFile(AppPath + "skins/" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName) + "/TSSL.gif") : null;
+            GetToolStripStatusLabelByName("TSSL", SS).BackgroundImage = (SkinName != skn_e_SkinName.Standard) ? System.Drawing.Image.FromFile(AppPath + "skins/" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName) + "/TSSL.gif") : null;
 
             // These are reloaded on every skin change, so the cached status-label images follow
             // the newly selected skin. The TSSL_On.gif and TSSL.gif files must exist even for
-            // DefaultDST.
+            // Standard.
             TSSL_BackgroundAnimatedImage = Image.FromFile(AppPath + @"skins\" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"\TSSL_On.gif");
             TSSL_BackgroundNonAnimatedImage = Image.FromFile(AppPath + @"skins\" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName) + @"\TSSL.gif");
 
-            GetToolStripStatusLabelByName("TSSL", SS).ForeColor = (SkinName == skn_e_SkinName.DefaultDST) ? System.Drawing.Color.Black : System.Drawing.Color.AntiqueWhite;
-            TSPB = GetToolStripProgressBarByName("TSPB", SS);
+            GetToolStripStatusLabelByName("TSSL", SS).ForeColor = (SkinName == skn_e_SkinName.Standard) ? System.Drawing.Color.Black : System.Drawing.Color.AntiqueWhite;
+            TSPB = GetToolStripProgressBarByName("StatusProgressBar", SS);
                 switch (SkinName)
                 {
-                    case skn_e_SkinName.DefaultDST:
+                    case skn_e_SkinName.Standard:
                         // Passing null for both strings returns the progress bar to its default
                         // theme handling.
                         SetWindowTheme(TSPB.ProgressBar.Handle, null, null);
@@ -155,7 +155,7 @@ namespace Skins
                         SendMessage(TSPB.ProgressBar.Handle, PBM_SETBARCOLOR, 0, Microsoft.VisualBasic.Information.RGB(19, 50, 16));
                         SendMessage(TSPB.ProgressBar.Handle, PBM_SETBKCOLOR, 0, Microsoft.VisualBasic.Information.RGB(61, 42, 24));
                         break;
-                    case skn_e_SkinName.ModernVintage:
+                    case skn_e_SkinName.Dark:
                         // Empty strings turn off visual styles for the bar. Without this, the
                         // themed bar draws its own colours and ignores PBM_SETBARCOLOR and
                         // PBM_SETBKCOLOR.
@@ -172,8 +172,8 @@ namespace Skins
                 // These two labels are found inside Pnl_DriveList_Bar, not on the form itself.
                 // GetControlByName only searches the form's direct children.
                 Pnl_DriveList_Bar = ((Panel)(GetControlByName("Pnl_DriveList_Bar", FA)));
-                ((Label)(GetControlByNameFromControl("LBL_DisplayInfoOfSelected", Pnl_DriveList_Bar))).ForeColor = (SkinName == skn_e_SkinName.DefaultDST) ? Color.Black : Color.AntiqueWhite;
-                ((Label)(GetControlByNameFromControl("Lbl_SelectAll", Pnl_DriveList_Bar))).ForeColor = (SkinName == skn_e_SkinName.DefaultDST) ? Color.Black : Color.AntiqueWhite;
+                ((Label)(GetControlByNameFromControl("LBL_DisplayInfoOfSelected", Pnl_DriveList_Bar))).ForeColor = (SkinName == skn_e_SkinName.Standard) ? Color.Black : Color.AntiqueWhite;
+                ((Label)(GetControlByNameFromControl("Lbl_SelectAll", Pnl_DriveList_Bar))).ForeColor = (SkinName == skn_e_SkinName.Standard) ? Color.Black : Color.AntiqueWhite;
 
                 Pnl_Main = ((Panel)(GetControlByName("Pnl_Main", FA)));
                 Pnl_Center_Bottom = ((Panel)(GetControlByNameFromControl("Pnl_Center_Bottom", Pnl_Main)));
@@ -182,7 +182,7 @@ namespace Skins
                 Panel Pnl_Center_Bottom_Margin_Left = ((Panel)(GetControlByNameFromControl("Pnl_Center_Bottom_Margin_Left", Pnl_Center_Bottom)));
                 Panel Panel_CC_Margin_Left_Bottom = ((Panel)(GetControlByNameFromControl("Panel_CC_Margin_Left_Bottom", Panel_CC_Margin_Left)));
 
-                if (SkinName == skn_e_SkinName.DefaultDST)
+                if (SkinName == skn_e_SkinName.Standard)
                 {
                     Pnl_Center_Bottom.BackgroundImage = null;
                     // The default skin uses a 18-pixel strip. Image skins use 46 pixels so the
@@ -226,7 +226,7 @@ namespace Skins
                     ((Button)(GetControlByNameFromControl("Btn_DisplayInfo", Panel3))).ForeColor
                         = Color.Gray;
 
-                // Panel4, Panel5 and Panel6 load images for every skin, DefaultDST included. Each
+                // Panel4, Panel5 and Panel6 load images for every skin, Standard included. Each
                 // skin folder must therefore contain these files, or Image.FromFile throws and the
                 // rest of the method is skipped.
                 Panel4 = ((Panel)(GetControlByNameFromControl("Panel4", Pnl_Detail)));
@@ -243,7 +243,7 @@ namespace Skins
                         Pnl_Info_Right_Row2 = ((Panel)(GetControlByNameFromControl("Pnl_Info_Right_Row2", Pnl_Chart_Labels)));
                         // The default skin uses black text on no image. The image skins use
                         // WhiteSmoke text over their row artwork.
-                        if (SkinName == skn_e_SkinName.DefaultDST)
+                        if (SkinName == skn_e_SkinName.Standard)
                         {
                             ((Panel)(GetControlByNameFromControl("Pnl_Margin_Below_Btn_DisplayInfo", Panel3))).BackgroundImage
                                 = null;
@@ -309,7 +309,7 @@ namespace Skins
         /// <summary>
         /// Member names must match folder names under "skins".
         /// </summary>
-        public enum skn_e_SkinName { DefaultDST, ModernVintage }
+        public enum skn_e_SkinName { Standard, Dark, Light, None, White16_10, dba_CustomSkin }
         /// <summary>
         /// Member names are used both as control names looked up on the form and as image file
         /// names.
