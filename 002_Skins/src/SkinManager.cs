@@ -5,7 +5,7 @@ using System.Drawing;
 namespace Skinning
 {
     /// <summary>
-    /// Loads one skin's images from "&lt;AppPath&gt;skins\&lt;skin name&gt;\" and applies them,
+    /// Loads one skin's images from "&lt;AppPath&gt;skins/&lt;skin name&gt;/" and applies them,
     /// with colours and sizes, to named controls on the main disk-information form.
     /// </summary>
     public class SkinManager
@@ -53,8 +53,8 @@ namespace Skinning
         public Image DC_BackgroundImage=null;
 
         /// <summary>
-        /// AppPath is joined straight onto "skins\", so it must end with a path separator. For
-        /// example, "C:\App\" gives "C:\App\skins\Dark\TSSL.gif". A missing TSSL image
+        /// AppPath is joined straight onto "skins/", so it must end with a path separator. For
+        /// example, "C:\App\" gives "C:\App\skins/Dark/TSSL.gif". A missing TSSL image
         /// throws out of the constructor.
         /// </summary>
         public SkinManager(string TheAppPathStr, skn_e_SkinName TheSkin)
@@ -64,24 +64,24 @@ namespace Skinning
             // The enum member name is also the skin folder name, so renaming a member means
             // renaming its folder.
             SkinNameStr = System.Enum.GetName(typeof(skn_e_SkinName), SkinName);
-            TSSL_BackgroundAnimatedImage = Image.FromFile(AppPath + @"skins\" + SkinNameStr + @"\TSSL_On.gif");
-            TSSL_BackgroundNonAnimatedImage = Image.FromFile(AppPath + @"skins\" + SkinNameStr + @"\TSSL.gif");
+            TSSL_BackgroundAnimatedImage = Image.FromFile(AppPath + @"skins/" + SkinNameStr + @"/TSSL_On.gif");
+            TSSL_BackgroundNonAnimatedImage = Image.FromFile(AppPath + @"skins/" + SkinNameStr + @"/TSSL.gif");
 
             // DC tries .png first and falls back to .gif. If the .gif is also missing, that
             // exception propagates to the caller.
             try
             {
-                DC_BackgroundImage = Image.FromFile(AppPath + @"skins\" + SkinNameStr + @"\DC.png");
+                DC_BackgroundImage = Image.FromFile(AppPath + @"skins/" + SkinNameStr + @"/DC.png");
             }
             catch (Exception ex)
             {
-                DC_BackgroundImage = Image.FromFile(AppPath + @"skins\" + SkinNameStr + @"\DC.gif");
+                DC_BackgroundImage = Image.FromFile(AppPath + @"skins/" + SkinNameStr + @"/DC.gif");
             }
         }
 
         /// <summary>
         /// This leaves AppPath and all images null and SkinName at None (no skin). ChangeSkin would
-        /// then build paths starting with "skins\".
+        /// then build paths starting with "skins/".
         /// </summary>
         public SkinManager()
         {
@@ -107,14 +107,14 @@ namespace Skinning
                 try
                 {
                     ((Panel)GetControlByName(System.Enum.GetNames(typeof(skn_e_controls_Panel))[i], FA)).BackgroundImage
-                        = Image.FromFile((AppPath + @"skins\" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName) + @"\" + System.Enum.GetNames(typeof(skn_e_controls_Panel))[i] + ".png"));
+                        = Image.FromFile((AppPath + @"skins/" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName) + @"/" + System.Enum.GetNames(typeof(skn_e_controls_Panel))[i] + ".png"));
                 }
                 catch (Exception ex)
                 {
                     try
                     {
                         ((Panel)GetControlByName(System.Enum.GetNames(typeof(skn_e_controls_Panel))[i], FA)).BackgroundImage
-                        = Image.FromFile((AppPath + @"skins\" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName) + @"\" + System.Enum.GetNames(typeof(skn_e_controls_Panel))[i] + ".gif"));
+                        = Image.FromFile((AppPath + @"skins/" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName) + @"/" + System.Enum.GetNames(typeof(skn_e_controls_Panel))[i] + ".gif"));
                     }
                     catch (Exception ex2)
                     {
@@ -127,9 +127,7 @@ namespace Skinning
                 SS = ((StatusStrip)(GetControlByName("SSLog", FA)));
                 if ((SkinName) != skn_e_SkinName.Standard)
                 {
-                    // Windows accepts both "/" and "\" as separators, so the mixed separators here
-                    // still resolve to the skin folder.
-                    SS.BackgroundImage = System.Drawing.Image.FromFile(AppPath + "skins/" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName) + @"\SSLog.png");
+                    SS.BackgroundImage = System.Drawing.Image.FromFile(AppPath + "skins/" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName) + @"/SSLog.png");
                 }
                 else { SS.BackgroundImage = null; }
 
@@ -139,8 +137,8 @@ namespace Skinning
             // These are reloaded on every skin change, so the cached status-label images follow
             // the newly selected skin. The TSSL_On.gif and TSSL.gif files must exist even for
             // Standard.
-            TSSL_BackgroundAnimatedImage = Image.FromFile(AppPath + @"skins\" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"\TSSL_On.gif");
-            TSSL_BackgroundNonAnimatedImage = Image.FromFile(AppPath + @"skins\" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName) + @"\TSSL.gif");
+            TSSL_BackgroundAnimatedImage = Image.FromFile(AppPath + @"skins/" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"/TSSL_On.gif");
+            TSSL_BackgroundNonAnimatedImage = Image.FromFile(AppPath + @"skins/" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName) + @"/TSSL.gif");
 
             GetToolStripStatusLabelByName("TSSL", SS).ForeColor = (SkinName == skn_e_SkinName.Standard) ? System.Drawing.Color.Black : System.Drawing.Color.AntiqueWhite;
             TSPB = GetToolStripProgressBarByName("StatusProgressBar", SS);
@@ -199,19 +197,19 @@ namespace Skinning
                 }
                 else 
                 {
-                    Pnl_Center_Bottom.BackgroundImage = Image.FromFile(AppPath + @"skins\" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"\Pnl_Center_Bottom.png");
+                    Pnl_Center_Bottom.BackgroundImage = Image.FromFile(AppPath + @"skins/" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"/Pnl_Center_Bottom.png");
                     Pnl_Center_Bottom.Height = 46;
 
-                    Pnl_Center_Bottom_Margin_Left.BackgroundImage = Image.FromFile(AppPath + @"skins\" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"\Pnl_Center_Bottom_Margin_Left.png");
+                    Pnl_Center_Bottom_Margin_Left.BackgroundImage = Image.FromFile(AppPath + @"skins/" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"/Pnl_Center_Bottom_Margin_Left.png");
                     Panel_CC_Margin_Left.Width = 25;
 
                     // The default branch tiles and the image branch stretches. Both branches set
                     // the layout so that switching skins back and forth does not keep the previous
                     // mode.
                     Panel_CC_Margin_Left.BackgroundImageLayout = ImageLayout.Stretch;
-                    Panel_CC_Margin_Left.BackgroundImage = Image.FromFile(AppPath + @"skins\" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"\Panel_CC_Margin_Left.png");
+                    Panel_CC_Margin_Left.BackgroundImage = Image.FromFile(AppPath + @"skins/" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"/Panel_CC_Margin_Left.png");
 
-                    Panel_CC_Margin_Left_Bottom.BackgroundImage = Image.FromFile(AppPath + @"skins\" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"\Panel_CC_Margin_Left_Bottom.png");
+                    Panel_CC_Margin_Left_Bottom.BackgroundImage = Image.FromFile(AppPath + @"skins/" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"/Panel_CC_Margin_Left_Bottom.png");
                 }
                 
                 //FOR ALL:
@@ -221,7 +219,7 @@ namespace Skinning
                 Panel3 = ((Panel)(GetControlByNameFromControl("Panel3", Pnl_Detail)));
 
                     ((Button)(GetControlByNameFromControl("Btn_DisplayInfo", Panel3))).BackgroundImage
-                        = Image.FromFile(AppPath + @"skins\" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"\Btn_DisplayInfo.png");
+                        = Image.FromFile(AppPath + @"skins/" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"/Btn_DisplayInfo.png");
 
                     ((Button)(GetControlByNameFromControl("Btn_DisplayInfo", Panel3))).ForeColor
                         = Color.Gray;
@@ -230,10 +228,10 @@ namespace Skinning
                 // skin folder must therefore contain these files, or Image.FromFile throws and the
                 // rest of the method is skipped.
                 Panel4 = ((Panel)(GetControlByNameFromControl("Panel4", Pnl_Detail)));
-                    Panel4.BackgroundImage = Image.FromFile(AppPath + @"skins\" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"\Panel4.png");
+                    Panel4.BackgroundImage = Image.FromFile(AppPath + @"skins/" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"/Panel4.png");
 
                 Panel5 = ((Panel)(GetControlByNameFromControl("Panel5", Pnl_Detail)));
-                    Panel5.BackgroundImage = Image.FromFile(AppPath + @"skins\" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"\Panel5.png");
+                    Panel5.BackgroundImage = Image.FromFile(AppPath + @"skins/" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"/Panel5.png");
 
                 Panel6 = ((Panel)(GetControlByNameFromControl("Panel6", Pnl_Detail)));
                 Panel7 = ((Panel)(GetControlByNameFromControl("Panel7", Pnl_Detail)));
@@ -268,12 +266,12 @@ namespace Skinning
                         else 
                         {
                             ((Panel)(GetControlByNameFromControl("Pnl_Margin_Below_Btn_DisplayInfo", Panel3))).BackgroundImage
-                                = Image.FromFile(AppPath + @"skins\" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"\Pnl_Margin_Below_Btn_DisplayInfo.png");
+                                = Image.FromFile(AppPath + @"skins/" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"/Pnl_Margin_Below_Btn_DisplayInfo.png");
 
                             Pnl_Info_Right_Row1.BackgroundImage
-                                = Image.FromFile(AppPath + @"skins\" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"\Pnl_Info_Right_Row1.png");
+                                = Image.FromFile(AppPath + @"skins/" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"/Pnl_Info_Right_Row1.png");
                                 Pnl_Info_Right_Row2.BackgroundImage
-                                    = Image.FromFile(AppPath + @"skins\" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"\Pnl_Info_Right_Row2.png");
+                                    = Image.FromFile(AppPath + @"skins/" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"/Pnl_Info_Right_Row2.png");
 
                             ((Label)(GetControlByNameFromControl("Lbl_Info_Right_Row1_Label1", Pnl_Info_Right_Row1))).ForeColor = Color.WhiteSmoke;
                             ((Label)(GetControlByNameFromControl("Lbl_Info_Right_Row1_Label2", Pnl_Info_Right_Row1))).ForeColor = Color.WhiteSmoke;
@@ -281,12 +279,12 @@ namespace Skinning
                             ((Label)(GetControlByNameFromControl("Lbl_Info_Right_Row2_Label1", Pnl_Info_Right_Row2))).ForeColor = Color.WhiteSmoke;
                             ((Label)(GetControlByNameFromControl("Lbl_Info_Right_Row2_Label2", Pnl_Info_Right_Row2))).ForeColor = Color.WhiteSmoke;
 
-                            Panel7.BackgroundImage = Image.FromFile(AppPath + @"skins\" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"\Panel7.png");
+                            Panel7.BackgroundImage = Image.FromFile(AppPath + @"skins/" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"/Panel7.png");
                             Panel7.BackgroundImageLayout = ImageLayout.Stretch;
 
                         }
 
-                Panel6.BackgroundImage = Image.FromFile(AppPath + @"skins\" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"\Panel6.png");
+                Panel6.BackgroundImage = Image.FromFile(AppPath + @"skins/" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName)+ @"/Panel6.png");
         }
 
         #region " API "
