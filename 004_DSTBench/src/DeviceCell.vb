@@ -236,22 +236,6 @@ Public Class DeviceCell
 
     End Sub
 
-    Structure PARTITION_INFORMATION_EX
-        Dim PartitionStyle As Integer
-        Dim StartingOffset As Long
-        Dim PartitionLength As Long
-        Dim HiddenSectors As UInteger
-        Dim PartitionNumber As UInteger
-        Dim RewritePartition As Boolean
-        Dim IsServicePartition As Boolean
-        ''' <summary>
-        ''' Holds the partition-style union as 128 raw bytes inline, so the structure marshals with
-        ''' a fixed size.
-        ''' </summary>
-        <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=128)>
-        Dim PartitionInfoUnion() As Byte
-    End Structure
-
     Public FontStrike As System.Drawing.Font
     Public FontNormal As System.Drawing.Font
 

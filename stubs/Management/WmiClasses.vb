@@ -32,15 +32,16 @@ Namespace System.Management
             Add("Win32_ComputerSystem", Cimv2, "Name Manufacturer Model NumberOfProcessors NumberOfLogicalProcessors TotalPhysicalMemory", AddressOf ComputerSystem)
             Add("Win32_BaseBoard", Cimv2, "Manufacturer Product Version SerialNumber", Function() New List(Of Dictionary(Of String, Object)) From {
                 Row("Manufacturer", Dmi("board_vendor"), "Product", Dmi("board_name"), "Version", Dmi("board_version"), "SerialNumber", Dmi("board_serial"))})
+            Add("Win32_BIOS", Cimv2, "SerialNumber", Function() New List(Of Dictionary(Of String, Object)) From {Row("SerialNumber", Dmi("product_serial"))})
             Add("Win32_OperatingSystem", Cimv2, "Caption Version BuildNumber OSArchitecture CSName", AddressOf OperatingSystem)
             Add("Win32_VideoController", Cimv2, "DeviceID Name AdapterCompatibility AdapterRAM PNPDeviceID", AddressOf VideoControllers)
             Add("Win32_PhysicalMemory", Cimv2, "Capacity DeviceLocator Speed ConfiguredClockSpeed MemoryType SMBIOSMemoryType", Function() Memory(False))
             Add("Win32_PhysicalMemoryArray", Cimv2, "MemoryDevices", Function() Memory(True))
             Add("Win32_DiskDrive", Cimv2, "Index DeviceID Name Caption Model Manufacturer SerialNumber FirmwareRevision Size BytesPerSector SectorsPerTrack TracksPerCylinder InterfaceType MediaType Capabilities Partitions PNPDeviceID", Function() Storage()("Win32_DiskDrive"))
-            Add("MSFT_PhysicalDisk", "root\Microsoft\Windows\Storage", "DeviceID FriendlyName Model SerialNumber Size BusType MediaType SupportedUsages", Function() Storage()("MSFT_PhysicalDisk"))
+            Add("MSFT_PhysicalDisk", "root\Microsoft\Windows\Storage", "DeviceID FriendlyName Model Manufacturer SerialNumber Size BusType MediaType SupportedUsages OperationalStatus", Function() Storage()("MSFT_PhysicalDisk"))
             Add("Win32_DiskPartition", Cimv2, "DeviceID Name DiskIndex Index Size StartingOffset Type BootPartition Bootable", Function() Storage()("Win32_DiskPartition"))
             Add("Win32_LogicalDisk", Cimv2, "DeviceID Name Caption DriveType FileSystem Size FreeSpace VolumeName VolumeSerialNumber", Function() Storage()("Win32_LogicalDisk"))
-            Add("Win32_Volume", Cimv2, "DeviceID Name DriveLetter Label FileSystem Capacity FreeSpace DriveType BootVolume SystemVolume", Function() Storage()("Win32_Volume"))
+            Add("Win32_Volume", Cimv2, "DeviceID Name DriveLetter Label FileSystem Capacity FreeSpace BlockSize DriveType BootVolume SystemVolume", Function() Storage()("Win32_Volume"))
         End Sub
 
         Private Sub Add(name As String, scope As String, columns As String, rows As Func(Of List(Of Dictionary(Of String, Object))))
@@ -207,7 +208,8 @@ Namespace System.Management
                     "MediaType", If(isRemovable, "Removable Media", If(bus = 7, "External hard disk media", "Fixed hard disk media")),
                     "Capabilities", caps.ToArray(), "Partitions", CUInt(pdirs.Count), "PNPDeviceID", real))
                 t("MSFT_PhysicalDisk").Add(Row("DeviceID", CStr(i), "FriendlyName", model, "Model", model, "SerialNumber", serial, "Size", size,
-                    "BusType", bus, "MediaType", CUShort(If(Text(b & "/queue/rotational") = "1", 3, 4)), "SupportedUsages", Nothing))
+                    "BusType", bus, "MediaType", CUShort(If(Text(b & "/queue/rotational") = "1", 3, 4)), "SupportedUsages", Nothing,
+                    "Manufacturer", Text(b & "/device/vendor"), "OperationalStatus", Nothing))
                 For j As Integer = 0 To pdirs.Count - 1
                     Dim p As String = pdirs(j)
                     Dim id As String = String.Format("Disk #{0}, Partition #{1}", i, j)
@@ -240,7 +242,7 @@ Namespace System.Management
                 If seen.Contains(m(0)) Then Continue For
                 seen.Add(m(0))
                 t("Win32_Volume").Add(Row("DeviceID", part("#Dev"), "Name", m(1), "DriveLetter", m(1), "Label", label, "FileSystem", m(2), "Capacity", cap, "FreeSpace", free,
-                    "DriveType", driveType, "BootVolume", drives.Any(Function(x) x(0) = m(0) AndAlso x(1) = "/"), "SystemVolume", drives.Any(Function(x) x(0) = m(0) AndAlso x(1) = sysMount)))
+                    "BlockSize", If(ok, CObj(CULng(st.f_bsize)), Nothing), "DriveType", driveType, "BootVolume", drives.Any(Function(x) x(0) = m(0) AndAlso x(1) = "/"), "SystemVolume", drives.Any(Function(x) x(0) = m(0) AndAlso x(1) = sysMount)))
             Next
             Return t
         End Function
