@@ -221,27 +221,39 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             Next
         End Sub
 
-        ' Sets an axis to show lo..hi over the pixels from..to, working out what the axis leaves open.
-        Private Shared Sub SetRange(axis As Axis, lo As Double, hi As Double, from As Double, [to] As Double)
+        ' Sets the values an axis shows: lo..hi, unless the axis fixes either end.
+        Private Shared Sub SetRange(axis As Axis, lo As Double, hi As Double)
             If Not Double.IsNaN(axis.Minimum) Then lo = axis.Minimum
             If Not Double.IsNaN(axis.Maximum) Then hi = axis.Maximum
             If hi <= lo Then hi = lo + 1
-            axis.ViewMin = lo : axis.ViewMax = hi : axis.PixelFrom = from : axis.PixelTo = [to]
+            axis.ViewMin = lo : axis.ViewMax = hi
         End Sub
 
+        ' Tick values: every Interval from the minimum, or else a round step (1, 2 or 5 times a power of ten) giving about five.
         Private Shared Function Ticks(axis As Axis) As IEnumerable(Of Double)
-            Dim stepSize As Double = If(Double.IsNaN(axis.Interval) OrElse axis.Interval <= 0, (axis.ViewMax - axis.ViewMin) / 5, axis.Interval)
-            Dim n As Integer = CInt(Math.Min(50, Math.Floor((axis.ViewMax - axis.ViewMin) / stepSize + 0.000001)))
-            Return Enumerable.Range(0, n + 1).Select(Function(k) axis.ViewMin + k * stepSize)
+            Dim stepSize As Double = axis.Interval, first As Double = axis.ViewMin
+            If Double.IsNaN(stepSize) OrElse stepSize <= 0 Then
+                Dim raw As Double = (axis.ViewMax - axis.ViewMin) / 5
+                Dim mag As Double = Math.Pow(10, Math.Floor(Math.Log10(raw)))
+                stepSize = mag * If(raw / mag <= 1, 1, If(raw / mag <= 2, 2, If(raw / mag <= 5, 5, 10)))
+                first = Math.Ceiling(axis.ViewMin / stepSize) * stepSize
+            End If
+            Dim n As Integer = CInt(Math.Min(50, Math.Floor((axis.ViewMax - first) / stepSize + 0.000001)))
+            Return Enumerable.Range(0, n + 1).Select(Function(k) first + k * stepSize)
+        End Function
+
+        Private Shared Function TickText(value As Double, style As LabelStyle) As String
+            Return value.ToString(If(style.Format <> "", style.Format, "0.##"))
+        End Function
+
+        ' Room beside the plot for an axis' tick labels and title.
+        Private Function AxisRoom(g As Graphics, axis As Axis) As Integer
+            Dim w As Single = If(axis.LabelStyle.Enabled, Ticks(axis).Max(Function(v) g.MeasureString(TickText(v, axis.LabelStyle), Font).Width), 0)
+            Return CInt(w) + 8 + If(axis.Title <> "", Font.Height + 4, 0)
         End Function
 
         Private Sub PaintPlot(g As Graphics, area As ChartArea, own As List(Of Series), r As Rectangle)
             Dim hasY2 As Boolean = own.Any(Function(s) s.YAxisType = AxisType.Secondary)
-            Dim leftM As Integer = If(area.AxisY.Title <> "", 64, 48)
-            Dim rightM As Integer = If(hasY2, If(area.AxisY2.Title <> "", 80, 64), 8)
-            Dim bottomM As Integer = If(area.AxisX.LabelStyle.Enabled, Font.Height + 6, 6)
-            Dim plot As New Rectangle(r.Left + leftM, r.Top + 6, r.Width - leftM - rightM, r.Height - 6 - bottomM)
-            If plot.Width < 10 OrElse plot.Height < 10 Then Return
 
             ' Ranges: X over every point (positions 1..n for AddY points), each Y axis from zero over its own series.
             Dim withPoints = own.Where(Function(s) s.Points.Count > 0).ToList()
@@ -249,11 +261,21 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             Dim bars As Boolean = own.Any(AddressOf IsBar)
             Dim xLo As Double = If(xs.Count > 0, xs.Min(), 0), xHi As Double = If(xs.Count > 0, xs.Max(), 1)
             If withPoints.All(Function(s) s.Points.All(Function(p) p.XValue = 0)) OrElse bars Then xLo -= 1 : xHi += 1
-            SetRange(area.AxisX, xLo, xHi, plot.Left, plot.Right)
+            SetRange(area.AxisX, xLo, xHi)
             For Each pair In {Tuple.Create(area.AxisY, AxisType.Primary), Tuple.Create(area.AxisY2, AxisType.Secondary)}
                 Dim kind As AxisType = pair.Item2
                 Dim ys = own.Where(Function(s) s.YAxisType = kind).SelectMany(Function(s) s.Points.Select(AddressOf YOf)).ToList()
-                SetRange(pair.Item1, Math.Min(0, If(ys.Count > 0, ys.Min(), 0)), If(ys.Count > 0, ys.Max() * 1.1, 1), plot.Bottom, plot.Top)
+                SetRange(pair.Item1, Math.Min(0, If(ys.Count > 0, ys.Min(), 0)), If(ys.Count > 0, ys.Max() * 1.1, 1))
+            Next
+
+            Dim leftM As Integer = AxisRoom(g, area.AxisY)
+            Dim rightM As Integer = If(hasY2, AxisRoom(g, area.AxisY2), 16)
+            Dim bottomM As Integer = If(area.AxisX.LabelStyle.Enabled, Font.Height + 6, 6)
+            Dim plot As New Rectangle(r.Left + leftM, r.Top + 6, r.Width - leftM - rightM, r.Height - 6 - bottomM)
+            If plot.Width < 10 OrElse plot.Height < 10 Then Return
+            area.AxisX.PixelFrom = plot.Left : area.AxisX.PixelTo = plot.Right
+            For Each axis As Axis In {area.AxisY, area.AxisY2}
+                axis.PixelFrom = plot.Bottom : axis.PixelTo = plot.Top
             Next
 
             ' Grid, axis lines, tick labels and axis titles.
@@ -357,7 +379,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
 
         Private Sub DrawTick(g As Graphics, value As Double, style As LabelStyle, r As RectangleF, align As StringAlignment)
             Using b As New SolidBrush(style.ForeColor)
-                g.DrawString(value.ToString(If(style.Format <> "", style.Format, "0.##")), Font, b, r, New StringFormat With {.Alignment = align, .LineAlignment = StringAlignment.Center})
+                g.DrawString(TickText(value, style), Font, b, r, New StringFormat With {.Alignment = align, .LineAlignment = StringAlignment.Center})
             End Using
         End Sub
 
