@@ -29,7 +29,7 @@ Friend Module DeviceIo
     ''' Opens Path (a device such as \\.\PhysicalDrive0, a volume such as \\.\C: or a file), sends
     ''' one control code and returns the bytes it answered, or Nothing when the open or the call fails.
     ''' </summary>
-    Friend Function Control(Path As String, Code As UInteger, Input As Byte(), OutputSize As Integer, Optional Access As UInteger = 0) As Byte()
+    Friend Function DeviceControl(Path As String, Code As UInteger, Input As Byte(), OutputSize As Integer, Optional Access As UInteger = 0) As Byte()
         Try
             Dim Handle As IntPtr = CreateFile(Path, Access, FILE_SHARE_READ_WRITE, IntPtr.Zero, OPEN_EXISTING, FILE_FLAG_BACKUP_SEMANTICS, IntPtr.Zero)
             If Handle = New IntPtr(-1) Then Return Nothing
@@ -53,13 +53,13 @@ Friend Module DeviceIo
     Friend Function StorageProperty(Index As Integer, PropertyId As Integer, OutputSize As Integer) As Byte()
         Dim Query(11) As Byte
         BitConverter.GetBytes(PropertyId).CopyTo(Query, 0)
-        Return Control("\\.\PhysicalDrive" & Index, IOCTL_STORAGE_QUERY_PROPERTY, Query, OutputSize)
+        Return DeviceControl("\\.\PhysicalDrive" & Index, IOCTL_STORAGE_QUERY_PROPERTY, Query, OutputSize)
     End Function
 
     ''' <summary>
-    ''' Like Control, but opened for reading, as the file-system (USN) controls need.
+    ''' Like DeviceControl, but opened for reading, as the file-system (USN) controls need.
     ''' </summary>
-    Friend Function ControlRead(Path As String, Code As UInteger, Input As Byte(), OutputSize As Integer) As Byte()
-        Return Control(Path, Code, Input, OutputSize, GENERIC_READ)
+    Friend Function DeviceControlRead(Path As String, Code As UInteger, Input As Byte(), OutputSize As Integer) As Byte()
+        Return DeviceControl(Path, Code, Input, OutputSize, GENERIC_READ)
     End Function
 End Module

@@ -31,7 +31,7 @@ Public Class UsnJournal
         Dim Journal As Byte() = QueryJournal(Letter)
         If Journal Is Nothing Then Return History
         ' USN_RECORD_V2 of the file: its FileReferenceNumber is at 8.
-        Dim FileRecord As Byte() = DeviceIo.ControlRead(FilePath, DeviceIo.FSCTL_READ_FILE_USN_DATA, Nothing, 1024)
+        Dim FileRecord As Byte() = DeviceIo.DeviceControlRead(FilePath, DeviceIo.FSCTL_READ_FILE_USN_DATA, Nothing, 1024)
         If FileRecord Is Nothing OrElse FileRecord.Length < 16 Then Return History
         Dim FileId As ULong = BitConverter.ToUInt64(FileRecord, 8)
         ' READ_USN_JOURNAL_DATA_V0: StartUsn (the journal's FirstUsn), every reason, UsnJournalID.
@@ -42,7 +42,7 @@ Public Class UsnJournal
         Dim NextUsn As Long = BitConverter.ToInt64(Journal, 16)
         Do
             ' The answer starts with the USN to read from next, then whole USN_RECORD_V2 records.
-            Dim Chunk As Byte() = DeviceIo.ControlRead("\\.\" & Letter & ":", DeviceIo.FSCTL_READ_USN_JOURNAL, Read, 65536)
+            Dim Chunk As Byte() = DeviceIo.DeviceControlRead("\\.\" & Letter & ":", DeviceIo.FSCTL_READ_USN_JOURNAL, Read, 65536)
             If Chunk Is Nothing OrElse Chunk.Length <= 8 Then Exit Do
             Dim Offset As Integer = 8
             While Offset + 60 <= Chunk.Length
@@ -68,6 +68,6 @@ Public Class UsnJournal
     Private Shared Function QueryJournal(DriveLetter As Char) As Byte()
         Dim LogicalDisk As ManagementObject = Disk.LogicalDiskByLetter(DriveLetter)
         If LogicalDisk Is Nothing OrElse Not "NTFS".Equals(LogicalDisk("FileSystem")) Then Return Nothing
-        Return DeviceIo.ControlRead("\\.\" & DriveLetter & ":", DeviceIo.FSCTL_QUERY_USN_JOURNAL, Nothing, 80)
+        Return DeviceIo.DeviceControlRead("\\.\" & DriveLetter & ":", DeviceIo.FSCTL_QUERY_USN_JOURNAL, Nothing, 80)
     End Function
 End Class
