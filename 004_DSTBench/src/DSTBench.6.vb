@@ -255,34 +255,34 @@ Partial Public Class DSTBench
     ''' FilterDiskByFormFactor(5) call and passing Tag as a String all compile only with Option
     ''' Strict Off.
     ''' </summary>
-    Private Sub SMPT_0_Click(sender As Object, e As EventArgs) Handles SMPT_0.Click
+    Private Sub SMPT_0_Click(sender As Object, e As EventArgs) Handles MediumTypeButton0.Click
         FilterDiskByMediaType(0)
     End Sub
-    Private Sub SMPT_1_Click(sender As Object, e As EventArgs) Handles SMPT_1.Click
+    Private Sub SMPT_1_Click(sender As Object, e As EventArgs) Handles MediumTypeButton1.Click
         FilterDiskByMediaType(1)
     End Sub
-    Private Sub SMPT_2_Click(sender As Object, e As EventArgs) Handles SMPT_2.Click
+    Private Sub SMPT_2_Click(sender As Object, e As EventArgs) Handles MediumTypeButton2.Click
         FilterDiskByMediaType(2)
     End Sub
-    Private Sub SMPT_3_Click(sender As Object, e As EventArgs) Handles SMPT_3.Click
+    Private Sub SMPT_3_Click(sender As Object, e As EventArgs) Handles MediumTypeButton3.Click
         FilterDiskByMediaType(3)
     End Sub
-    Private Sub SMPT_4_Click(sender As Object, e As EventArgs) Handles SMPT_4.Click
+    Private Sub SMPT_4_Click(sender As Object, e As EventArgs) Handles MediumTypeButton4.Click
         FilterDiskByMediaType(4)
     End Sub
-    Private Sub SMPT_5_Click(sender As Object, e As EventArgs) Handles SMPT_5.Click
+    Private Sub SMPT_5_Click(sender As Object, e As EventArgs) Handles MediumTypeButton5.Click
         FilterDiskByMediaType(5)
     End Sub
-    Private Sub SMPT_6_Click(sender As Object, e As EventArgs) Handles SMPT_6.Click
+    Private Sub SMPT_6_Click(sender As Object, e As EventArgs) Handles MediumTypeButton6.Click
         FilterDiskByMediaType(6)
     End Sub
-    Private Sub SMPT_7_Click(sender As Object, e As EventArgs) Handles SMPT_7.Click
+    Private Sub SMPT_7_Click(sender As Object, e As EventArgs) Handles SmptButton7.Click
         FilterDiskByMediaType(7)
     End Sub
-    Private Sub SMPT_8_Click(sender As Object, e As EventArgs) Handles SMPT_8.Click
+    Private Sub SMPT_8_Click(sender As Object, e As EventArgs) Handles SmptButton8.Click
         FilterDiskByMediaType(8)
     End Sub
-    Private Sub SMPT_240_Click(sender As Object, e As EventArgs) Handles SMPT_240.Click
+    Private Sub SMPT_240_Click(sender As Object, e As EventArgs) Handles SmptButton240.Click
         FilterDiskByMediaType(240)
     End Sub
 
@@ -306,37 +306,37 @@ Partial Public Class DSTBench
             End If
         Next
     End Sub
-    Private Sub SFF_0_Click(sender As Object, e As EventArgs) Handles SFF_0.Click
+    Private Sub SFF_0_Click(sender As Object, e As EventArgs) Handles FormFactorButton0.Click
         FilterDiskByFormFactor(BenchData.Disk.STORAGE_DEVICE_FORM_FACTOR.FF_Unknown)
     End Sub
-    Private Sub SFF_1_Click(sender As Object, e As EventArgs) Handles SFF_1.Click
+    Private Sub SFF_1_Click(sender As Object, e As EventArgs) Handles FormFactorButton1.Click
         FilterDiskByFormFactor(BenchData.Disk.STORAGE_DEVICE_FORM_FACTOR.FF_5_25inch)
     End Sub
-    Private Sub SFF_2_Click(sender As Object, e As EventArgs) Handles SFF_2.Click
+    Private Sub SFF_2_Click(sender As Object, e As EventArgs) Handles FormFactorButton2.Click
         FilterDiskByFormFactor(BenchData.Disk.STORAGE_DEVICE_FORM_FACTOR.FF_3_5inch)
     End Sub
-    Private Sub SFF_3_Click(sender As Object, e As EventArgs) Handles SFF_3.Click
+    Private Sub SFF_3_Click(sender As Object, e As EventArgs) Handles FormFactorButton3.Click
         FilterDiskByFormFactor(BenchData.Disk.STORAGE_DEVICE_FORM_FACTOR.FF_2_5inch)
     End Sub
-    Private Sub SFF_4_Click(sender As Object, e As EventArgs) Handles SFF_4.Click
+    Private Sub SFF_4_Click(sender As Object, e As EventArgs) Handles FormFactorButton4.Click
         FilterDiskByFormFactor(BenchData.Disk.STORAGE_DEVICE_FORM_FACTOR.FF_1_8inch)
     End Sub
-    Private Sub SFF_5_Click(sender As Object, e As EventArgs) Handles SFF_5.Click
+    Private Sub SFF_5_Click(sender As Object, e As EventArgs) Handles FormFactorButton5.Click
         FilterDiskByFormFactor(5)
     End Sub
-    Private Sub SFF_6_Click(sender As Object, e As EventArgs) Handles SFF_6.Click
+    Private Sub SFF_6_Click(sender As Object, e As EventArgs) Handles FormFactorButton6.Click
         FilterDiskByFormFactor(BenchData.Disk.STORAGE_DEVICE_FORM_FACTOR.FF_Msata)
     End Sub
-    Private Sub SFF_7_Click(sender As Object, e As EventArgs) Handles SFF_7.Click
+    Private Sub SFF_7_Click(sender As Object, e As EventArgs) Handles FormFactorButton7.Click
         FilterDiskByFormFactor(BenchData.Disk.STORAGE_DEVICE_FORM_FACTOR.FF_M_2)
     End Sub
-    Private Sub SFF_8_Click(sender As Object, e As EventArgs) Handles SFF_8.Click
+    Private Sub SFF_8_Click(sender As Object, e As EventArgs) Handles FormFactorButton8.Click
         FilterDiskByFormFactor(BenchData.Disk.STORAGE_DEVICE_FORM_FACTOR.FF_PCIe)
     End Sub
-    Private Sub SFF_9_Click(sender As Object, e As EventArgs) Handles SFF_9.Click
+    Private Sub SFF_9_Click(sender As Object, e As EventArgs) Handles FormFactorButton9.Click
         FilterDiskByFormFactor(BenchData.Disk.STORAGE_DEVICE_FORM_FACTOR.FF_Ram_direct_plugin_DIMM)
     End Sub
-    Private Sub SFF_10_Click(sender As Object, e As EventArgs) Handles SFF_10.Click
+    Private Sub SFF_10_Click(sender As Object, e As EventArgs) Handles FormFactorButton10.Click
         FilterDiskByFormFactor(BenchData.Disk.STORAGE_DEVICE_FORM_FACTOR.FF_SFX)
     End Sub
 
@@ -360,67 +360,67 @@ Partial Public Class DSTBench
         ClearAllFilters()
     End Sub
 
-    Private Sub SBUS_0_Click(sender As Object, e As EventArgs) Handles SBUS_0.Click
+    Private Sub SBUS_0_Click(sender As Object, e As EventArgs) Handles BusSelectButton0.Click
         FilterDiskByBus(0)
     End Sub
-    Private Sub SBUS_1_Click(sender As Object, e As EventArgs) Handles SBUS_1.Click
+    Private Sub SBUS_1_Click(sender As Object, e As EventArgs) Handles BusSelectButton1.Click
         FilterDiskByBus(1)
     End Sub
-    Private Sub SBUS_2_Click(sender As Object, e As EventArgs) Handles SBUS_2.Click
+    Private Sub SBUS_2_Click(sender As Object, e As EventArgs) Handles BusSelectButton2.Click
         FilterDiskByBus(2)
     End Sub
-    Private Sub SBUS_3_Click(sender As Object, e As EventArgs) Handles SBUS_3.Click
+    Private Sub SBUS_3_Click(sender As Object, e As EventArgs) Handles BusSelectButton3.Click
         FilterDiskByBus(3)
     End Sub
-    Private Sub SBUS_4_Click(sender As Object, e As EventArgs) Handles SBUS_4.Click
+    Private Sub SBUS_4_Click(sender As Object, e As EventArgs) Handles BusSelectButton4.Click
         FilterDiskByBus(4)
     End Sub
-    Private Sub SBUS_5_Click(sender As Object, e As EventArgs) Handles SBUS_5.Click
+    Private Sub SBUS_5_Click(sender As Object, e As EventArgs) Handles BusSelectButton5.Click
         FilterDiskByBus(5)
     End Sub
-    Private Sub SBUS_6_Click(sender As Object, e As EventArgs) Handles SBUS_6.Click
+    Private Sub SBUS_6_Click(sender As Object, e As EventArgs) Handles BusSelectButton6.Click
         FilterDiskByBus(6)
     End Sub
-    Private Sub SBUS_7_Click(sender As Object, e As EventArgs) Handles SBUS_7.Click
+    Private Sub SBUS_7_Click(sender As Object, e As EventArgs) Handles BusSelectButton7.Click
         FilterDiskByBus(7)
     End Sub
-    Private Sub SBUS_8_Click(sender As Object, e As EventArgs) Handles SBUS_8.Click
+    Private Sub SBUS_8_Click(sender As Object, e As EventArgs) Handles BusSelectButton8.Click
         FilterDiskByBus(8)
     End Sub
-    Private Sub SBUS_9_Click(sender As Object, e As EventArgs) Handles SBUS_9.Click
+    Private Sub SBUS_9_Click(sender As Object, e As EventArgs) Handles BusSelectButton9.Click
         FilterDiskByBus(9)
     End Sub
-    Private Sub SBUS_10_Click(sender As Object, e As EventArgs) Handles SBUS_10.Click
+    Private Sub SBUS_10_Click(sender As Object, e As EventArgs) Handles BusSelectButton10.Click
         FilterDiskByBus(10)
     End Sub
-    Private Sub SBUS_11_Click(sender As Object, e As EventArgs) Handles SBUS_11.Click
+    Private Sub SBUS_11_Click(sender As Object, e As EventArgs) Handles BusSelectButton11.Click
         FilterDiskByBus(11)
     End Sub
-    Private Sub SBUS_12_Click(sender As Object, e As EventArgs) Handles SBUS_12.Click
+    Private Sub SBUS_12_Click(sender As Object, e As EventArgs) Handles BusSelectButton12.Click
         FilterDiskByBus(12)
     End Sub
-    Private Sub SBUS_13_Click(sender As Object, e As EventArgs) Handles SBUS_13.Click
+    Private Sub SBUS_13_Click(sender As Object, e As EventArgs) Handles BusSelectButton13.Click
         FilterDiskByBus(13)
     End Sub
-    Private Sub SBUS_14_Click(sender As Object, e As EventArgs) Handles SBUS_14.Click
+    Private Sub SBUS_14_Click(sender As Object, e As EventArgs) Handles BusSelectButton14.Click
         FilterDiskByBus(14)
     End Sub
-    Private Sub SBUS_15_Click(sender As Object, e As EventArgs) Handles SBUS_15.Click
+    Private Sub SBUS_15_Click(sender As Object, e As EventArgs) Handles BusSelectButton15.Click
         FilterDiskByBus(15)
     End Sub
-    Private Sub SBUS_16_Click(sender As Object, e As EventArgs) Handles SBUS_16.Click
+    Private Sub SBUS_16_Click(sender As Object, e As EventArgs) Handles BusSelectButton16.Click
         FilterDiskByBus(16)
     End Sub
-    Private Sub SBUS_17_Click(sender As Object, e As EventArgs) Handles SBUS_17.Click
+    Private Sub SBUS_17_Click(sender As Object, e As EventArgs) Handles BusSelectButton17.Click
         FilterDiskByBus(17)
     End Sub
-    Private Sub SBUS_18_Click(sender As Object, e As EventArgs) Handles SBUS_18.Click
+    Private Sub SBUS_18_Click(sender As Object, e As EventArgs) Handles BusSelectButton18.Click
         FilterDiskByBus(18)
     End Sub
-    Private Sub SBUS_19_Click(sender As Object, e As EventArgs) Handles SBUS_19.Click
+    Private Sub SBUS_19_Click(sender As Object, e As EventArgs) Handles BusSelectButton19.Click
         FilterDiskByBus(19)
     End Sub
-    Private Sub SBUS_20_Click(sender As Object, e As EventArgs) Handles SBUS_20.Click
+    Private Sub SBUS_20_Click(sender As Object, e As EventArgs) Handles BusSelectButton20.Click
         FilterDiskByBus(20)
     End Sub
 
