@@ -437,7 +437,7 @@ Partial Public Class DSTBench
         '
         'ImageListTapControlTop
         '
-        Me.ImageListTapControlTop.ImageStream = CType(resources.GetObject("ImageListTapControlTop.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.ImageListTapControlTop.Images.AddStrip(CType(resources.GetObject("ImageListTapControlTop.ImageStrip"), System.Drawing.Image))
         Me.ImageListTapControlTop.TransparentColor = System.Drawing.Color.Transparent
         Me.ImageListTapControlTop.Images.SetKeyName(0, "rich_text_bold.png")
         Me.ImageListTapControlTop.Images.SetKeyName(1, "zoom.png")

@@ -416,8 +416,8 @@ Partial Public Class DSTBench
                 ' Sizes are divided by 1024^3, so 500107862016 bytes show as 465.76 "GB".
                 Dim totalGB As Double = Math.Round(drive.TotalSize / (1024 * 1024 * 1024), 2)
                 Dim freeGB As Double = Math.Round(drive.TotalFreeSpace / (1024 * 1024 * 1024), 2)
-                ' Substring(0, 2) keeps the drive letter with its colon, as in "C:".
-                CMB_Drives.Items.Add(String.Format(" {0} | Total: {1} GB | Free: {2} GB", drive.Name.Substring(0, 2), totalGB, freeGB))
+                ' Left(.., 2) keeps the drive letter with its colon, as in "C:"; a shorter name such as "/" stays whole.
+                CMB_Drives.Items.Add(String.Format(" {0} | Total: {1} GB | Free: {2} GB", Strings.Left(drive.Name, 2), totalGB, freeGB))
 
             End If
         Next
