@@ -10,7 +10,7 @@ Partial Public Class DSTBench
     Private materialSkinManager As MaterialSkin.MaterialSkinManager
     Private CurrentSkin As skn_e_SkinName
     Private dst As BenchData.dst
-    Private dba_dbd As BenchData.BenchUser
+    Private dba_dbd As New BenchData.BenchUser
     Private dba_dbd_env_ID_Existente_u_Obtenido As Long
     Private Started, Initialized, WFResizing, CMDInserted As Boolean
     Private IsPnl_BottomCntOpen, Pnl_BottomCnt_Collapsed, Pnl_BottomCnt_Maximized, _SelectAll As Boolean
