@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Net.Mail
 Imports Microsoft.Win32
 Imports Skinning.SkinManager
 
@@ -89,10 +88,6 @@ Partial Public Class DSTBench
         Chk_Cfg_AutoLogin.Checked = My.Settings.Chk_Cfg_AutoLogin
         Chk_Cfg_AutoSkin.Checked = My.Settings.Chk_Cfg_AutoSkin
         Chk_Cfg_LastPositionAndSize.Checked = My.Settings.Chk_Cfg_LastPositionAndSize
-        If Chk_Cfg_AutoLogin.Checked Then
-            MTXT_Email.Text = My.Settings.LastEmail
-            MTXT_Pass.Text = My.Settings.LastPassword
-        End If
         CustomSize = My.Settings.CustomSize
         If CustomSize > 0 Then CMB_Size.Items.Item(CMB_Size.Items.Count - 1) = CType(CustomSize, String) & " GB"
         Using key As RegistryKey = Registry.CurrentUser.OpenSubKey(RegistryKeyPath)
@@ -125,13 +120,6 @@ Partial Public Class DSTBench
         If email = "" Then
             email = GuestEmail
             password = GuestPassword
-        Else
-            Try
-                Dim address As New MailAddress(email)
-            Catch ex As FormatException
-                LBL_Error.Text = Txt_WrongEmail
-                Exit Sub
-            End Try
         End If
         LBL_Error.Text = ""
         MBTN_GetLicense_Step1.Enabled = False
@@ -153,10 +141,6 @@ Partial Public Class DSTBench
             Exit Sub
         End If
         PressedLogin = True
-        If Chk_Cfg_AutoLogin.Checked Then
-            My.Settings.LastEmail = MTXT_Email.Text.Trim
-            My.Settings.LastPassword = password
-        End If
         Initialize()
     End Sub
 

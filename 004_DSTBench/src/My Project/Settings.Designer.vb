@@ -152,28 +152,6 @@ Namespace My
         End Property
 
         <Global.System.Configuration.UserScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
-        Public Property LastEmail() As String
-            Get
-                Return CType(Me("LastEmail"), String)
-            End Get
-            Set
-                Me("LastEmail") = value
-            End Set
-        End Property
-
-        <Global.System.Configuration.UserScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
-        Public Property LastPassword() As String
-            Get
-                Return CType(Me("LastPassword"), String)
-            End Get
-            Set
-                Me("LastPassword") = value
-            End Set
-        End Property
-
-        <Global.System.Configuration.UserScopedSettingAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("-1")>
         Public Property LastSkin() As Integer
             Get
