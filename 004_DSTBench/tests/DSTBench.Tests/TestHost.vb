@@ -1,0 +1,63 @@
+Imports System.Diagnostics
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+
+''' <summary>
+''' What the form's tests share: the bench service stand-in on a free port of this machine, the
+''' form opened on its licence tab, and the form taken behind the licence the way a licensed user
+''' reaches it (Initialize, then the login flag that the licence step sets).
+''' </summary>
+Public Module TestHost
+
+    Private ServiceUrl As String
+
+    Public Function StartService() As Process
+        Dim probe As New TcpListener(IPAddress.Loopback, 0)
+        probe.Start()
+        Dim port As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
+        probe.Stop()
+        Dim exe As String = Path.Combine(Path.GetDirectoryName(GetType(TestHost).Assembly.Location), "BenchService.exe")
+        Dim start As ProcessStartInfo = If(Environment.OSVersion.Platform = PlatformID.Unix, New ProcessStartInfo("mono", """" & exe & """ " & port), New ProcessStartInfo(exe, CStr(port)))
+        start.UseShellExecute = False
+        Dim service As Process = Process.Start(start)
+        ServiceUrl = "http://localhost:" & port & "/"
+        BenchData.ServiceClient.ServiceUrl = ServiceUrl
+        For i = 1 To 100
+            If BenchData.ServiceClient.IsInternet() Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Return service
+    End Function
+
+    Public Sub StopService(service As Process)
+        service.Kill()
+        service.WaitForExit()
+    End Sub
+
+    ''' <summary>
+    ''' The form shown, with its load and first idle run, as the program starts it; its load reads
+    ''' the service address from the settings, so the stand-in's address is put back after it.
+    ''' </summary>
+    Public Function OpenForm() As Global.DSTBench.DSTBench
+        Dim form As New Global.DSTBench.DSTBench()
+        form.Show()
+        If ServiceUrl IsNot Nothing Then BenchData.ServiceClient.ServiceUrl = ServiceUrl
+        Application.DoEvents()
+        Return form
+    End Function
+
+    ''' <summary>The form behind the licence: Initialize, as the licence step runs it for a licensed user.</summary>
+    Public Function OpenInitialized() As Global.DSTBench.DSTBench
+        Dim form = OpenForm()
+        GetType(Global.DSTBench.DSTBench).GetField("PressedLogin", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(form, True)
+        form.Initialize()
+        Application.DoEvents()
+        Return form
+    End Function
+
+    Public Function Find(Of T As Control)(form As Control, name As String) As T
+        Return CType(form.Controls.Find(name, True)(0), T)
+    End Function
+
+End Module
