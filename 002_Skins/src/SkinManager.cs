@@ -307,7 +307,7 @@ namespace Skinning
         /// <summary>
         /// Member names must match folder names under "skins".
         /// </summary>
-        public enum skn_e_SkinName { Standard, Dark, Light, None, White16_10, dba_CustomSkin }
+        public enum skn_e_SkinName { Standard, Dark, Light, None, White16_10, dba_CustomSkin = Standard }
         /// <summary>
         /// Member names are used both as control names looked up on the form and as image file
         /// names.

@@ -444,6 +444,7 @@ Partial Public Class DSTBench
             ' The console is embedded only once. Later visits to the tab reuse the window already
             ' inside Pnl_CMD.
             If Not CMDInserted Then
+                Try
                 Dim targetWindowHandle As IntPtr
                 ' Start a new CMD process
                 Dim cmdProcess As Process = Process.Start("cmd.exe", "/K " + "mode 800")
@@ -493,6 +494,10 @@ Partial Public Class DSTBench
                 cmdProcess.EnableRaisingEvents = True
                 ' Set only after the window has been restyled, parented and sized.
                 CMDInserted = True
+                Catch ex As Win32Exception
+                    ' Where cmd.exe can't be started (a host without it) the tab stays empty.
+                    Console.WriteLine("Unable to start cmd.exe: " & ex.Message)
+                End Try
             End If
         Else
             If Not IsPnl_BottomCntOpen Then

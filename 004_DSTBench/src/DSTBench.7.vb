@@ -280,7 +280,7 @@ Partial Public Class DSTBench
             ' Skin images load from StartupPath\skins\<skin name>\, for example
             ' skins\White16_10\Panel19.png. A missing file throws here, because this method has no
             ' Try.
-            TPInfo.BackgroundImage = Image.FromFile(Windows.Forms.Application.StartupPath & "\skins\" & System.Enum.GetName(GetType(Skinning.SkinManager.skn_e_SkinName), MySkin.SkinName) & "\Panel19.png")
+            TPInfo.BackgroundImage = Image.FromFile(Windows.Forms.Application.StartupPath & "/skins/" & System.Enum.GetName(GetType(Skinning.SkinManager.skn_e_SkinName), MySkin.SkinName) & "/Panel19.png")
             MLBL_Info_1.ForeColor = Color.WhiteSmoke
             Lbl_Hiddens.ForeColor = Color.WhiteSmoke
 
@@ -292,7 +292,7 @@ Partial Public Class DSTBench
             ' Any control in FLP_DriveList that is not a DeviceCell throws on the cast. The empty
             ' Catch then stops the loop, so later cells keep their old background.
             For Each DeviceCell As DeviceCell In FLP_DriveList.Controls
-                DeviceCell.BackgroundImage = Image.FromFile(Windows.Forms.Application.StartupPath & "\skins\" & System.Enum.GetName(GetType(Skinning.SkinManager.skn_e_SkinName), CurrentSkin) & "\DC.gif")
+                DeviceCell.BackgroundImage = Image.FromFile(Windows.Forms.Application.StartupPath & "/skins/" & System.Enum.GetName(GetType(Skinning.SkinManager.skn_e_SkinName), CurrentSkin) & "/DC.gif")
                 ' The White16_10 skin forces a maximized window, but only when at least one drive
                 ' cell exists.
                 If CurrentSkin = Skinning.SkinManager.skn_e_SkinName.White16_10 Then Me.WindowState = FormWindowState.Maximized
@@ -413,8 +413,8 @@ Partial Public Class DSTBench
             SetCustomFonts()
 
             TPBench.BackgroundImageLayout = ImageLayout.Stretch
-            TPBench.BackgroundImage = Bitmap.FromFile(Windows.Forms.Application.StartupPath & "\skins\" & System.Enum.GetName(GetType(Skinning.SkinManager.skn_e_SkinName), MySkin.SkinName) & "\TPBench.png")
-            Pnl_BENCH_Detail_Top.BackgroundImage = Image.FromFile(Windows.Forms.Application.StartupPath & "\skins\" & System.Enum.GetName(GetType(Skinning.SkinManager.skn_e_SkinName), MySkin.SkinName) & "\Pnl_BENCH_Detail_Top.png")
+            TPBench.BackgroundImage = Bitmap.FromFile(Windows.Forms.Application.StartupPath & "/skins/" & System.Enum.GetName(GetType(Skinning.SkinManager.skn_e_SkinName), MySkin.SkinName) & "/TPBench.png")
+            Pnl_BENCH_Detail_Top.BackgroundImage = Image.FromFile(Windows.Forms.Application.StartupPath & "/skins/" & System.Enum.GetName(GetType(Skinning.SkinManager.skn_e_SkinName), MySkin.SkinName) & "/Pnl_BENCH_Detail_Top.png")
             Pnl_BENCH_Detail_Top.BackgroundImageLayout = ImageLayout.Stretch
             MaterialLabel9.UseCompatibleTextRendering = True
             MaterialLabel9.Font = EngravedFont

@@ -130,7 +130,7 @@ Partial Public Class DSTBench
             End If
             ' The preview shows the other skin, taken as 1 - CurrentSkin. This relies on the skin
             ' enum having exactly the values 0 and 1.
-            PicSkin.BackgroundImage = Image.FromFile(Application.StartupPath & "\skins\" & [Enum].GetName(GetType(skn_e_SkinName), CByte(1 - CurrentSkin)) & "\SkinPreview.png")
+            PicSkin.BackgroundImage = Image.FromFile(Application.StartupPath & "/skins/" & [Enum].GetName(GetType(skn_e_SkinName), CByte(1 - CurrentSkin)) & "/SkinPreview.png")
             ' The original images are stored only on the first call. Later calls would otherwise
             ' record an image that a skin had already replaced.
             If IsNothing(source_TabPageMediumType_BackgroundImage) Then source_TabPageMediumType_BackgroundImage = TabPageMediumType.BackgroundImage
@@ -143,18 +143,18 @@ Partial Public Class DSTBench
             ToogleOnOffFooterIcon(True)
             If MySkin.SkinName = skn_e_SkinName.Standard Then
                 Btn_DisplayInfo.Text = "Display from selected devices"
-                TabPageMediumType.BackgroundImage = Image.FromFile(Application.StartupPath & "\skins\" & [Enum].GetName(GetType(skn_e_SkinName), MySkin.SkinName) & "\TabPageMediumType.png")
+                TabPageMediumType.BackgroundImage = Image.FromFile(Application.StartupPath & "/skins/" & [Enum].GetName(GetType(skn_e_SkinName), MySkin.SkinName) & "/TabPageMediumType.png")
                 TabPageMediumType.BackgroundImageLayout = ImageLayout.Tile
                 lineaNegra.Hide()
             Else
                 Btn_DisplayInfo.Text = "    .Displayinfo."
-                TabPageMediumType.BackgroundImage = Image.FromFile(Application.StartupPath & "\skins\" & [Enum].GetName(GetType(skn_e_SkinName), MySkin.SkinName) & "\TabPageMediumType.png")
+                TabPageMediumType.BackgroundImage = Image.FromFile(Application.StartupPath & "/skins/" & [Enum].GetName(GetType(skn_e_SkinName), MySkin.SkinName) & "/TabPageMediumType.png")
                 TabPageMediumType_FlowLayoutPanel.BackgroundImage = Nothing
                 TabPageMediumType_PanelRight.BackgroundImage = Nothing
                 TapaBordeCTC()
                 lineaNegra.Show()
             End If
-            MTSelector1.BackgroundImage = Image.FromFile(Application.StartupPath & "\skins\" & [Enum].GetName(GetType(skn_e_SkinName), MySkin.SkinName) & "\MTSelector1.png")
+            MTSelector1.BackgroundImage = Image.FromFile(Application.StartupPath & "/skins/" & [Enum].GetName(GetType(skn_e_SkinName), MySkin.SkinName) & "/MTSelector1.png")
             ' Built once, with one zero per button in the flow panel. If buttons are added later,
             ' the list length no longer matches.
             If IsNothing(BS_TPMT) Then
@@ -171,7 +171,7 @@ Partial Public Class DSTBench
                 Else
                     btn.BackColor = Color.Transparent
                     btn.FlatStyle = FlatStyle.Popup
-                    btn.BackgroundImage = Image.FromFile(Application.StartupPath & "\skins\" & [Enum].GetName(GetType(skn_e_SkinName), MySkin.SkinName) & "\Top_Button.gif")
+                    btn.BackgroundImage = Image.FromFile(Application.StartupPath & "/skins/" & [Enum].GetName(GetType(skn_e_SkinName), MySkin.SkinName) & "/Top_Button.gif")
                 End If
             Next
             If MySkin.SkinName = skn_e_SkinName.Standard Then
@@ -185,7 +185,7 @@ Partial Public Class DSTBench
                 MaterialTabs.DrawMode = TabDrawMode.OwnerDrawFixed
                 MaterialTabs.Region = New Drawing.Region(New RectangleF(TPInfo.Left, TPInfo.Top, TPInfo.Width, TPInfo.Height))
                 TPInfo.BackgroundImageLayout = ImageLayout.Stretch
-                TPInfo.BackgroundImage = Image.FromFile(Application.StartupPath & "\skins\" & [Enum].GetName(GetType(skn_e_SkinName), MySkin.SkinName) & "\Panel19.png")
+                TPInfo.BackgroundImage = Image.FromFile(Application.StartupPath & "/skins/" & [Enum].GetName(GetType(skn_e_SkinName), MySkin.SkinName) & "/Panel19.png")
                 MLBL_Info_1.ForeColor = Color.WhiteSmoke
                 Lbl_Hiddens.ForeColor = Color.WhiteSmoke
             End If
@@ -223,12 +223,12 @@ Partial Public Class DSTBench
                 MGrid.RowAlternateBackground = Nothing
                 MGrid.RowBackground = Nothing
             Else
-                MGrid.RowAlternateBackground = Image.FromFile(Application.StartupPath & "\skins\" & [Enum].GetName(GetType(skn_e_SkinName), MySkin.SkinName) & "\RowP.png")
-                MGrid.RowBackground = Image.FromFile(Application.StartupPath & "\skins\" & [Enum].GetName(GetType(skn_e_SkinName), MySkin.SkinName) & "\RowI.png")
+                MGrid.RowAlternateBackground = Image.FromFile(Application.StartupPath & "/skins/" & [Enum].GetName(GetType(skn_e_SkinName), MySkin.SkinName) & "/RowP.png")
+                MGrid.RowBackground = Image.FromFile(Application.StartupPath & "/skins/" & [Enum].GetName(GetType(skn_e_SkinName), MySkin.SkinName) & "/RowI.png")
                 ' The header reuses the odd-row image rather than loading a separate file.
                 MGrid.HeaderBackground = MGrid.RowBackground
                 MGrid.BackgroundImageTiled = True
-                MGrid.BackgroundImage = Image.FromFile(Application.StartupPath & "\skins\" & [Enum].GetName(GetType(skn_e_SkinName), MySkin.SkinName) & "\Panel19.png")
+                MGrid.BackgroundImage = Image.FromFile(Application.StartupPath & "/skins/" & [Enum].GetName(GetType(skn_e_SkinName), MySkin.SkinName) & "/Panel19.png")
                 ' This is a one-shot timer. Its Tick hides the grid scrollbars, shows Btn_SetSkin
                 ' again and disables itself.
                 tiHideMGridScrollBar.Enabled = True
@@ -258,11 +258,11 @@ Partial Public Class DSTBench
                 Chart_RealTime.Legends(0).ForeColor = Color.Black
                 Chart_RealTime.Series(0).LabelForeColor = Color.Black
             Else
-                Pnl_Centro_Centro.BackgroundImage = Image.FromFile(Application.StartupPath & "\skins\" & [Enum].GetName(GetType(skn_e_SkinName), MySkin.SkinName) & "\Pnl_Centro_Centro.png")
+                Pnl_Centro_Centro.BackgroundImage = Image.FromFile(Application.StartupPath & "/skins/" & [Enum].GetName(GetType(skn_e_SkinName), MySkin.SkinName) & "/Pnl_Centro_Centro.png")
                 Pnl_Centro_Centro.BackgroundImageLayout = ImageLayout.Stretch
-                Pnl_DetailedInfoCenter.BackgroundImage = Image.FromFile(Application.StartupPath & "\skins\" & [Enum].GetName(GetType(skn_e_SkinName), MySkin.SkinName) & "\Pnl_DetailedInfoCenterb.png")
+                Pnl_DetailedInfoCenter.BackgroundImage = Image.FromFile(Application.StartupPath & "/skins/" & [Enum].GetName(GetType(skn_e_SkinName), MySkin.SkinName) & "/Pnl_DetailedInfoCenterb.png")
                 Pnl_DetailedInfoCenter.BackgroundImageLayout = ImageLayout.Tile
-                Panel10.BackgroundImage = Image.FromFile(Application.StartupPath & "\skins\" & [Enum].GetName(GetType(skn_e_SkinName), MySkin.SkinName) & "\Panel10b.png")
+                Panel10.BackgroundImage = Image.FromFile(Application.StartupPath & "/skins/" & [Enum].GetName(GetType(skn_e_SkinName), MySkin.SkinName) & "/Panel10b.png")
                 Panel10.BackgroundImageLayout = ImageLayout.Tile
                 For Each lbl As Label In New Panel() {Panel14, Panel20, Panel22, Panel25, Panel21, Pnl_Details_Col6, Pnl_Col1, Pnl_Col2, Pnl_Col3, Pnl_Col4}.SelectMany(Function(p As Panel) p.Controls.OfType(Of Label)())
                     lbl.ForeColor = Color.White
