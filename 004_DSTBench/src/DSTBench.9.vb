@@ -76,7 +76,7 @@ Partial Public Class DSTBench
 
         ' The system drive is found from the root letter of the system directory. A disk counts as
         ' holding the system if any of its letters matches, compared without case.
-        Dim SystemDiskChar = Char.ToUpper(Path.GetPathRoot(Environment.SystemDirectory)(0))
+        Dim SystemDiskChar = Char.ToUpper(Path.GetPathRoot(Environment.SystemDirectory & "/")(0))
         Dim SelectedBenchDiskContainsSystemDriveLetter = False
         For Each DriveLetterBelongsToSameDsd In dsd.dsd_DriveLettersByPhysicalDevice
             If Char.ToUpper(DriveLetterBelongsToSameDsd) = SystemDiskChar Then SelectedBenchDiskContainsSystemDriveLetter = True
@@ -480,7 +480,7 @@ Partial Public Class DSTBench
         ' Frame embebido: carga la url https en el WebBrowser.
         If RankingWB IsNot Nothing Then
             ' Limpia las caches asociadas
-            Process.Start("rundll32.exe", "InetCpl.cpl,ClearMyTracksByProcess 2")
+            If Environment.SystemDirectory <> "" Then Process.Start("rundll32.exe", "InetCpl.cpl,ClearMyTracksByProcess 2")
             ' Navigation happens only when the embedded browser was created. The link works
             ' without it.
             RankingWB.Navigate(embeddedUrl)

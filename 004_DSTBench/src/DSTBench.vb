@@ -346,7 +346,7 @@ Partial Public Class DSTBench
                 If line.Contains("k IOPS]") Then
 
                     Dim ixRead As Byte = Nothing
-                    ixRead = line.LastIndexOf("r=") + "r=".Length
+                    ixRead = line.LastIndexOf("=") + "=".Length
                     Dim ixIO As Byte = Nothing
                     ixIO = line.IndexOf(" IOPS", ixRead)
                     Dim Cant = line.Substring(ixRead, ixIO - ixRead)
