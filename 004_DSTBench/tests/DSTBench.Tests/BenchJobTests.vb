@@ -95,6 +95,10 @@ Public Class BenchJobTests
                 Assert.Equal("255 GB", size.Items(size.Items.Count - 1))
             End Using
         Finally
+            ' Mono writes a setting never read here as empty: each is set again before saving.
+            For Each value As Configuration.SettingsPropertyValue In CallByName(settings, "PropertyValues", CallType.Get)
+                value.PropertyValue = value.PropertyValue
+            Next
             CallByName(settings, "CustomSize", CallType.Let, saved)
             CallByName(settings, "Save", CallType.Method)
         End Try
