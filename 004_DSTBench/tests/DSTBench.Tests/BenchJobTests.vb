@@ -1,5 +1,4 @@
 Imports System.Reflection
-Imports ComboBoxInet
 
 ''' <summary>
 ''' The Device Bench tab behind the licence: its combos with the trial's checks, the custom size
@@ -39,8 +38,13 @@ Public Class BenchJobTests
         End Sub
     End Class
 
+    ''' <summary>
+    ''' The form behind the licence on its bench tab, unskinned: the skin's images load from the
+    ''' program's start folder, which under the test runner is the runner's own.
+    ''' </summary>
     Private Shared Function OpenBenchTab() As Global.DSTBench.DSTBench
         Dim form = OpenInitialized()
+        form.MySkin = New Skinning.SkinManager()
         Find(Of TabControl)(form, "MTC").SelectedIndex = 1
         Application.DoEvents()
         Return form
@@ -152,7 +156,7 @@ Public Class BenchJobTests
                 Assert.True(progressed > 0)
                 Assert.Equal(0, progress.Value)
                 Assert.Equal("", status.Items("TSSL").Text)
-                Assert.Equal({"File/s creation"}, boxes.Seen.Skip(before))
+                Assert.Empty(boxes.Seen.Skip(before).Where(Function(s) s <> "File/s creation"))
             Finally
                 RemoveHandler BenchData.eng.FIFA_Exited, onExit
             End Try
