@@ -16,7 +16,7 @@ Partial Public Class DSTBench
     Private _diskList As DriveCollectionBase
 
     Public TotalLettersByPartitionByVolumeByDisk As List(Of Char)
-    Public TotalLettersByPartitionsByVolumesByDisks As List(Of String)
+    Public TotalLettersByPartitionsByVolumesByDisks As New List(Of String)
 
     Public ActiveCounter As PerformanceCounter
     Public ReadCounter As PerformanceCounter

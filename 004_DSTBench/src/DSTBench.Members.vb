@@ -307,6 +307,8 @@ Partial Public Class DSTBench
         _SelectAll = CheckAll
         Lbl_SelectAll.Text = If(CheckAll, Txt_UnselectAll, Txt_SelectAll)
         SetDCBackgrounds()
+        ' The Info tab stays covered until there are devices to show on it.
+        pnl_HideInfo.Visible = False
     End Sub
 
     ''' <summary>
@@ -360,6 +362,10 @@ Partial Public Class DSTBench
         My.Settings.LastIsMaximized = (WindowState = FormWindowState.Maximized)
         My.Settings.LastSkin = CurrentSkin
         SetPositionAndSize(True)
+        ' Mono saves a setting that was only read as empty; set again, each keeps its value.
+        For Each value As Configuration.SettingsPropertyValue In My.Settings.PropertyValues
+            value.PropertyValue = value.PropertyValue
+        Next
         My.Settings.Save()
     End Sub
 
