@@ -44,7 +44,7 @@ Partial Public Class DSTBench
 
     Class NativeTreeView
         Inherits TreeView
-        Private Declare Unicode Function SetWindowTheme Lib "uxtheme.dll" (ByVal hWnd As IntPtr, ByVal pszSubAppName As String, ByVal pszSubIdList As String) As Integer
+        Private Declare Unicode Function SetWindowTheme Lib "uxtheme.dll" (ByVal hWnd As IntPtr, ByVal pszSubAppName As String, <MarshalAs(UnmanagedType.LPWStr)> ByVal pszSubIdList As String) As Integer
         ''' <summary>
         ''' The theme needs a window handle, so it is applied after the base creates one. It is
         ''' applied again whenever the handle is recreated.

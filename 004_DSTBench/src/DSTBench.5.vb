@@ -323,7 +323,7 @@ Partial Public Class DSTBench
         New DataGridViewTextBoxColumn() With {.Name = "P", .HeaderText = "Proceso"},
         New DataGridViewTextBoxColumn() With {.Name = "R", .HeaderText = "% Lectura"},
         New DataGridViewTextBoxColumn() With {.Name = "S", .HeaderText = "Velocidad"},
-        New DataGridViewLinkColumn() With {.Name = "F", .HeaderText = "Archivo", .LinkColor = Color.Blue}
+        New DataGridViewLinkColumn() With {.Name = "F", .HeaderText = "Archivo", .CellTemplate = New DataGridViewLinkCell() With {.LinkColor = Color.Blue}}
     })
         container.Controls.Add(readMonitor.ProcessGrid)
 
@@ -377,7 +377,7 @@ Partial Public Class DSTBench
         New DataGridViewTextBoxColumn() With {.Name = "P", .HeaderText = "Proceso"},
         New DataGridViewTextBoxColumn() With {.Name = "W", .HeaderText = "% Escritura"},
         New DataGridViewTextBoxColumn() With {.Name = "S", .HeaderText = "Velocidad"},
-        New DataGridViewLinkColumn() With {.Name = "F", .HeaderText = "Archivo", .LinkColor = Color.Blue}
+        New DataGridViewLinkColumn() With {.Name = "F", .HeaderText = "Archivo", .CellTemplate = New DataGridViewLinkCell() With {.LinkColor = Color.Blue}}
     })
         container.Controls.Add(writeMonitor.ProcessGrid)
 
@@ -435,7 +435,7 @@ Partial Public Class DSTBench
         New DataGridViewTextBoxColumn() With {.Name = "P", .HeaderText = "Proceso"},
         New DataGridViewTextBoxColumn() With {.Name = "W", .HeaderText = "% Escritura"},
         New DataGridViewTextBoxColumn() With {.Name = "S", .HeaderText = "Velocidad"},
-        New DataGridViewLinkColumn() With {.Name = "F", .HeaderText = "Archivo", .LinkColor = Color.Blue}
+        New DataGridViewLinkColumn() With {.Name = "F", .HeaderText = "Archivo", .CellTemplate = New DataGridViewLinkCell() With {.LinkColor = Color.Blue}}
     })
         container.Controls.Add(driveMonitor.ProcessGrid)
 

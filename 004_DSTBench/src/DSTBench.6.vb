@@ -52,7 +52,7 @@ Partial Public Class DSTBench
             New DataGridViewTextBoxColumn() With {.Name = "P", .HeaderText = "Proceso"},
             New DataGridViewTextBoxColumn() With {.Name = "R", .HeaderText = "% Lectura"},
             New DataGridViewTextBoxColumn() With {.Name = "S", .HeaderText = "Velocidad"},
-            New DataGridViewLinkColumn() With {.Name = "F", .HeaderText = "Archivo", .LinkColor = Color.Blue}
+            New DataGridViewLinkColumn() With {.Name = "F", .HeaderText = "Archivo", .CellTemplate = New DataGridViewLinkCell() With {.LinkColor = Color.Blue}}
         })
 
         paddingPanel.Controls.Add(filesGrid)

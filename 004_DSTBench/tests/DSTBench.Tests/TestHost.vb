@@ -40,6 +40,9 @@ Public Module TestHost
     ''' the service address from the settings, so the stand-in's address is put back after it.
     ''' </summary>
     Public Function OpenForm() As Global.DSTBench.DSTBench
+        ' The runner gives the tests' folder without the closing separator that a started program's
+        ' folder has, and the form joins file names (skins/...) straight onto it.
+        AppDomain.CurrentDomain.SetData("APP_CONTEXT_BASE_DIRECTORY", AppContext.BaseDirectory.TrimEnd("/"c, "\"c) & Path.DirectorySeparatorChar)
         Dim form As New Global.DSTBench.DSTBench()
         form.Show()
         If ServiceUrl IsNot Nothing Then BenchData.ServiceClient.ServiceUrl = ServiceUrl
