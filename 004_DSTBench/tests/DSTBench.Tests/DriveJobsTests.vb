@@ -121,6 +121,7 @@ Public Class DriveJobsTests
             Dim devices = Find(Of ComboBoxInet.ComboBoxInet)(form, "CMB_PhysicalIndex")
             Assert.Equal(disks.Select(Function(d) "|" & d.dsd_PhysicalDriveIndex).ToArray, devices.Items.Cast(Of String).Select(Function(s) s.Substring(s.LastIndexOf("|"))).ToArray)
             Assert.Equal(0, devices.SelectedIndex)
+            Assert.False(Find(Of Panel)(form, "pnl_HideInfo").Visible)
         End Using
     End Sub
 
@@ -216,6 +217,9 @@ Public Class DriveJobsTests
     <Fact>
     Public Sub ClosingSavesTheCfgChecksAndStopsTheTimers()
         Dim settings = CType(GetType(Global.DSTBench.DSTBench).Assembly.GetType("DSTBench.My.MySettings").GetProperty("Default").GetValue(Nothing), ApplicationSettingsBase)
+        ' The address as a program that never saved it has it: its default, only read.
+        settings.PropertyValues.Remove("BenchServiceUrl")
+        settings.PropertyValues.Add(New SettingsPropertyValue(settings.Properties("BenchServiceUrl")))
         Dim url = settings("BenchServiceUrl")
         Dim was = CBool(settings("Chk_Cfg_LastPositionAndSize"))
         Try
@@ -230,6 +234,7 @@ Public Class DriveJobsTests
             Assert.Equal(url, settings("BenchServiceUrl"))
         Finally
             settings("Chk_Cfg_LastPositionAndSize") = was
+            settings("BenchServiceUrl") = url
             For Each value As SettingsPropertyValue In settings.PropertyValues
                 value.PropertyValue = value.PropertyValue
             Next
