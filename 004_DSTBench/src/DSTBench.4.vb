@@ -223,7 +223,7 @@ Partial Public Class DSTBench
             ' Thresholds match SpeedToString below: under 1 MB/s, 1024 MB/s and above, or in
             ' between.
             If yAxisMax < 1 Then
-                area.AxisY2.LabelStyle.Format = "0.00' KB/s'"
+                area.AxisY2.LabelStyle.Format = "0.00' MB/s'"
             ElseIf yAxisMax >= 1024 Then
                 area.AxisY2.LabelStyle.Format = "0.00, 'GB/s'"
             Else

@@ -104,7 +104,7 @@ Public Class ActivityTests
 
     ''' <summary>
     ''' After Initialize the realtime chart's timer plots a sample a second on its three series,
-    ''' with the speeds in its title.
+    ''' with the speeds in its title and the speed axis labelled in the unit it holds.
     ''' </summary>
     <Fact>
     Public Sub RealtimeChartPlotsEverySecond()
@@ -118,6 +118,9 @@ Public Class ActivityTests
                 Next
                 Assert.InRange(chart.Series("ActiveTime").Points.Last().YValues(0), 0, 100)
                 Assert.Contains(chart.Titles, Function(t) t.Text.StartsWith("R: ") AndAlso t.Text.Contains(" | W: "))
+                ' The speed axis holds MB/s, and its labels say so.
+                Dim speedAxis = chart.ChartAreas(0).AxisY2
+                Assert.EndsWith(" MB/s", speedAxis.Maximum.ToString(speedAxis.LabelStyle.Format))
             End Using
         Finally
             StopService(service)
