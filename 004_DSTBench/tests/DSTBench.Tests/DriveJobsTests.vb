@@ -8,15 +8,6 @@ Imports System.Reflection
 ''' </summary>
 Public Class DriveJobsTests
 
-    ''' <summary>
-    ''' The program reads its files at BaseDirectory &amp; "inc/...", a folder path that ends with a
-    ''' separator on Windows and in a program Mono runs, but not in the test runner's domain.
-    ''' </summary>
-    Shared Sub New()
-        Dim setup = CType(GetType(AppDomain).GetProperty("SetupInformationNoCopy", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(AppDomain.CurrentDomain), AppDomainSetup)
-        If setup IsNot Nothing AndAlso Not setup.ApplicationBase.EndsWith("/") Then setup.ApplicationBase &= "/"
-    End Sub
-
     ''' <summary>Runs act, closing each modal box it opens; gives back the boxes' texts.</summary>
     Private Shared Function Boxes(act As Action) As List(Of String)
         Dim seen As New List(Of String)

@@ -43,6 +43,9 @@ Public Module TestHost
         ' The runner gives the tests' folder without the closing separator that a started program's
         ' folder has, and the form joins file names (skins/...) straight onto it.
         AppDomain.CurrentDomain.SetData("APP_CONTEXT_BASE_DIRECTORY", AppContext.BaseDirectory.TrimEnd("/"c, "\"c) & Path.DirectorySeparatorChar)
+        ' So does a device cell (inc/im/...), through the domain's base folder, which Mono keeps as given.
+        Dim setup = CType(GetType(AppDomain).GetProperty("SetupInformationNoCopy", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(AppDomain.CurrentDomain), AppDomainSetup)
+        If setup IsNot Nothing AndAlso Not setup.ApplicationBase.EndsWith("/") Then setup.ApplicationBase &= "/"
         Dim form As New Global.DSTBench.DSTBench()
         form.Show()
         If ServiceUrl IsNot Nothing Then BenchData.ServiceClient.ServiceUrl = ServiceUrl
@@ -55,9 +58,24 @@ Public Module TestHost
         Dim form = OpenForm()
         GetType(Global.DSTBench.DSTBench).GetField("PressedLogin", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(form, True)
         form.Initialize()
+        ' A program's form is never disposed while it runs, a test's is: then the bench engine's
+        ' shared events let go of it, or a later bench would call into the disposed form.
+        AddHandler form.Disposed, Sub() ReleaseEngineEvents(form)
         Application.DoEvents()
         Return form
     End Function
+
+    Private Sub ReleaseEngineEvents(form As Object)
+        For Each name In {"FIFA_LineEvent", "FIFA_ExitedEvent", "FIFA_DisposedEvent"}
+            Dim field = GetType(BenchData.eng).GetField(name, BindingFlags.NonPublic Or BindingFlags.Static)
+            Dim handlers = CType(field.GetValue(Nothing), [Delegate])
+            If handlers Is Nothing Then Continue For
+            For Each handler In handlers.GetInvocationList().Where(Function(h) h.Target Is form)
+                handlers = [Delegate].Remove(handlers, handler)
+            Next
+            field.SetValue(Nothing, handlers)
+        Next
+    End Sub
 
     Public Function Find(Of T As Control)(form As Control, name As String) As T
         Return CType(form.Controls.Find(name, True)(0), T)
