@@ -10,7 +10,7 @@ Imports System.Windows.Forms.DataVisualization.Charting
 ''' </summary>
 Public Class ActivityTests
 
-    ' Message boxes seen while a test ran, closed so the test can go on.
+    ' Message boxes seen while the test's form is open, closed so the test can go on.
     Private ReadOnly Shown As New List(Of String)
 
     Private Function Opened() As Global.DSTBench.DSTBench
@@ -22,7 +22,14 @@ Public Class ActivityTests
                                     Next
                                 End Sub
         closer.Start()
-        Return OpenInitialized()
+        Dim form = OpenInitialized()
+        AddHandler form.Disposed, Sub()
+                                      closer.Dispose()
+                                      For Each popup In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Text.StartsWith("Showing most")).ToList()
+                                          popup.Close()
+                                      Next
+                                  End Sub
+        Return form
     End Function
 
     Private Shared Sub WaitFor(condition As Func(Of Boolean), seconds As Integer)
