@@ -48,7 +48,7 @@ Public Class PresetEditor
 
         C = New BenchCommand2
         C.Main = New BenchCommand2.fia_s_Main
-        C.Main.name = Now.ToString("yyyymmddhhmmss")
+        C.Main.name = Now.ToString("yyyyMMddhhmmss")
         C.Main.numjobs = 1
         C.Main.loops = 1
 

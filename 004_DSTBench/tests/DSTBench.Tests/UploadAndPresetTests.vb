@@ -1,0 +1,167 @@
+Imports System.Configuration
+Imports System.Net
+Imports System.Reflection
+Imports BenchData
+
+''' <summary>
+''' After a run: the upload of its results and the ranking page's link on the Ranking tab; the
+''' preset editor, opened from a result row and from its link, saving a custom preset that the
+''' Custom profile reads back.
+''' </summary>
+Public Class UploadAndPresetTests
+
+    ''' <summary>
+    ''' Answers every modal box (message, key prompt) the code under test opens: types Answer into
+    ''' its text box, if any, and presses its default button (or closes it); keeps their titles.
+    ''' </summary>
+    Private Class Dialogs
+        Implements IDisposable
+        Public ReadOnly Titles As New List(Of String)
+        Private ReadOnly Answer As String
+        Private WithEvents Tick As New Timer With {.Interval = 100}
+        Public Sub New(Optional answer As String = "")
+            Me.Answer = answer
+            Tick.Start()
+        End Sub
+        Private Sub Tick_Tick(sender As Object, e As EventArgs) Handles Tick.Tick
+            For Each box In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList
+                Titles.Add(box.Text)
+                For Each field In box.Controls.OfType(Of TextBox)
+                    field.Text = Answer
+                Next
+                If box.AcceptButton IsNot Nothing Then box.AcceptButton.PerformClick() Else box.Close()
+            Next
+        End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Tick.Dispose()
+        End Sub
+    End Class
+
+    Private Shared ReadOnly RootLetter As Char = Path.GetPathRoot(AppDomain.CurrentDomain.BaseDirectory)(0)
+
+    Private Shared Sub SetField(target As Object, name As String, value As Object)
+        target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(target, value)
+    End Sub
+
+    ''' <summary>Calls a non-public method: a form's handler, or a control's On... that raises its event.</summary>
+    Private Shared Sub Raise(target As Object, method As String, ParamArray args As Object())
+        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, args)
+    End Sub
+
+    ''' <summary>
+    ''' The form as a one-command run of the General profile's first preset on the root drive
+    ''' leaves it (two samples), then fio's exit handled. (Handled here on the UI thread, where a
+    ''' throw in the upload or the ranking tab reaches the test instead of dying in BeginInvoke.)
+    ''' </summary>
+    Private Shared Sub FinishRun(form As Global.DSTBench.DSTBench)
+        Dim drives = Find(Of ComboBoxInet.ComboBoxInet)(form, "CMB_Drives")
+        drives.SelectedItem = drives.Items.Cast(Of String).First(Function(d) d.StartsWith(" " & Strings.Left(Path.GetPathRoot(AppDomain.CurrentDomain.BaseDirectory), 2) & " "))
+        SetField(form, "proID", "0")
+        SetField(form, "prsID", "0")
+        For Each list In {"MY_CmdBW 100 200", "MY_CmdIOPS 25600 51200", "MY_CmdLat 40 20", "MY_CmdBW_ms 1000 2000", "MY_CmdIOPS_ms 1000 2000", "MY_CmdLat_ms 1000 2000"}
+            Dim v = list.Split(" "c)
+            SetField(form, v(0), New List(Of List(Of Double)) From {New List(Of Double) From {CDbl(v(1)), CDbl(v(2))}})
+        Next
+        SetField(form, "BenchQueue", New Concurrent.ConcurrentQueue(Of String))
+        Dim out = Console.Out
+        Dim fio = Process.Start(New ProcessStartInfo("true") With {.UseShellExecute = False})
+        fio.WaitForExit()
+        Try
+            Raise(form, "OnBenchExitedReceived", EventArgs.Empty, fio)
+        Finally
+            Console.SetOut(out)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FinishedRunUploadsItsResults_TheRankingTabLinksThePageThatListsThem()
+        Dim service As Process = StartService()
+        Try
+            Using dialogs As New Dialogs, form = OpenInitialized()
+                FinishRun(form)
+                Assert.Equal("TPRanking", Find(Of TabControl)(form, "MTC").SelectedTab.Name)
+                ' The link takes the place of the designer's link, which it hides.
+                Dim link = Find(Of TabPage)(form, "TPRanking").Controls.OfType(Of LinkLabel).Single(Function(l) l.Visible)
+                Assert.Matches("^https://localhost:\d+/ranking/\d+/$", link.Text)
+                ' The stand-in serves the page over plain http at the link's address.
+                Dim page = New WebClient().DownloadString("http" & link.Text.Substring(5))
+                ' Command 0 of preset 0 on the root drive: 2 samples, 150 MiB/s, 38400 IOPS, 30 usec.
+                Assert.Contains("<td>" & RootLetter & "</td><td>0</td><td>00</td><td>2</td><td>150.00</td><td>38400</td><td>30.00</td>", page)
+            End Using
+        Finally
+            StopService(service)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WithTheServiceDown_AFinishedRunUploadsNothing()
+        ' The stand-in's address, with nothing answering there.
+        StopService(StartService())
+        Using dialogs As New Dialogs, form = OpenInitialized()
+            Dim shown = dialogs.Titles.Count
+            FinishRun(form)
+            Assert.Equal({"LinkLabel2"}, Find(Of TabPage)(form, "TPRanking").Controls.OfType(Of LinkLabel).Select(Function(l) l.Name))
+            Assert.NotEqual("TPRanking", Find(Of TabControl)(form, "MTC").SelectedTab.Name)
+            Assert.Equal(shown, dialogs.Titles.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditCommandOfAResultRowOpensTheEditorOnThatCommand()
+        Using dialogs As New Dialogs, form = OpenInitialized()
+            Dim presets = New BenchPreset().GetSetCommands(0, 0, 2, RootLetter, False, 0, 0, 0, "")
+            SetField(form, "Presets", presets)
+            Dim grid = Find(Of DataGridView)(form, "DGV_L")
+            grid.Rows.Add(presets.Count)
+            Raise(grid, "OnCellContentClick", New DataGridViewCellEventArgs(10, 1))
+            Using editor = Application.OpenForms.OfType(Of Global.DSTBench.PresetEditor).Single
+                Assert.Same(presets(1), Find(Of PropertyGrid)(editor, "PropertyGrid1").SelectedObject)
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Save adds the command to the chosen custom preset, New / Delete all empties it, Save and Exit
+    ''' asks for the key (its spaces dropped) and writes the preset to the settings and to
+    ''' presets/custom beside the program, which the Custom profile reads.
+    ''' </summary>
+    <Fact>
+    Public Sub PresetEditorSavesTheChosenCustomPreset_TheCustomProfileReadsItBack()
+        ' The program ships the folder beside itself; the test host's start folder is the runner's.
+        Dim folder = Path.Combine(Application.StartupPath, "presets", "custom")
+        Dim made = Not Directory.Exists(Path.GetDirectoryName(folder))
+        Dim saved = Path.Combine(folder, "custom_preset_2.dstcp")
+        Dim read = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "presets", "custom", "custom_preset_2.dstcp")
+        Directory.CreateDirectory(folder)
+        Try
+            Using dialogs As New Dialogs("my key"), form = OpenInitialized()
+                Dim lnk = Find(Of LinkLabel)(form, "LnkLbl_PresetEditor")
+                Raise(lnk, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(lnk.Links(0)))
+                Dim editor = Application.OpenForms.OfType(Of Global.DSTBench.PresetEditor).Single
+                Dim grid = Find(Of PropertyGrid)(editor, "PropertyGrid1")
+                Find(Of ComboBoxInet.ComboBoxInet)(editor, "CBI_Bench_Preset").SelectedIndex = 1
+                For Each name In {"dropped", "kept"}
+                    CType(grid.SelectedObject, BenchCommand2).Main.name = name
+                    CType(grid.SelectedObject, BenchCommand2).IODepth.iodepth = 4
+                    Find(Of Button)(editor, "BtnSave").PerformClick()
+                    If name = "dropped" Then Find(Of Button)(editor, "BtnDelete").PerformClick()
+                Next
+                Find(Of Button)(editor, "BtnSaveAndExit").PerformClick()
+                Assert.True(editor.IsDisposed)
+                Dim settings = CType(GetType(Global.DSTBench.DSTBench).Assembly.GetType("DSTBench.My.MySettings").GetProperty("Default").GetValue(Nothing), ApplicationSettingsBase)
+                Assert.Equal(File.ReadAllText(saved), settings("Custom_Preset_2"))
+                Assert.StartsWith(BenchPreset.PresetsToCommandLine(New List(Of BenchCommand2), Nothing, "mykey") & " --name=kept ", File.ReadAllText(saved))
+                ' Beside the program the editor's folder is the one the Custom profile reads.
+                If saved <> read Then File.Copy(saved, read, True)
+                Dim custom = New BenchPreset().GetSetCommands(10, 1, 2, RootLetter, False, 0, 0, 0, "")
+                Assert.Equal({"kept"}, custom.Select(Function(j) j.Main.name))
+                Assert.Equal(4, custom(0).IODepth.iodepth)
+            End Using
+        Finally
+            File.Delete(saved)
+            File.Delete(read)
+            If made Then Directory.Delete(Path.GetDirectoryName(folder), True)
+        End Try
+    End Sub
+
+End Class
