@@ -170,6 +170,8 @@ Partial Public Class DSTBench
     End Sub
 
     Sub SetCustomFonts()
+        ' Once loaded the collection stays: the fonts made from it are in use by the controls.
+        If FontEngraved IsNot Nothing Then Exit Sub
         FontEngraved = New PrivateFontCollection()
         FontEngravedLenght = My.Resources.rwr.Length
         Dim font As Byte() = My.Resources.rwr

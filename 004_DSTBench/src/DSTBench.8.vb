@@ -192,7 +192,6 @@ Partial Public Class DSTBench
             SetSkinTPLicense()
             SetSkinTPBench()
             If MySkin.SkinName = skn_e_SkinName.Standard Then
-                FontEngraved = Nothing
                 MLBL_Info_1.UseCompatibleTextRendering = False
                 Lbl_Hiddens.UseCompatibleTextRendering = False
                 MLBL_Info_1.Font = source_MLBL_Info_1_font

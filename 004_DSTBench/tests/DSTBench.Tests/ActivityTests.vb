@@ -174,8 +174,9 @@ Public Class ActivityTests
     End Sub
 
     ''' <summary>
-    ''' With the shipped skins the program starts on Standard and Btn_SetSkin turns it Dark: the
-    ''' skin's status strip, bottom strip and Info tab art, light text, and the Standard preview.
+    ''' With the shipped skins the program starts on Standard and Btn_SetSkin turns it Dark (the
+    ''' skin's status strip, bottom strip and Info tab art, light text, the Standard preview), then
+    ''' back to Standard.
     ''' </summary>
     <Fact>
     Public Sub SkinToggleTurnsTheFormDark()
@@ -199,6 +200,16 @@ Public Class ActivityTests
                 Assert.NotNull(Find(Of TabPage)(form, "TPInfo").BackgroundImage)
                 Assert.NotNull(Find(Of PictureBox)(form, "PicSkin").BackgroundImage)
                 Assert.Equal(Color.AntiqueWhite, Find(Of Label)(form, "Lbl_SelectAll").ForeColor)
+                ' The button comes back once the skin is laid; toggled again, Standard returns and
+                ' the labels still paint with the fonts the Dark skin gave them.
+                WaitFor(Function() toggle.Visible, 10)
+                toggle.PerformClick()
+                Assert.Equal(Skinning.SkinManager.skn_e_SkinName.Standard, form.MySkin.SkinName)
+                Assert.Null(Find(Of StatusStrip)(form, "SSLog").BackgroundImage)
+                Assert.Equal(18, Find(Of Panel)(form, "Pnl_Center_Bottom").Height)
+                GC.Collect()
+                GC.WaitForPendingFinalizers()
+                form.Refresh()
             End Using
         Finally
             If linked Then File.Delete(link)
