@@ -189,7 +189,7 @@ Partial Public Class DSTBench
                 Dim filePath As String = ProcessGrid.Rows(ev.RowIndex).Cells(ev.ColumnIndex).Value?.ToString()
                 ' Explorer opens the containing folder with the file selected. The quotes keep
                 ' paths with spaces as one argument.
-                If Not String.IsNullOrEmpty(filePath) AndAlso File.Exists(filePath) Then Process.Start("explorer.exe", "/select,""" & filePath & """")
+                If Not String.IsNullOrEmpty(filePath) AndAlso File.Exists(filePath) Then OpenFileLocation(filePath)
             End If
         End Sub
 

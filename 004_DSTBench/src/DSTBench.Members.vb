@@ -416,7 +416,7 @@ Partial Public Class DSTBench
     ''' <summary>
     ''' Opens the folder of a file with the file selected.
     ''' </summary>
-    Private Sub OpenFileLocation(path As String)
+    Private Shared Sub OpenFileLocation(path As String)
         If String.IsNullOrEmpty(path) OrElse Not File.Exists(path) Then Exit Sub
         Try
             Process.Start("explorer.exe", "/select,""" & path & """")
@@ -489,7 +489,7 @@ Partial Public Class DSTBench
         Friend Sub HandleWriteGridCellClick(s As Object, ev As DataGridViewCellEventArgs)
             If ev.ColumnIndex = 3 AndAlso Not ev.RowIndex < 0 Then
                 Dim filePath As String = ProcessGrid.Rows(ev.RowIndex).Cells(ev.ColumnIndex).Value?.ToString()
-                If Not String.IsNullOrEmpty(filePath) AndAlso File.Exists(filePath) Then Process.Start("explorer.exe", "/select,""" & filePath & """")
+                OpenFileLocation(filePath)
             End If
         End Sub
 
@@ -541,7 +541,7 @@ Partial Public Class DSTBench
         Friend Sub HandleWriteGridCellClick(s As Object, ev As DataGridViewCellEventArgs)
             If ev.ColumnIndex = 3 AndAlso Not ev.RowIndex < 0 Then
                 Dim filePath As String = ProcessGrid.Rows(ev.RowIndex).Cells(ev.ColumnIndex).Value?.ToString()
-                If Not String.IsNullOrEmpty(filePath) AndAlso File.Exists(filePath) Then Process.Start("explorer.exe", "/select,""" & filePath & """")
+                OpenFileLocation(filePath)
             End If
         End Sub
 

@@ -51,10 +51,15 @@ Public Class ActivityTests
         Return g.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) CStr(r.Cells(0).Value) = self.ProcessName AndAlso CStr(r.Cells(3).Value) = self.MainModule.FileName)
     End Function
 
+    ' Clicks the file link of this process's row, as a user does to open its folder.
+    Private Shared Sub ClickFile(g As DataGridView)
+        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {New DataGridViewCellEventArgs(3, OwnRow(g).Index)})
+    End Sub
+
     ''' <summary>
     ''' The read windows, overall and for this program's drive, list this process with its read
-    ''' rate (from /proc through the kernel32 stand-in) after it reads a file; the window of
-    ''' another drive doesn't.
+    ''' rate (from /proc through the kernel32 stand-in) after it reads a file, and its file link
+    ''' can be clicked without Explorer; the window of another drive doesn't list it.
     ''' </summary>
     <Fact>
     Public Sub ReadWindowsListTheReadingProcess()
@@ -76,6 +81,7 @@ Public Class ActivityTests
                     Assert.NotNull(OwnRow(g))
                     Assert.Matches("^[0-9.]+ (KB|MB|GB)/s$", CStr(OwnRow(g).Cells(2).Value))
                     Assert.True(CDbl(CStr(OwnRow(g).Cells(1).Value).TrimEnd("%"c)) > 0)
+                    ClickFile(g)
                 Next
                 Assert.Null(OwnRow(other))
             End Using
@@ -85,7 +91,7 @@ Public Class ActivityTests
         End Try
     End Sub
 
-    ''' <summary>The write windows, overall and for this program's drive, list this process after it writes.</summary>
+    ''' <summary>The write windows, overall and for this program's drive, list this process after it writes; its link can be clicked.</summary>
     <Fact>
     Public Sub WriteWindowsListTheWritingProcess()
         Dim service As Process = StartService()
@@ -102,6 +108,8 @@ Public Class ActivityTests
                 WaitFor(Function() OwnRow(overall) IsNot Nothing AndAlso OwnRow(onDrive) IsNot Nothing, 10)
                 Assert.NotNull(OwnRow(overall))
                 Assert.NotNull(OwnRow(onDrive))
+                ClickFile(overall)
+                ClickFile(onDrive)
             End Using
         Finally
             IO.File.Delete(file)
@@ -182,10 +190,8 @@ Public Class ActivityTests
     Public Sub SkinToggleTurnsTheFormDark()
         Dim service As Process = StartService()
         ' The form reads skin art beside the running program; under the test runner that is the
-        ' runner's folder, so the shipped skins are linked there for the test.
-        Dim link As String = Path.Combine(Application.StartupPath, "skins")
-        Dim linked As Boolean = Not Directory.Exists(link)
-        If linked Then Process.Start("ln", "-s """ & Path.Combine(AppContext.BaseDirectory, "skins") & """ """ & link & """").WaitForExit()
+        ' runner's folder, so the shipped skins are linked there (and left, as runs may overlap).
+        Process.Start("ln", "-sfn """ & Path.Combine(AppContext.BaseDirectory, "skins") & """ """ & Path.Combine(Application.StartupPath, "skins") & """").WaitForExit()
         Try
             Using form = Opened()
                 Assert.Equal(Skinning.SkinManager.skn_e_SkinName.Standard, form.MySkin.SkinName)
@@ -212,7 +218,6 @@ Public Class ActivityTests
                 form.Refresh()
             End Using
         Finally
-            If linked Then File.Delete(link)
             StopService(service)
         End Try
     End Sub
