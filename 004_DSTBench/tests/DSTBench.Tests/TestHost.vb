@@ -47,6 +47,10 @@ Public Module TestHost
         Dim setup = CType(GetType(AppDomain).GetProperty("SetupInformationNoCopy", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(AppDomain.CurrentDomain), AppDomainSetup)
         If setup IsNot Nothing AndAlso Not setup.ApplicationBase.EndsWith("/") Then setup.ApplicationBase &= "/"
         Dim form As New Global.DSTBench.DSTBench()
+        ' The start-up waits for the first idle, which a test's DoEvents never raises: a disposed
+        ' form lets go of it, or a later test's modal box would run it on that form.
+        Dim idle = CType([Delegate].CreateDelegate(GetType(EventHandler), form, "OnApplicationIdle"), EventHandler)
+        AddHandler form.Disposed, Sub() RemoveHandler Application.Idle, idle
         form.Show()
         If ServiceUrl IsNot Nothing Then BenchData.ServiceClient.ServiceUrl = ServiceUrl
         Application.DoEvents()
