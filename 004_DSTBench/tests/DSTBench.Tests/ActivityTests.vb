@@ -189,9 +189,6 @@ Public Class ActivityTests
     <Fact>
     Public Sub SkinToggleTurnsTheFormDark()
         Dim service As Process = StartService()
-        ' The form reads skin art beside the running program; under the test runner that is the
-        ' runner's folder, so the shipped skins are linked there (and left, as runs may overlap).
-        Process.Start("ln", "-sfn """ & Path.Combine(AppContext.BaseDirectory, "skins") & """ """ & Path.Combine(Application.StartupPath, "skins") & """").WaitForExit()
         Try
             Using form = Opened()
                 Assert.Equal(Skinning.SkinManager.skn_e_SkinName.Standard, form.MySkin.SkinName)
