@@ -38,13 +38,8 @@ Public Class BenchJobTests
         End Sub
     End Class
 
-    ''' <summary>
-    ''' The form behind the licence on its bench tab, unskinned: the skin's images load from the
-    ''' program's start folder, which under the test runner is the runner's own.
-    ''' </summary>
     Private Shared Function OpenBenchTab() As Global.DSTBench.DSTBench
         Dim form = OpenInitialized()
-        form.MySkin = New Skinning.SkinManager()
         Find(Of TabControl)(form, "MTC").SelectedIndex = 1
         Application.DoEvents()
         Return form
