@@ -5,7 +5,11 @@ set -uo pipefail
 cd "$(dirname "$0")"
 bash build.sh || exit 1
 export MONO_IOMAP=all
-runner="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
+# The runner runs from the form's test folder, so that the program's folder (Application.StartupPath)
+# holds what ships beside the program (skins/, presets/, inc/).
+forms=004_DSTBench/tests/DSTBench.Tests/bin/Debug
+cp "$HOME"/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.{console.exe,console.exe.config,abstractions.dll,runner.*.dll} "$forms"/
+runner="$forms/xunit.console.exe"
 mapfile -t dlls < <(find . -path '*/tests/*/bin/Debug/*.Tests.dll' -o -path '*/tests/bin/Debug/*.Tests.dll' | sort)
 rm -rf test-results && mkdir -p test-results
 xvfb-run -a -s "-screen 0 1920x1080x24" mono "$runner" "${dlls[@]}" -noshadow -nologo -xml test-results/results.xml

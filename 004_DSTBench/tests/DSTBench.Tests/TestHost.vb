@@ -46,9 +46,6 @@ Public Module TestHost
         ' So does a device cell (inc/im/...), through the domain's base folder, which Mono keeps as given.
         Dim setup = CType(GetType(AppDomain).GetProperty("SetupInformationNoCopy", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(AppDomain.CurrentDomain), AppDomainSetup)
         If setup IsNot Nothing AndAlso Not setup.ApplicationBase.EndsWith("/") Then setup.ApplicationBase &= "/"
-        ' Skin art is read beside the running program (Application.StartupPath), under the tests the
-        ' runner's folder: the shipped skins are linked there (and left, as runs may overlap).
-        If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("ln", "-sfn """ & Path.Combine(AppContext.BaseDirectory, "skins") & """ """ & Path.Combine(Application.StartupPath, "skins") & """").WaitForExit()
         Dim form As New Global.DSTBench.DSTBench()
         ' The start-up waits for the first idle, which a test's DoEvents never raises: a disposed
         ' form lets go of it, or a later test's modal box would run it on that form.

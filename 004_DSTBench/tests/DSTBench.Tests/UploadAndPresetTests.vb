@@ -127,12 +127,8 @@ Public Class UploadAndPresetTests
     ''' </summary>
     <Fact>
     Public Sub PresetEditorSavesTheChosenCustomPreset_TheCustomProfileReadsItBack()
-        ' The program ships the folder beside itself; the test host's start folder is the runner's.
-        Dim folder = Path.Combine(Application.StartupPath, "presets", "custom")
-        Dim made = Not Directory.Exists(Path.GetDirectoryName(folder))
-        Dim saved = Path.Combine(folder, "custom_preset_2.dstcp")
-        Dim read = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "presets", "custom", "custom_preset_2.dstcp")
-        Directory.CreateDirectory(folder)
+        ' The program ships the folder beside itself (test.sh runs the runner from the tests' folder).
+        Dim saved = Path.Combine(Application.StartupPath, "presets", "custom", "custom_preset_2.dstcp")
         Try
             Using dialogs As New Dialogs("my key"), form = OpenInitialized()
                 Dim lnk = Find(Of LinkLabel)(form, "LnkLbl_PresetEditor")
@@ -151,16 +147,12 @@ Public Class UploadAndPresetTests
                 Dim settings = CType(GetType(Global.DSTBench.DSTBench).Assembly.GetType("DSTBench.My.MySettings").GetProperty("Default").GetValue(Nothing), ApplicationSettingsBase)
                 Assert.Equal(File.ReadAllText(saved), settings("Custom_Preset_2"))
                 Assert.StartsWith(BenchPreset.PresetsToCommandLine(New List(Of BenchCommand2), Nothing, "mykey") & " --name=kept ", File.ReadAllText(saved))
-                ' Beside the program the editor's folder is the one the Custom profile reads.
-                If saved <> read Then File.Copy(saved, read, True)
                 Dim custom = New BenchPreset().GetSetCommands(10, 1, 2, RootLetter, False, 0, 0, 0, "")
                 Assert.Equal({"kept"}, custom.Select(Function(j) j.Main.name))
                 Assert.Equal(4, custom(0).IODepth.iodepth)
             End Using
         Finally
             File.Delete(saved)
-            File.Delete(read)
-            If made Then Directory.Delete(Path.GetDirectoryName(folder), True)
         End Try
     End Sub
 
