@@ -12,7 +12,7 @@ cp "$HOME"/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.{consol
 runner="$forms/xunit.console.exe"
 mapfile -t dlls < <(find . -path '*/tests/*/bin/Debug/*.Tests.dll' -o -path '*/tests/bin/Debug/*.Tests.dll' | sort)
 rm -rf test-results && mkdir -p test-results
-xvfb-run -a -s "-screen 0 1920x1080x24" mono "$runner" "${dlls[@]}" -noshadow -nologo -xml test-results/results.xml
+timeout -k 10 1200 xvfb-run -a -s "-screen 0 1920x1080x24" mono "$runner" "${dlls[@]}" -noshadow -nologo -xml test-results/results.xml
 code=$?
 python3 - <<'PY'
 import xml.etree.ElementTree as ET

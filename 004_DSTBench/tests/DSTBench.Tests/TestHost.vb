@@ -11,6 +11,7 @@ Imports System.Reflection
 Public Module TestHost
 
     Private ServiceUrl As String
+    Private ReadOnly RunnerConsole As TextWriter = Console.Out
 
     Public Function StartService() As Process
         Dim probe As New TcpListener(IPAddress.Loopback, 0)
@@ -40,6 +41,12 @@ Public Module TestHost
     ''' the service address from the settings, so the stand-in's address is put back after it.
     ''' </summary>
     Public Function OpenForm() As Global.DSTBench.DSTBench
+        ' A form's start-up wraps the console for its status line. Each test's form starts from the
+        ' runner's console, once the events left by the windows of earlier tests' forms are gone:
+        ' X reports a late event on a gone window through the console, and a live form's status
+        ' line would then call X from inside X's error handler, which never returns.
+        Console.SetOut(RunnerConsole)
+        Application.DoEvents()
         ' The runner gives the tests' folder without the closing separator that a started program's
         ' folder has, and the form joins file names (skins/...) straight onto it.
         AppDomain.CurrentDomain.SetData("APP_CONTEXT_BASE_DIRECTORY", AppContext.BaseDirectory.TrimEnd("/"c, "\"c) & Path.DirectorySeparatorChar)
