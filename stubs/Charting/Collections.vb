@@ -8,26 +8,11 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public Property Name As String = ""
     End Class
 
-    Public Class ChartElementCollection(Of T As ChartNamedElement)
+    ' A list that has the chart repainted when it changes.
+    Public Class ChartCollection(Of T)
         Inherits Collection(Of T)
 
         Friend Changed As Action
-
-        Default Public Overloads ReadOnly Property Item(name As String) As T
-            Get
-                Dim found As T = FindByName(name)
-                If found Is Nothing Then Throw New ArgumentException("No chart element named '" & name & "'.")
-                Return found
-            End Get
-        End Property
-
-        Public Function FindByName(name As String) As T
-            Return Items.FirstOrDefault(Function(x) x.Name = name)
-        End Function
-
-        Public Overloads Function IndexOf(name As String) As Integer
-            Return IndexOf(FindByName(name))
-        End Function
 
         Protected Overrides Sub InsertItem(index As Integer, item As T)
             MyBase.InsertItem(index, item)
@@ -50,6 +35,26 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         End Sub
     End Class
 
+    Public Class ChartElementCollection(Of T As ChartNamedElement)
+        Inherits ChartCollection(Of T)
+
+        Default Public Overloads ReadOnly Property Item(name As String) As T
+            Get
+                Dim found As T = FindByName(name)
+                If found Is Nothing Then Throw New ArgumentException("No chart element named '" & name & "'.")
+                Return found
+            End Get
+        End Property
+
+        Public Function FindByName(name As String) As T
+            Return Items.FirstOrDefault(Function(x) x.Name = name)
+        End Function
+
+        Public Overloads Function IndexOf(name As String) As Integer
+            Return IndexOf(FindByName(name))
+        End Function
+    End Class
+
     Public Class SeriesCollection
         Inherits ChartElementCollection(Of Series)
 
@@ -67,35 +72,13 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     End Class
 
     Public Class DataPointCollection
-        Inherits Collection(Of DataPoint)
-
-        Friend Changed As Action
+        Inherits ChartCollection(Of DataPoint)
 
         ' Adds a point carrying only a Y value; the chart places it by its position.
         Public Function AddY(yValue As Double) As Integer
             Add(New DataPoint With {.YValues = New Double() {yValue}})
             Return Count - 1
         End Function
-
-        Protected Overrides Sub InsertItem(index As Integer, item As DataPoint)
-            MyBase.InsertItem(index, item)
-            Changed?.Invoke()
-        End Sub
-
-        Protected Overrides Sub SetItem(index As Integer, item As DataPoint)
-            MyBase.SetItem(index, item)
-            Changed?.Invoke()
-        End Sub
-
-        Protected Overrides Sub RemoveItem(index As Integer)
-            MyBase.RemoveItem(index)
-            Changed?.Invoke()
-        End Sub
-
-        Protected Overrides Sub ClearItems()
-            MyBase.ClearItems()
-            Changed?.Invoke()
-        End Sub
     End Class
 
 End Namespace
