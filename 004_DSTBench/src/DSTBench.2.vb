@@ -141,8 +141,6 @@ Partial Public Class DSTBench
 
     Private Sub PopulateBenchmarkAllJobsAtonceGrid(BW As Double, IOPS As Double, Latency As Double, D As String, GRID As DataGridView, Mode As String, RowIndex As Integer, Identifier As String)
 
-        Dim linkCell As DataGridViewLinkCell
-
         'Now populate Grid
         GRID.Rows(RowIndex).Cells("COL_commandName").Value = Presets(RowIndex).Main.name
         ' Block size is in bytes, so 4096 is shown as "4 KiB". File size uses decimal MB, so
@@ -160,10 +158,8 @@ Partial Public Class DSTBench
         GRID.Rows(RowIndex).Cells("COL_MTCores").Value = IIf(CMB_Cores.SelectedIndex > 0, CMB_Cores.SelectedItem, IIf(Presets(RowIndex).Threads.cpus_allowed = "0" Or Presets(RowIndex).Threads.cpus_allowed = "", "1", Presets(RowIndex).Threads.cpus_allowed))
         GRID.Rows(RowIndex).Cells("COL_Direct").Value = Presets(RowIndex).IOType.direct
         GRID.Rows(RowIndex).Cells("COL_Buffered").Value = Presets(RowIndex).IOType.buffered
-        linkCell = New DataGridViewLinkCell
-        linkCell.Value = "Edit command"
-        ' The link cell is replaced on every call.
-        GRID.Rows(RowIndex).Cells("COL_ACP") = linkCell
+        ' COL_ACP is a link column: its own cell takes the link's text.
+        GRID.Rows(RowIndex).Cells("COL_ACP").Value = "Edit command"
         ' Latency is taken as microseconds, so 2500 is shown as "2.5 ms.". A zero metric leaves
         ' the cell's earlier value.
         If Latency > 0 Then GRID.Rows(RowIndex).Cells("COL_Latency").Value = CStr(Latency / 1000) & " ms."

@@ -431,7 +431,8 @@ Partial Public Class DSTBench
                 RankingLnk.Dock = linktochange.Dock
                 RankingLnk.Anchor = linktochange.Anchor
                 RankingLnk.Font = linktochange.Font
-                RankingLnk.TextAlign = linktochange.TextAlign
+                ' Mono draws a link label's text only when it is aligned top-left.
+                RankingLnk.TextAlign = System.Drawing.ContentAlignment.TopLeft
                 RankingLnk.Padding = linktochange.Padding
                 RankingLnk.Margin = linktochange.Margin
                 RankingLnk.BackColor = linktochange.BackColor

@@ -362,10 +362,6 @@ Partial Public Class DSTBench
         My.Settings.LastIsMaximized = (WindowState = FormWindowState.Maximized)
         My.Settings.LastSkin = CurrentSkin
         SetPositionAndSize(True)
-        ' Mono saves a setting that was only read as empty; set again, each keeps its value.
-        For Each value As Configuration.SettingsPropertyValue In My.Settings.PropertyValues
-            value.PropertyValue = value.PropertyValue
-        Next
         My.Settings.Save()
     End Sub
 

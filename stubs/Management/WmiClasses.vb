@@ -233,7 +233,7 @@ Namespace System.Management
                 Dim st As Native.Statvfs
                 Dim ok As Boolean = Native.Syscall.statvfs(m(1), st) = 0
                 Dim cap As Object = If(ok, CObj(st.f_blocks * st.f_frsize), Nothing)
-                Dim free As Object = If(ok, CObj(st.f_bavail * st.f_frsize), Nothing)
+                Dim free As Object = If(ok, CObj(st.f_bfree * st.f_frsize), Nothing)
                 Dim label As String = DevLink("label", CStr(part("#Dev"))), uuid As String = DevLink("uuid", CStr(part("#Dev")))
                 Dim driveType As UInteger = If(removable(m(0)), 2UI, 3UI)
                 If m(1) = sysMount Then part("BootPartition") = True : part("Bootable") = True

@@ -73,7 +73,8 @@ Public Class DiskTests
         Output.WriteLine("{0}: total {1} used {2} free {3}, cluster {4}", Held, Tools.ParseCapacity(Space.TotalBytes, True), Tools.ParseCapacity(Space.UsedBytes, True),
                          Tools.ParseCapacity(Space.FreeBytes, True), Tools.ParseCapacity(Disk.GetClusterSize(Held), True, False))
         Assert.Equal(Drive.TotalSize, Space.TotalBytes)
-        Assert.InRange(Space.FreeBytes, Drive.AvailableFreeSpace - 100000000L, Drive.AvailableFreeSpace + 100000000L)
+        ' The volume's free blocks (statvfs' f_bfree), as Windows gives them, with room for other writers.
+        Assert.InRange(Space.FreeBytes, Drive.TotalFreeSpace - 100000000L, Drive.TotalFreeSpace + 100000000L)
         Assert.Equal(Space.TotalBytes - Space.FreeBytes, Space.UsedBytes)
         Assert.True(Disk.GetClusterSize(Held) > 0)
         Assert.Equal(0L, Disk.GetClusterSize(Unheld))

@@ -93,11 +93,11 @@ Public Class BenchJobTests
                 Assert.StartsWith("Ok Custom size.", boxes.Seen.Last)
                 Assert.Equal("255 GB", size.Items(size.Items.Count - 1))
             End Using
+            ' The save kept the settings that were only read, as the next start reads them.
+            CallByName(settings, "Reload", CallType.Method)
+            Assert.Equal("255", CStr(CallByName(settings, "CustomSize", CallType.Get)))
+            Assert.StartsWith("http://", CStr(CallByName(settings, "BenchServiceUrl", CallType.Get)))
         Finally
-            ' Mono writes a setting never read here as empty: each is set again before saving.
-            For Each value As Configuration.SettingsPropertyValue In CallByName(settings, "PropertyValues", CallType.Get)
-                value.PropertyValue = value.PropertyValue
-            Next
             CallByName(settings, "CustomSize", CallType.Let, saved)
             CallByName(settings, "Save", CallType.Method)
         End Try
@@ -137,6 +137,9 @@ Public Class BenchJobTests
                 Application.DoEvents()
                 Assert.True(exited)
                 For Each row In rows
+                    ' Each value under its own header, the link in the ACP column.
+                    Assert.Equal(15, row.Cells.Count)
+                    Assert.Equal("Edit command", row.Cells("COL_ACP").Value)
                     Assert.Equal("1000 MB", row.Cells("COL_FileSize").Value)
                     Assert.EndsWith(" KiB", row.Cells("COL_BlockSize").Value)
                     Assert.NotNull(row.Cells("COL_QDepth").Value)

@@ -83,6 +83,8 @@ Public Class UploadAndPresetTests
                 ' The link takes the place of the designer's link, which it hides.
                 Dim link = Find(Of TabPage)(form, "TPRanking").Controls.OfType(Of LinkLabel).Single(Function(l) l.Visible)
                 Assert.Matches("^https://localhost:\d+/ranking/\d+/$", link.Text)
+                ' Aligned where Mono draws a link label's text.
+                Assert.Equal(ContentAlignment.TopLeft, link.TextAlign)
                 ' The stand-in serves the page over plain http at the link's address.
                 Dim page = New WebClient().DownloadString("http" & link.Text.Substring(5))
                 ' Command 0 of preset 0 on the root drive: 2 samples, 150 MiB/s, 38400 IOPS, 30 usec.
