@@ -14,7 +14,8 @@ code=0
 for dll in "${dlls[@]}"; do
   dir=$(dirname "$dll"); name=$(basename "$dll" .dll)
   cp "$HOME"/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.{console.exe,console.exe.config,abstractions.dll,runner.*.dll} "$dir"/
-  (cd "$dir" && timeout -k 10 900 xvfb-run -a -s "-screen 0 1920x1080x24" mono xunit.console.exe "$name.dll" -noshadow -nologo -noappdomain -xml "$OLDPWD/test-results/$name.xml") || code=1
+  # -verbose names each test as it starts; a run past its time gets SIGQUIT, on which Mono prints its threads' stacks.
+  (cd "$dir" && xvfb-run -a -s "-screen 0 1920x1080x24" timeout -s QUIT -k 10 900 mono xunit.console.exe "$name.dll" -noshadow -nologo -noappdomain -verbose -xml "$OLDPWD/test-results/$name.xml") || code=1
 done
 python3 - "${#dlls[@]}" <<'PY'
 import sys, glob, xml.etree.ElementTree as ET
