@@ -13,6 +13,17 @@ Public Module TestHost
     Private ServiceUrl As String
     Private ReadOnly RunnerConsole As TextWriter = Console.Out
 
+    ' Mono reports an X error (a late event on a gone window, say) through the console from inside
+    ' Xlib's error handler; a live form's status line listens on the console and would call X there,
+    ' which never returns. The tests' own handler writes the error to the runner's console instead.
+    Private Delegate Function XErrorHandler(display As IntPtr, errorEvent As IntPtr) As Integer
+    Private Declare Function XSetErrorHandler Lib "libX11" (handler As XErrorHandler) As IntPtr
+    Private ReadOnly OnXError As XErrorHandler = Function(display, errorEvent)
+                                                     ' XErrorEvent's error_code and request_code follow four 8-byte fields.
+                                                     RunnerConsole.WriteLine("X error {0} on request {1}", Runtime.InteropServices.Marshal.ReadByte(errorEvent, 32), Runtime.InteropServices.Marshal.ReadByte(errorEvent, 33))
+                                                     Return 0
+                                                 End Function
+
     Public Function StartService() As Process
         Dim probe As New TcpListener(IPAddress.Loopback, 0)
         probe.Start()
@@ -42,9 +53,7 @@ Public Module TestHost
     ''' </summary>
     Public Function OpenForm() As Global.DSTBench.DSTBench
         ' A form's start-up wraps the console for its status line. Each test's form starts from the
-        ' runner's console, once the events left by the windows of earlier tests' forms are gone:
-        ' X reports a late event on a gone window through the console, and a live form's status
-        ' line would then call X from inside X's error handler, which never returns.
+        ' runner's console, once the events left by the windows of earlier tests' forms are gone.
         Console.SetOut(RunnerConsole)
         Application.DoEvents()
         ' The runner gives the tests' folder without the closing separator that a started program's
@@ -54,6 +63,7 @@ Public Module TestHost
         Dim setup = CType(GetType(AppDomain).GetProperty("SetupInformationNoCopy", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(AppDomain.CurrentDomain), AppDomainSetup)
         If setup IsNot Nothing AndAlso Not setup.ApplicationBase.EndsWith("/") Then setup.ApplicationBase &= "/"
         Dim form As New Global.DSTBench.DSTBench()
+        XSetErrorHandler(OnXError)
         ' The start-up waits for the first idle, which a test's DoEvents never raises: a disposed
         ' form lets go of it, or a later test's modal box would run it on that form.
         Dim idle = CType([Delegate].CreateDelegate(GetType(EventHandler), form, "OnApplicationIdle"), EventHandler)
