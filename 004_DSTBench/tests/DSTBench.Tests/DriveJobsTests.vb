@@ -226,9 +226,6 @@ Public Class DriveJobsTests
         Finally
             settings("Chk_Cfg_LastPositionAndSize") = was
             settings("BenchServiceUrl") = url
-            For Each value As SettingsPropertyValue In settings.PropertyValues
-                value.PropertyValue = value.PropertyValue
-            Next
             settings.Save()
         End Try
     End Sub
