@@ -153,6 +153,8 @@ Partial Public Class DSTBench
                             samples.Add(New With {.Name = proc.ProcessName, .Sp = speed, .Path = filePath})
                         End If
                     Catch procEx As Exception
+                    Finally
+                        proc.Dispose()
                     End Try
                 Next
                 ' Name, Sp and Path on these anonymous objects resolve late, at run time, so a
@@ -278,6 +280,8 @@ Partial Public Class DSTBench
                             samples.Add(New With {.Name = proc.ProcessName, .Sp = speed, .Path = filePath})
                         End If
                     Catch procEx As Exception
+                    Finally
+                        proc.Dispose()
                     End Try
                 Next
                 For Each item As Object In samples.OrderByDescending(Function(x) x.Sp).Take(10)

@@ -306,8 +306,9 @@ Partial Public Class DSTBench
 
     Private Sub OnBenchExitedReceived(e As EventArgs, Proc As System.Diagnostics.Process)
         'Interceptamos la salida de texto
-        Interceptor = New ddbench_log(Console.Out, DateInterval.Second, 6, 333)
+        If Interceptor Is Nothing Then Interceptor = New ddbench_log(Console.Out, DateInterval.Second, 6, 333)
         LastLineD = Now
+        RemoveHandler Interceptor.lWritten, AddressOf OnConsoleLineWritten
         AddHandler Interceptor.lWritten, AddressOf OnConsoleLineWritten
         ' From here on, all Console output in the process, including Console.WriteLine in the
         ' chart-model handler, passes through Interceptor.
@@ -331,10 +332,6 @@ Partial Public Class DSTBench
                End Sub)
 
         ToogleOnOffFooterIcon(True)
-
-        If IsInternet = True Then
-            UploadBench()
-        End If
 
         If Not CurrentProcessList Is Nothing Then
             For Each job As Process In CurrentProcessList
@@ -489,9 +486,10 @@ Partial Public Class DSTBench
 
                 Btn_DisplayInfo.Visible = False
                 Pnl_Detail.Enabled = False
-                ' Every visit to this tab builds a new tree, adds it to the panel and attaches its
-                ' handlers.
+                ' Every visit to this tab builds a new tree in place of the last visit's, adds it to
+                ' the panel and attaches its handlers.
                 FullFileAndPaths = New List(Of String)
+                If TreeView1 IsNot Nothing Then TreeView1.Dispose()
                 TreeView1 = New NativeTreeView()
                 TreeView1.Dock = DockStyle.Fill
                 AddHandler TreeView1.BeforeExpand, AddressOf TreeView1_BeforeExpand

@@ -69,8 +69,9 @@ Partial Public Class DSTBench
             Started = True
             ' This wraps whatever Console.Out is at this moment. From then on, every
             ' Console.WriteLine goes through OnConsoleLineWritten.
-            Interceptor = New ddbench_Log(Console.Out, DateInterval.Second, 3, 33)
+            If Interceptor Is Nothing Then Interceptor = New ddbench_Log(Console.Out, DateInterval.Second, 3, 33)
             LastLineD = Now()
+            RemoveHandler Interceptor.lWritten, AddressOf OnConsoleLineWritten
             AddHandler Interceptor.lWritten, AddressOf OnConsoleLineWritten
             Console.SetOut([Interceptor])
 
@@ -107,10 +108,10 @@ Partial Public Class DSTBench
 
     Public Sub Initialize()
         ToogleOnOffFooterIcon(False)
-        ' Console.Out is already the first interceptor here, so this new one wraps it rather than
-        ' the original console writer.
-        Interceptor = New ddbench_Log(Console.Out, DateInterval.Second, 9, 33)
+        ' Console.Out is already the first interceptor here, so it is kept rather than wrapped again.
+        If Interceptor Is Nothing Then Interceptor = New ddbench_Log(Console.Out, DateInterval.Second, 9, 33)
         LastLineD = Now()
+        RemoveHandler Interceptor.lWritten, AddressOf OnConsoleLineWritten
         AddHandler Interceptor.lWritten, AddressOf OnConsoleLineWritten
         Console.SetOut([Interceptor])
         'ESTE MET ESTA AQUI PORQUE HAY QUE LLAMARLO EL PRIMERO DE TODOS O SI SE HACE AL MISMO TIEMPO DE CARGAR EL LICENSE CHECKER

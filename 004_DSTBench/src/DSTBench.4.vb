@@ -356,8 +356,9 @@ Partial Public Class DSTBench
 
         ' From here console output passes through the interceptor, whose lWritten event feeds
         ' OnConsoleLineWritten.
-        Interceptor = New ddbench_log(Console.Out, DateInterval.Second, 2, 33)
+        If Interceptor Is Nothing Then Interceptor = New ddbench_log(Console.Out, DateInterval.Second, 2, 33)
         LastLineD = Now()
+        RemoveHandler Interceptor.lWritten, AddressOf OnConsoleLineWritten
         AddHandler Interceptor.lWritten, AddressOf OnConsoleLineWritten
         Console.SetOut(Interceptor)
         Console.WriteLine("Filling (or ReFilling) Partitions and Letters ")
@@ -410,8 +411,9 @@ Partial Public Class DSTBench
     ''' their cluster sizes.
     ''' </summary>
     Public Sub ReFillLetters(ByVal CMDPartitionSelectedIndex As Integer)
-        Interceptor = New ddbench_log(Console.Out, DateInterval.Second, 3, 33)
+        If Interceptor Is Nothing Then Interceptor = New ddbench_log(Console.Out, DateInterval.Second, 3, 33)
         LastLineD = Now()
+        RemoveHandler Interceptor.lWritten, AddressOf OnConsoleLineWritten
         AddHandler Interceptor.lWritten, AddressOf OnConsoleLineWritten
         Console.SetOut(Interceptor)
         Console.WriteLine("Filling letters")

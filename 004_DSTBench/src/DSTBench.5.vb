@@ -13,10 +13,10 @@ Partial Public Class DSTBench
     Friend WithEvents Lbl_Hiddens As Label
 
     Public Sub DisplayVolumesPartitionsAndLetterPerPhysicalDrive(D As BenchData.Disk)
-        ' The new writer is given the writer active before this call, and another lWritten handler
-        ' is attached on every call.
-        Interceptor = New ddbench_log(Console.Out, DateInterval.Second, 3, 33)
+        ' The form's one writer wraps the console once; its lWritten handler is attached once.
+        If Interceptor Is Nothing Then Interceptor = New ddbench_log(Console.Out, DateInterval.Second, 3, 33)
         LastLineD = Now
+        RemoveHandler Interceptor.lWritten, AddressOf OnConsoleLineWritten
         AddHandler Interceptor.lWritten, AddressOf OnConsoleLineWritten
         Console.SetOut(Interceptor)
         Console.WriteLine("Displaying volumes, partitions and Letters per PhysicalDrive")
@@ -157,8 +157,9 @@ Partial Public Class DSTBench
         Return 0
     End Function
     Public Function GetSSDDetails(Product As String) As Boolean
-        Interceptor = New ddbench_log(Console.Out, DateInterval.Second, 2, 33)
+        If Interceptor Is Nothing Then Interceptor = New ddbench_log(Console.Out, DateInterval.Second, 2, 33)
         LastLineD = Now
+        RemoveHandler Interceptor.lWritten, AddressOf OnConsoleLineWritten
         AddHandler Interceptor.lWritten, AddressOf OnConsoleLineWritten
         Console.SetOut(Interceptor)
         Console.WriteLine("Getting NVME Details")
@@ -175,8 +176,9 @@ Partial Public Class DSTBench
         ' Each item is expected to hold the physical index after its first "|"; a missing or
         ' non-numeric part throws here.
         Dim FPhysicalIndex As Int32 = CMB_PhysicalIndex.Items(CMB_PhysicalIndex.SelectedIndex).Split("|")(1)
-        Interceptor = New ddbench_log(Console.Out, DateInterval.Second, 9, 333)
+        If Interceptor Is Nothing Then Interceptor = New ddbench_log(Console.Out, DateInterval.Second, 9, 333)
         LastLineD = Now
+        RemoveHandler Interceptor.lWritten, AddressOf OnConsoleLineWritten
         AddHandler Interceptor.lWritten, AddressOf OnConsoleLineWritten
         Console.SetOut(Interceptor)
         Console.WriteLine("Displaying details")
@@ -197,8 +199,9 @@ Partial Public Class DSTBench
         ' Every failure inside is swallowed, so labels filled before the failing step keep the new
         ' disk's values and later ones keep the old disk's values.
         Try
-            Interceptor = New ddbench_log(Console.Out, DateInterval.Second, 3, 33)
+            If Interceptor Is Nothing Then Interceptor = New ddbench_log(Console.Out, DateInterval.Second, 3, 33)
             LastLineD = Now
+            RemoveHandler Interceptor.lWritten, AddressOf OnConsoleLineWritten
             AddHandler Interceptor.lWritten, AddressOf OnConsoleLineWritten
             Console.SetOut(Interceptor)
             StatusProgressBar.Value = 0

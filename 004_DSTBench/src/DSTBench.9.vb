@@ -265,14 +265,14 @@ Partial Public Class DSTBench
                 UP_BW = bw
                 UP_IOPS = iops
                 UP_Ms = UP_CmdStartMs(UP_Row) + Ms
-                ' The sample stays pending until the "lat (usec):" line supplies its latency, or
+                ' The sample stays pending until the "lat (...):" line supplies its latency, or
                 ' until the next header or group end commits it.
                 UP_Pending = True
-            ElseIf UP_Pending AndAlso line.StartsWith("lat (usec):") AndAlso line.Contains("avg=") Then
+            ElseIf UP_Pending AndAlso line.StartsWith("lat (") AndAlso line.Contains("avg=") Then
                 Dim m2 As Match = Regex.Match(line, "avg=([\d.]+)")
-                ' Latency is stored as parsed from the avg field, in the usec unit named by the
-                ' matched line.
-                If m2.Success Then UP_Commit(Double.Parse(m2.Groups(1).Value, ci))
+                ' Latency is stored in usec, from the avg field in the unit that the line names
+                ' (fio gives nsec or msec where they suit the value better).
+                If m2.Success Then UP_Commit(Double.Parse(m2.Groups(1).Value, ci) * If(line.StartsWith("lat (nsec)"), 0.001, If(line.StartsWith("lat (msec)"), 1000.0, 1.0)))
             End If
         End If
     End Sub

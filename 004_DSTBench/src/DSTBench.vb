@@ -238,10 +238,10 @@ Partial Public Class DSTBench
                 'Begin Test for this preset
                 BenchTimer.Start()
 
-                ' All commands run as one fio process started with CommandAllJobs. Commands(0) is
-                ' recorded as the executed entry.
+                ' All commands run as one fio process started with CommandAllJobs, so every command
+                ' is recorded as executed.
                 CurrentProcessList.Add(BenchData.BenchCommand2.Run(Preset.CommandAllJobs))
-                CommandsExecutedList.Add(Preset.Commands(0))
+                CommandsExecutedList.AddRange(Preset.Commands)
                 ' Reset after preparation and the dialog, so elapsed time starts at process
                 ' launch.
                 BenchInitDT = Now
@@ -485,7 +485,7 @@ Partial Public Class DSTBench
 
                         End If
 
-                    ElseIf z.StartsWith("lat (usec):") AndAlso z.Contains("avg=") Then
+                    ElseIf z.StartsWith("lat (") AndAlso z.Contains("avg=") Then
 
                         ' First, split the line into segments.
                         Dim segments() As String = z.Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries)
@@ -501,6 +501,8 @@ Partial Public Class DSTBench
 
                                 ' Parse with the invariant culture to avoid culture issues.
                                 Double.TryParse(latencyString, Globalization.NumberStyles.Any, ci, parsedM)
+                                ' In usec, as fio names nsec or msec where they suit the value better.
+                                parsedM *= If(z.StartsWith("lat (nsec)"), 0.001, If(z.StartsWith("lat (msec)"), 1000.0, 1.0))
 
                                 ' A read latency alone is not shown for mixed jobs. It is held in
                                 ' parsedLat_R until the write latency arrives and the two are
@@ -590,7 +592,7 @@ Partial Public Class DSTBench
 
                     Next 'END
 
-                ElseIf line.StartsWith("lat (usec):") AndAlso line.Contains("avg=") Then
+                ElseIf line.StartsWith("lat (") AndAlso line.Contains("avg=") Then
 
                     ' First, split the line into segments.
                     Dim segments() As String = line.Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries)
@@ -606,6 +608,8 @@ Partial Public Class DSTBench
 
                             ' Parse with the invariant culture to avoid culture issues.
                             Double.TryParse(latencyString, Globalization.NumberStyles.Any, ci, parsedM)
+                            ' In usec, as fio names nsec or msec where they suit the value better.
+                            parsedM *= If(line.StartsWith("lat (nsec)"), 0.001, If(line.StartsWith("lat (msec)"), 1000.0, 1.0))
 
                         End If
 

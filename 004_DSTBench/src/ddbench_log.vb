@@ -1,8 +1,8 @@
 Imports System.IO
 Imports System.Text
 ''' <summary>
-''' A TextWriter that raises lWritten for each string written, then forwards the string to the
-''' wrapped writer.
+''' A TextWriter that raises lWritten for each string or character written, then forwards it to
+''' the wrapped writer.
 ''' </summary>
 Public Class ddbench_log
     Inherits TextWriter
@@ -39,6 +39,12 @@ Public Class ddbench_log
     End Sub
 
     Public Overrides Sub Write(ByVal value As String)
+        RaiseEvent lWritten(value)
+
+        _olOut.Write(value)
+    End Sub
+
+    Public Overrides Sub Write(ByVal value As Char)
         RaiseEvent lWritten(value)
 
         _olOut.Write(value)

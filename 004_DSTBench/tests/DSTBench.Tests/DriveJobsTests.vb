@@ -152,6 +152,24 @@ Public Class DriveJobsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub StatusLineWrapsTheConsoleOnceAndTakesEveryWrite()
+        Using form = OpenInitialized()
+            For i = 1 To 2
+                Raise(Find(Of ComboBoxInet.ComboBoxInet)(form, "CMB_PhysicalIndex").Cmb_List, "OnSelectedIndexChanged", EventArgs.Empty)
+            Next
+            ' Down the chain of writers from the console to the runner's, the form's interceptor comes once.
+            Dim interceptors = 0, writer As Object = Console.Out
+            While writer IsNot Nothing
+                If TypeOf writer Is Global.DSTBench.ddbench_log Then interceptors += 1
+                writer = writer.GetType.GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).Where(Function(f) GetType(IO.TextWriter).IsAssignableFrom(f.FieldType)).Select(Function(f) f.GetValue(writer)).FirstOrDefault
+            End While
+            Assert.Equal(1, interceptors)
+            Console.Write("Q"c)
+            Assert.Equal("Q", Find(Of StatusStrip)(form, "SSLog").Items("TSSL").Text)
+        End Using
+    End Sub
+
     ''' <summary>
     ''' Each filter shows the cells whose value it names and hides and unchecks the others; Clear
     ''' brings back the checks, Reload scans afresh.

@@ -66,6 +66,13 @@ Public Class UploadAndPresetTests
         Dim out = Console.Out
         Dim fio = Process.Start(New ProcessStartInfo("true") With {.UseShellExecute = False})
         fio.WaitForExit()
+        ' The run's one command, its process and what it ran, as the start of a run records them.
+        Dim preset As New BenchPreset()
+        preset.GetSetCommands(0, 0, 2, RootLetter, False, 0, 0, 0, "")
+        preset.CommandsFia.RemoveRange(1, preset.CommandsFia.Count - 1)
+        form.GetType().GetField("Preset", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, preset)
+        SetField(form, "CurrentProcessList", New List(Of Process) From {fio})
+        SetField(form, "CommandsExecutedList", New List(Of String) From {preset.Commands(0)})
         Try
             Raise(form, "OnBenchExitedReceived", EventArgs.Empty, fio)
         Finally
@@ -82,7 +89,8 @@ Public Class UploadAndPresetTests
                 Assert.Equal("TPRanking", Find(Of TabControl)(form, "MTC").SelectedTab.Name)
                 ' The link takes the place of the designer's link, which it hides.
                 Dim link = Find(Of TabPage)(form, "TPRanking").Controls.OfType(Of LinkLabel).Single(Function(l) l.Visible)
-                Assert.Matches("^https://localhost:\d+/ranking/\d+/$", link.Text)
+                ' The service's first upload: the run's results go up once.
+                Assert.Matches("^https://localhost:\d+/ranking/1/$", link.Text)
                 ' Aligned where Mono draws a link label's text.
                 Assert.Equal(ContentAlignment.TopLeft, link.TextAlign)
                 ' The stand-in serves the page over plain http at the link's address.
@@ -105,6 +113,24 @@ Public Class UploadAndPresetTests
             Assert.Equal({"LinkLabel2"}, Find(Of TabPage)(form, "TPRanking").Controls.OfType(Of LinkLabel).Select(Function(l) l.Name))
             Assert.NotEqual("TPRanking", Find(Of TabControl)(form, "MTC").SelectedTab.Name)
             Assert.Equal(shown, dialogs.Titles.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UploadSamplesTakeTheLatencyInTheUnitFioNames()
+        Using form = OpenInitialized()
+            For Each list In {"MY_CmdBW", "MY_CmdIOPS", "MY_CmdLat", "MY_CmdBW_ms", "MY_CmdIOPS_ms", "MY_CmdLat_ms"}
+                SetField(form, list, New List(Of List(Of Double)) From {New List(Of Double)})
+            Next
+            Raise(form, "UP_Reset", 1)
+            For Each line In {"seq_read: (groupid=0, jobs=1): err= 0: pid=1",
+                              "read: IOPS=1000, BW=4000KiB/s (4096kB/s)(4000KiB/1000msec)", "lat (nsec): min=100, max=900, avg=500.00, stdev=10.00",
+                              "read: IOPS=1000, BW=4000KiB/s (4096kB/s)(8000KiB/2000msec)", "lat (msec): min=1, max=2, avg=1.50, stdev=0.10",
+                              "Run status group 0 (all jobs):"}
+                Raise(form, "UP_TrackLine", line, 0)
+            Next
+            ' In usec, one sample per stats line.
+            Assert.Equal({0.5, 1500.0}, CType(form.GetType().GetField("MY_CmdLat", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form), List(Of List(Of Double)))(0))
         End Using
     End Sub
 
