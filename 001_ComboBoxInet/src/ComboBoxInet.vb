@@ -396,6 +396,7 @@ Partial Public Class ComboBoxInet
             _backgroundColor = value
             ' The brush is rebuilt from the colour each time, and OnPaint picks it up after
             ' Invalidate.
+            _backgroundBrush.Dispose()
             _backgroundBrush = New SolidBrush(_backgroundColor)
             Invalidate()
         End Set
@@ -408,6 +409,7 @@ Partial Public Class ComboBoxInet
             _borderColor2 = value
             ' The pen is rebuilt from both BorderColor and BorderWidth, so changing either one
             ' keeps the other.
+            _borderPen.Dispose()
             _borderPen = New Pen(ControlPaint.Light(_borderColor2, 0), _borderWidth)
             Invalidate()
         End Set
@@ -418,6 +420,7 @@ Partial Public Class ComboBoxInet
         End Get
         Set(value As Single)
             _borderWidth = value
+            _borderPen.Dispose()
             _borderPen = New Pen(ControlPaint.Light(_borderColor2, 0), _borderWidth)
             Invalidate()
         End Set
@@ -427,12 +430,11 @@ Partial Public Class ComboBoxInet
 
         g.SmoothingMode = SmoothingMode.AntiAlias
 
-        ' The background is filled after the border over the same rounded rectangle. The fill
-        ' covers the inner half of the pen stroke, so only the outer half of BorderWidth stays
-        ' visible. Swapping these calls shows the whole stroke.
-        drawBorder(g)
-
+        ' The background is filled before the border over the same rounded rectangle, so the
+        ' whole pen stroke of BorderWidth stays visible.
         drawBackground(g)
+
+        drawBorder(g)
 
     End Sub
     Private Sub drawBorder(g As Graphics)

@@ -11,6 +11,7 @@ Imports System.Text.RegularExpressions
 Public Class CpuChipsetDetector
 
     ' -------- APIs nativas --------
+    Private Const DIGCF_PRESENT As Integer = &H2
     Private Const DIGCF_ALLCLASSES As Integer = &H4
 
     ''' <summary>
@@ -1088,7 +1089,7 @@ Public Class CpuChipsetDetector
     ''' CpuChipset.
     ''' </summary>
     Public Shared Function OLD_GetChipsetInfo(Optional socket As String = "") As CpuChipset
-        Dim hDevInfo As IntPtr = SetupDiGetClassDevs(IntPtr.Zero, Nothing, IntPtr.Zero, DIGCF_ALLCLASSES)
+        Dim hDevInfo As IntPtr = SetupDiGetClassDevs(IntPtr.Zero, Nothing, IntPtr.Zero, DIGCF_PRESENT Or DIGCF_ALLCLASSES)
         ' -1 is the invalid handle value. Returning before the Try means the destroy call in
         ' Finally only ever receives a valid list handle.
         If hDevInfo = New IntPtr(-1) Then Return Nothing
@@ -1163,12 +1164,12 @@ Public Class CpuChipsetDetector
 
 
     ''' <summary>
-    ''' Scans every device for a chipset, falling back to the socket catalogue. The optional socket
+    ''' Scans every present device for a chipset, falling back to the socket catalogue. The optional socket
     ''' is trimmed and compared without regard to case. The default "" matches no key, so without a
     ''' socket only a PCI match gives a chipset name.
     ''' </summary>
     Public Shared Function GetChipsetInfo(Optional socket As String = "") As CpuChipset
-        Dim hDevInfo As IntPtr = SetupDiGetClassDevs(IntPtr.Zero, Nothing, IntPtr.Zero, DIGCF_ALLCLASSES)
+        Dim hDevInfo As IntPtr = SetupDiGetClassDevs(IntPtr.Zero, Nothing, IntPtr.Zero, DIGCF_PRESENT Or DIGCF_ALLCLASSES)
         If hDevInfo = New IntPtr(-1) Then Return Nothing
         Try
             Dim idx As Integer = 0

@@ -50,8 +50,8 @@ Partial Public NotInheritable Class CpuSocketCatalog
         CPUModel = CPUModel.Replace("Ampere", "")
         CPUModel = CPUModel.Replace("Apple", "")
         CPUModel = CPUModel.Replace("Broadcom", "")
-        CPUModel = CPUModel.Replace("Centaur", "")
         CPUModel = CPUModel.Replace("Centaur Technology", "")
+        CPUModel = CPUModel.Replace("Centaur", "")
         CPUModel = CPUModel.Replace("Cyrix", "")
         CPUModel = CPUModel.Replace("DM&P", "")
 
@@ -61,10 +61,10 @@ Partial Public NotInheritable Class CpuSocketCatalog
         CPUModel = CPUModel.Replace("Ingenic", "")
         CPUModel = CPUModel.Replace("Integrated Device Technology", "")
         CPUModel = CPUModel.Replace("INTEL", "")
-        CPUModel = CPUModel.Replace("LG", "")
+        CPUModel = CPUModel.Replace("LG Electronics Inc", "")
 
         CPUModel = CPUModel.Replace("LG Electronics", "")
-        CPUModel = CPUModel.Replace("LG Electronics Inc", "")
+        CPUModel = CPUModel.Replace("LG", "")
         CPUModel = CPUModel.Replace("Leadcore", "")
         CPUModel = CPUModel.Replace("Marvell", "")
         CPUModel = CPUModel.Replace("MediaTek", "")
@@ -111,8 +111,9 @@ Partial Public NotInheritable Class CpuSocketCatalog
 
         ' 3️⃣ Durchsuchen nach "Contains", erste Hit sofort zurückgeben
         For Each line As String In cpuList
-            ' Each line needs at least one comma: column 0 is the model text and column 1 the
+            ' A line without a comma is skipped: column 0 is the model text and column 1 the
             ' socket. Quoted fields are not honoured here.
+            If line.IndexOf(","c) < 0 Then Continue For
             Dim txt As String = line.Split(","c)(0)
             Dim socket As String = line.Split(","c)(1)
             ' Gelöschte Brands aufrufen, vergleiche klein Schreibweise und gebe Erfolgswerte zurück
@@ -124,9 +125,9 @@ Partial Public NotInheritable Class CpuSocketCatalog
                     Return socketOut
                 End If
             End If
-            ' Second try with the brand words taken out of the lowercased entry. The replacements
-            ' are case-sensitive, so only brand words that are already lowercase are removed.
-            If model.ToLower.Contains(RemoveBrand(txt.ToLower)) Then
+            ' Second try with the brand words taken out of the entry before it is lowercased, as the
+            ' replacements are case-sensitive.
+            If model.ToLower.Contains(RemoveBrand(txt).Trim().ToLower) Then
                 Dim socketOut As String = socket.Trim()
                 If socketOut.Length > 0 Then
                     Return socketOut

@@ -15,12 +15,18 @@ Public Class SocketCatalogTests
     End Sub
 
     <Fact>
-    Public Sub CsvFallbackSkipsEmptySocketAndNeedsACommaOnEveryLine()
+    Public Sub CsvFallbackSkipsEmptySocketBlankLineAndLineWithoutComma()
         Dim csv As String = Path.GetTempFileName()
-        File.WriteAllLines(csv, {"Core i3-10100,", "Core i3-10100, LGA1200 "})
+        File.WriteAllLines(csv, {"Core i3-10100,", "", "Core i3-10100", "Core i3-10100, LGA1200 "})
         Assert.Equal("LGA1200", CpuSocketCatalog.GetSocketName("Intel Core i3-10100 CPU @ 3.60GHz", csv))
-        File.WriteAllLines(csv, {"Core i3-10100"})
-        Assert.Throws(Of IndexOutOfRangeException)(Function() CpuSocketCatalog.GetSocketName("Core i3-10100", csv))
+        File.Delete(csv)
+    End Sub
+
+    <Fact>
+    Public Sub CsvFallbackMatchesAnEntryWithItsBrandTakenOut()
+        Dim csv As String = Path.GetTempFileName()
+        File.WriteAllLines(csv, {"AMD Ryzen 5 5600X,AM4"})
+        Assert.Equal("AM4", CpuSocketCatalog.GetSocketName("Ryzen 5 5600X 6-Core Processor", csv))
         File.Delete(csv)
     End Sub
 End Class
