@@ -26,7 +26,7 @@ Public Class DeviceCell
             parseCapacity = CStr(num & " " & "KB")
         ElseIf OrderOfMagnitude >= 1 Then
             Dim num As Int32 = Capacity
-            parseCapacity = CStr(num & " " & "KB")
+            parseCapacity = CStr(num & " " & "Byte")
         ElseIf Capacity >= 0 Then
             parseCapacity = CStr(Capacity & " " & "Byte")
         Else
@@ -49,7 +49,7 @@ Public Class DeviceCell
         ElseIf OrderOfMagnitude >= 3 Then
             parseCapacity2Digits = CStr((Capacity / 1000).ToString("F2", System.Globalization.CultureInfo.InvariantCulture) & " " & "KB")
         ElseIf OrderOfMagnitude >= 1 Then
-            parseCapacity2Digits = CStr(Capacity.ToString("F2", System.Globalization.CultureInfo.InvariantCulture) & " " & "KB")
+            parseCapacity2Digits = CStr(Capacity.ToString("F2", System.Globalization.CultureInfo.InvariantCulture) & " " & "Byte")
         ElseIf Capacity >= 0 Then
             parseCapacity2Digits = CStr(Capacity.ToString("F2", System.Globalization.CultureInfo.InvariantCulture) & " " & "Byte")
         Else
@@ -63,7 +63,7 @@ Public Class DeviceCell
         ' zeros, so it returns "1000000". Equal lengths return "1".
         Dim b1 As Int16 = CapacityTotal.ToString.Length
         Dim b2 As Int16 = CapcityToMeasure.ToString.Length
-        Dim Exponent As Integer = 1
+        Dim Exponent As Decimal = 1
         Try
             Dim exp1 As String = ""
             Dim Diference As Int16 = b1 - b2
@@ -73,9 +73,7 @@ Public Class DeviceCell
                 Next
                 exp1 += "0000"
             End If
-            ' If CInt overflows, which happens once the difference reaches 6, the catch leaves
-            ' Exponent at 1 and "1" is returned.
-            If exp1 <> "" Then Exponent = CInt(CStr(1) & exp1)
+            If exp1 <> "" Then Exponent = CDec(CStr(1) & exp1)
         Catch ex As Exception
 
         End Try
@@ -134,6 +132,8 @@ Public Class DeviceCell
         End Using
         myimg = Image.FromStream(fs)
         KNOB.Image = myBitmap
+        myimg.Dispose()
+        fs.Close()
     End Sub
     Public Sub New(DData As BenchData.Disk, Optional ByKind As BenchData.DriveCollectionBase.StorageDeviceBy = BenchData.DriveCollectionBase.StorageDeviceBy.PhysicalDriveIndex)
         InitializeComponent()
@@ -162,10 +162,9 @@ Public Class DeviceCell
                 Dim PicWidth As Integer = Pic_BAR_UsedSpace.Width 'NUMERO GRANDE EN REFERENCIA
                 Dim Base As String = CStr(DData.dsd_PhysicallyUsedSpaces)
                 Dim Altura As String = GetMeasureMultiplier(DData.dsd_PhysicallyDiskSize, DData.dsd_PhysicallyUsedSpaces)
-                ' Takes the first two digits of the scaled result. Example: 120,000,000,000 used
-                ' of 500,000,000,000 gives a multiplier of 1 and 8,640,000,000,000, so Used is 86
-                ' and the bar is 29 pixels wide.
-                Used = CInt((CLng(Base * 72) / Altura).ToString().Substring(0, 2))
+                ' The percentage used, rounded up so that any used space shows. Example: 120,000,000,000
+                ' used of 500,000,000,000 gives 24, and the bar is 8 pixels wide.
+                Used = CInt(Math.Ceiling(Base * 100 / DData.dsd_PhysicallyDiskSize))
                 If Used = 0 Then Used = 77
                 Pic_BAR_UsedSpace.Width = CInt(Used / 3)
                 Pic_BAR_UsedSpace.Left = CInt(Pic_BAR_UsedSpace.Left - (Used / 3))
@@ -205,10 +204,9 @@ Public Class DeviceCell
             End If
 
             Dim VPcount As Integer = 0
-            ' If dsd_LogicalVolumes is Nothing, this For Each throws, and the catch below ends
-            ' setup after the volume label is set.
-            For Each Volume As Disk.dsd_LogicalVolumen In DData.dsd_LogicalVolumes
-                VPcount += DData.dsd_LogicalVolumePartitions.Count
+            ' A device with no logical volumes counts no partitions.
+            For Each Volume As Disk.dsd_LogicalVolumen In If(DData.dsd_LogicalVolumes, New List(Of Disk.dsd_LogicalVolumen))
+                VPcount += Volume.LogicalVolumePartitions.Count
             Next
             Lbl_Partitions.Text = "VP" & CStr(VPcount)
 

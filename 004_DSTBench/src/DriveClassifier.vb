@@ -66,14 +66,14 @@ Public Class DriveClassifier
             Dim Drive As String = DriveLetter.TrimEnd("\")
             ' The braces are doubled so that String.Format keeps them literal in the WQL text.
             Dim objQuery As String = String.Format("ASSOCIATORS OF {{Win32_LogicalDisk.DeviceID='{0}'}} WHERE ResultClass=Win32_DiskPartition", Drive)
-            Dim objManagementObjectSearcher As ManagementObjectSearcher = New ManagementObjectSearcher(objQuery)
+            Using objManagementObjectSearcher As ManagementObjectSearcher = New ManagementObjectSearcher(objQuery)
 
             For Each objManagementObject As ManagementObject In objManagementObjectSearcher.[Get]
                 ' Get logical disk, like "c:" or "d:" in Win32_LogicalDisk
                 ' Now get the PARTITION (i don't know what it is...) in class Win32_DiskPartition 
                 ' based on Win32_LogicalDisk previous object:
                 objQuery = String.Format("ASSOCIATORS OF {{Win32_DiskPartition.DeviceID='{0}'}} WHERE ResultClass=Win32_DiskDrive", objManagementObject("DeviceID"))
-                Dim objManagementObjectSearcher2 As ManagementObjectSearcher = New ManagementObjectSearcher(objQuery)
+                Using objManagementObjectSearcher2 As ManagementObjectSearcher = New ManagementObjectSearcher(objQuery)
 
                 For Each objManagementObject2 As ManagementObject In objManagementObjectSearcher2.[Get]
                     ' Return disk index (zero based) of the PARTITION object.
@@ -82,7 +82,9 @@ Public Class DriveClassifier
                     ' only one index.
                     Exit Function
                 Next
+                End Using
             Next
+            End Using
 
         Catch
             ' Return -1, but at this point maybe it's no more necessary.
@@ -107,6 +109,7 @@ Public Class DriveClassifier
             ' If a query below returns no row, BusType and MediaType keep 0 and Capabilities stays
             ' Nothing.
             Dim di As Integer = GetPhysicalDiskIndex(DD.DriveInfo.Name)
+            If di = -1 Then Return DriveTypeFull.OTHERS
             Dim BusType As Int32 = 0
             Dim DriveFF As Int32 = 0
             Dim MediaType As Int32 = 0
@@ -123,14 +126,14 @@ Public Class DriveClassifier
                     Capabilities = queryObj("Capabilities")
                 Next
             End Using
-            ' Tape and virtual are settled by bus type alone, before media type or usages are
+            ' iSCSI and virtual are settled by bus type alone, before media type or usages are
             ' looked at.
             If BusType = 9 Then
-                ClassifyDrive = DriveTypeFull.TAPE
+                ClassifyDrive = DriveTypeFull.NETWORK
             ElseIf BusType = 14 Then
                 ClassifyDrive = DriveTypeFull.VIRTUAL
             Else
-                ' tape: 9, virtual: 14
+                ' iSCSI: 9, virtual: 14
 
                 Dim u_NAND As Boolean = False
                 ' u_NAND turns True if any SupportedUsages entry is 4. A null array leaves it
@@ -144,14 +147,14 @@ Public Class DriveClassifier
                         End If
                     Next
                 End Using
-                ' This is checked before the bus 16 branch. MediaType 5, or u_NAND on bus 17,
+                ' This is checked before the bus 7 (USB) branch. MediaType 5, or u_NAND on bus 17,
                 ' gives SCM whatever the removable checks below would find.
                 If (MediaType <> 5 AndAlso ((DriveFF = 8 OrElse DriveFF = 14) AndAlso BusType = 17)) OrElse (MediaType = 5 OrElse (u_NAND AndAlso BusType = 17)) Then
                     ClassifyDrive = DriveTypeFull.SCM
                 Else
-                    ' Bus 16 leads to the USB kinds. Every other bus falls through to the fixed
+                    ' Bus 7 (USB) leads to the USB kinds. Every other bus falls through to the fixed
                     ' hard disk and SSD kinds below.
-                    If BusType = 16 Then
+                    If BusType = 7 Then
                         Dim hassm As Boolean = False
                         ' hassm is True only when Capabilities holds a 7. A null array counts as
                         ' holding none.
@@ -194,7 +197,7 @@ Public Class DriveClassifier
                             ' MediaType 3 gives the USB hard disk kinds and 4 the USB SSD kinds.
                             ' Any other value assigns nothing, so the result is SCM.
                             If MediaType = 3 Then
-                                If BusType = 8 Then
+                                If BusType = 10 Then
                                     ClassifyDrive = DriveTypeFull.USB_HDD_SAS
                                 Else
                                     ClassifyDrive = DriveTypeFull.USB_HDD
@@ -213,22 +216,22 @@ Public Class DriveClassifier
                         ' MediaType 3 gives the hard disk kinds and 4 the flash kinds. Any other
                         ' value assigns nothing, so the function returns SCM.
                         If MediaType = 3 Then
-                            ' Bus 8 selects the SAS variant.
-                            If BusType = 8 Then
+                            ' Bus 10 selects the SAS variant.
+                            If BusType = 10 Then
                                 ClassifyDrive = DriveTypeFull.HDD_SAS
                             Else
                                 ClassifyDrive = DriveTypeFull.HDD
                             End If
                         ElseIf MediaType = 4 Then
                             If BusType = 17 Then
-                                If BusType = 8 Then
+                                If BusType = 10 Then
                                     ClassifyDrive = DriveTypeFull.FLASH_SSD_NVME_SAS
                                 Else
                                     ClassifyDrive = DriveTypeFull.FLASH_SSD_NVME
                                 End If
                             Else
                                 'SATA or SAS
-                                If BusType = 8 Then
+                                If BusType = 10 Then
                                     ClassifyDrive = DriveTypeFull.FLASH_SSD_SATA_SAS
                                 Else
                                     ClassifyDrive = DriveTypeFull.FLASH_SSD_SATA
@@ -253,6 +256,7 @@ Public Class DriveClassifier
             GT_old = DriveTypeFull.OPTICAL
         Else
             Dim di As Integer = GetPhysicalDiskIndex(DD.DriveInfo.Name)
+            If di = -1 Then Return DriveTypeFull.OTHERS
             Dim BusType As Int32 = 0
             Dim DriveFF As Int32 = 0
             Dim MediaType As Int32 = 0
@@ -269,11 +273,11 @@ Public Class DriveClassifier
                 Next
             End Using
             If BusType = 9 Then
-                GT_old = DriveTypeFull.TAPE
+                GT_old = DriveTypeFull.NETWORK
             ElseIf BusType = 14 Then
                 GT_old = DriveTypeFull.VIRTUAL
             Else
-                ' tape: 9, virtual: 14
+                ' iSCSI: 9, virtual: 14
 
                 Dim u_NAND As Boolean = False
                 Using searcher As New ManagementObjectSearcher("ROOT\Microsoft\Windows\Storage", String.Format("SELECT SupportedUsages FROM MSFT_PhysicalDisk WHERE DeviceID='{0}'", di))
@@ -288,7 +292,7 @@ Public Class DriveClassifier
                 If (MediaType <> 5 AndAlso ((DriveFF = 8 OrElse DriveFF = 14) AndAlso BusType = 17)) OrElse (MediaType = 5 OrElse (u_NAND AndAlso BusType = 17)) Then
                     GT_old = DriveTypeFull.SCM
                 Else
-                    If BusType = 16 Then
+                    If BusType = 7 Then
                         Dim hassm As Boolean = False
                         If Capabilities IsNot Nothing Then
                             For Each vz As UInt16 In Capabilities
@@ -321,7 +325,7 @@ Public Class DriveClassifier
                             End If
 
                             If MediaType = 3 Then
-                                If BusType = 8 Then
+                                If BusType = 10 Then
                                     GT_old = DriveTypeFull.USB_HDD_SAS
                                 Else
                                     GT_old = DriveTypeFull.USB_HDD
@@ -336,21 +340,21 @@ Public Class DriveClassifier
                         End If
                     Else
                         If MediaType = 3 Then
-                            If BusType = 8 Then
+                            If BusType = 10 Then
                                 GT_old = DriveTypeFull.HDD_SAS
                             Else
                                 GT_old = DriveTypeFull.HDD
                             End If
                         ElseIf MediaType = 4 Then
                             If BusType = 17 Then
-                                If BusType = 8 Then
+                                If BusType = 10 Then
                                     GT_old = DriveTypeFull.FLASH_SSD_NVME_SAS
                                 Else
                                     GT_old = DriveTypeFull.FLASH_SSD_NVME
                                 End If
                             Else
                                 'SATA or SAS
-                                If BusType = 8 Then
+                                If BusType = 10 Then
                                     GT_old = DriveTypeFull.FLASH_SSD_SATA_SAS
                                 Else
                                     GT_old = DriveTypeFull.FLASH_SSD_SATA

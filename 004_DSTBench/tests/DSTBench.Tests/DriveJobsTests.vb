@@ -244,4 +244,55 @@ Public Class DriveJobsTests
         End Using
     End Sub
 
+    ''' <summary>A device cell made as the scan makes it, for a device the test sets up; no box may open while it is made.</summary>
+    Private Shared Function NewCell(disk As BenchData.Disk) As Global.DSTBench.DeviceCell
+        Dim cell As Global.DSTBench.DeviceCell = Nothing
+        ' The form's start sets up the program's folder, where the cell finds its knob image.
+        Using OpenForm()
+            Assert.Empty(Boxes(Sub() cell = New Global.DSTBench.DeviceCell(disk)))
+        End Using
+        Return cell
+    End Function
+
+    ''' <summary>Two volumes, on two partitions and one: the cell counts three partitions.</summary>
+    <Fact>
+    Public Sub DeviceCellCountsEachPartitionOnce()
+        ' No drive has index 99, so the device starts with no volume.
+        Dim disk As New BenchData.Disk(99)
+        For Each parts In {2, 1}
+            Dim volume As New BenchData.Disk.dsd_LogicalVolumen
+            For i = 1 To parts
+                volume.LogicalVolumePartitions.Add(New BenchData.Disk.PARTITION_INFORMATION_EX With {.PartitionNumber = CUInt(disk.dsd_LogicalVolumePartitions.Count + 1)})
+                disk.dsd_LogicalVolumePartitions.Add(volume.LogicalVolumePartitions.Last)
+            Next
+            disk.dsd_LogicalVolumes.Add(volume)
+        Next
+        Using cell = NewCell(disk)
+            Assert.Equal("VP3", Find(Of Label)(cell, "Lbl_Partitions").Text)
+        End Using
+    End Sub
+
+    ''' <summary>The used-space bar is as wide as the share of the disk used: 28 and 26 in a hundred of its 33 pixels.</summary>
+    <Fact>
+    Public Sub DeviceCellBarFollowsTheUsedShare()
+        Dim widths = {140L, 130L}.Select(Function(gb)
+                                              Using cell = NewCell(New BenchData.Disk(99) With {.dsd_PhysicallyDiskSize = 500000000000L, .dsd_PhysicallyUsedSpace = gb * 1000000000L})
+                                                  Return Find(Of PictureBox)(cell, "Pic_BAR_UsedSpace").Width
+                                              End Using
+                                          End Function).ToArray
+        Assert.Equal({9, 9}, widths)
+    End Sub
+
+    ''' <summary>A device with no volumes still gets its partition count and letters.</summary>
+    <Fact>
+    Public Sub DeviceCellWithoutVolumesFillsEveryLabel()
+        Dim disk As New BenchData.Disk(99) With {.dsd_LogicalVolumes = Nothing}
+        disk.dsd_DriveLettersByPhysicalDevice.Add("E"c)
+        Using cell = NewCell(disk)
+            Assert.Equal("LVN", Find(Of Label)(cell, "Lbl_Volumes").Text)
+            Assert.Equal("VP0", Find(Of Label)(cell, "Lbl_Partitions").Text)
+            Assert.Equal("E", Find(Of Label)(cell, "Lbl_Letters").Text.Trim)
+        End Using
+    End Sub
+
 End Class
