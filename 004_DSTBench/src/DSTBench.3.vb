@@ -275,15 +275,14 @@ Partial Public Class DSTBench
         Lbl_Hiddens.Text = " (Hidden size: " & BenchData.Tools.ParseCapacity(TotalHiddenSize, True, False) & " )"
 
         ' Each row is split on ',', so no field may contain a comma. The last field is the percent
-        ' free: a 1000 total with 250 used gives 75. With nothing checked the total is 0, and the
-        ' Double division yields NaN.
-        Dim StrLetro = "PhysicalDevices," & TotalPhysicalDriveCount & "," & CStr(String.Join(" ", TotalLogicalChilds.ToArray)) & "," & BenchData.Tools.ParseCapacity(TotalPhysicalsize, True, False) & "," & BenchData.Tools.ParseCapacity(TotalPhysicalUsed, True, False) & "," & BenchData.Tools.ParseCapacity(TotalPhysicalsize - TotalPhysicalUsed, True, False) & "," & CStr(((TotalPhysicalsize - TotalPhysicalUsed) * 100) / TotalPhysicalsize)
+        ' free: a 1000 total with 250 used gives 75, and a total of 0 (nothing checked) gives 0.
+        Dim StrLetro = "PhysicalDevices," & TotalPhysicalDriveCount & "," & CStr(String.Join(" ", TotalLogicalChilds.ToArray)) & "," & BenchData.Tools.ParseCapacity(TotalPhysicalsize, True, False) & "," & BenchData.Tools.ParseCapacity(TotalPhysicalUsed, True, False) & "," & BenchData.Tools.ParseCapacity(TotalPhysicalsize - TotalPhysicalUsed, True, False) & "," & CStr(If(TotalPhysicalsize = 0, 0, ((TotalPhysicalsize - TotalPhysicalUsed) * 100) / TotalPhysicalsize))
         MGrid.Items.Add(New ListViewItem(StrLetro.Split(",")))
-        Dim StrPartit = "LogicalVolumes," & TotalLogicalVolumes & "," & CStr(String.Join(" ", TotalPartitionChilds.ToArray)) & "," & BenchData.Tools.ParseCapacity(TotalLogicalSize, True, False) & "," & BenchData.Tools.ParseCapacity(TotalLogicalUsed, True, False) & "," & BenchData.Tools.ParseCapacity(TotalLogicalFree, True, False) & "," & CStr(((TotalLogicalSize - TotalLogicalUsed) * 100) / TotalLogicalSize)
+        Dim StrPartit = "LogicalVolumes," & TotalLogicalVolumes & "," & CStr(String.Join(" ", TotalPartitionChilds.ToArray)) & "," & BenchData.Tools.ParseCapacity(TotalLogicalSize, True, False) & "," & BenchData.Tools.ParseCapacity(TotalLogicalUsed, True, False) & "," & BenchData.Tools.ParseCapacity(TotalLogicalFree, True, False) & "," & CStr(If(TotalLogicalSize = 0, 0, ((TotalLogicalSize - TotalLogicalUsed) * 100) / TotalLogicalSize))
         MGrid.Items.Add(New ListViewItem(StrPartit.Split(",")))
 
         ' The Partitions row reuses the logical used space and the logical free percentage.
-        Dim StrVolume = "Partitions," & TotalPartitionCount & "," & CStr(String.Join(" ", TotalDrivesChilds.ToArray)) & "," & BenchData.Tools.ParseCapacity(TotalPartitionsSize, True, False).TrimStart & "," & BenchData.Tools.ParseCapacity(TotalLogicalUsed, True, False) & "," & BenchData.Tools.ParseCapacity(TotalPartitionsSize - TotalLogicalUsed, True, False) & "," & CStr(((TotalLogicalSize - TotalLogicalUsed) * 100) / TotalLogicalSize)
+        Dim StrVolume = "Partitions," & TotalPartitionCount & "," & CStr(String.Join(" ", TotalDrivesChilds.ToArray)) & "," & BenchData.Tools.ParseCapacity(TotalPartitionsSize, True, False).TrimStart & "," & BenchData.Tools.ParseCapacity(TotalLogicalUsed, True, False) & "," & BenchData.Tools.ParseCapacity(TotalPartitionsSize - TotalLogicalUsed, True, False) & "," & CStr(If(TotalLogicalSize = 0, 0, ((TotalLogicalSize - TotalLogicalUsed) * 100) / TotalLogicalSize))
         MGrid.Items.Add(New ListViewItem(StrVolume.Split(",")))
 
         Dim TotalDriveLetters As List(Of String) = TotalLetters.Trim.ToCharArray.Select(Function(c) c.ToString()).ToList
@@ -297,7 +296,7 @@ Partial Public Class DSTBench
             DrivelettersFreeFree += DriveLetterInfo.FreeBytes
         Next
         ' The leading space after the count stays inside the third column's text.
-        Dim StrDriveLetters = "DriveLetters," & TotalLetterCount & ", " & CStr(String.Join(" ", TotalLetters.Trim.ToCharArray.Select(Function(c) c.ToString()).ToArray)) & " no childs," & BenchData.Tools.ParseCapacity(DrivelettersTotalSpace, True, False) & "," & BenchData.Tools.ParseCapacity(DrivelettersUsedSpace, True, False) & "," & BenchData.Tools.ParseCapacity(DrivelettersFreeFree, True, False) & "," & CStr(((DrivelettersTotalSpace - DrivelettersUsedSpace) * 100) / DrivelettersTotalSpace)
+        Dim StrDriveLetters = "DriveLetters," & TotalLetterCount & ", " & CStr(String.Join(" ", TotalLetters.Trim.ToCharArray.Select(Function(c) c.ToString()).ToArray)) & " no childs," & BenchData.Tools.ParseCapacity(DrivelettersTotalSpace, True, False) & "," & BenchData.Tools.ParseCapacity(DrivelettersUsedSpace, True, False) & "," & BenchData.Tools.ParseCapacity(DrivelettersFreeFree, True, False) & "," & CStr(If(DrivelettersTotalSpace = 0, 0, ((DrivelettersTotalSpace - DrivelettersUsedSpace) * 100) / DrivelettersTotalSpace))
         MGrid.Items.Add(New ListViewItem(StrDriveLetters.Split(",")))
     End Sub
     Private Sub LBL_DisplayInfoOfSelected_Click(sender As Object, e As EventArgs) Handles LBL_DisplayInfoOfSelected.Click
@@ -340,16 +339,13 @@ Partial Public Class DSTBench
                                     'useful space
                                     dataPointer.YValues = New Double() {IIf(LogicalVolumen.LogicalVolume_UsedVolumenSize = 0, 1, LogicalVolumen.LogicalVolume_UsedVolumenSize)}
                                     Chart2.Series(0).Points.Add(dataPointer)
+                                Next
 
-                                    ' This loop runs once per logical volume over the whole
-                                    ' device's partition list. Chart3 therefore gets partitions ×
-                                    ' volumes points for that device.
-                                    For Each partition_ In deviceCell_.DSD.dsd_LogicalVolumePartitionsDetails
-                                        Dim dataPointerCharet As New DataVisualization.Charting.DataPoint()
-                                        dataPointerCharet.XValue = partition_.PartitionLength
-                                        dataPointerCharet.YValues = New Double() {partition_.PartitionLength}
-                                        Chart3.Series(0).Points.Add(dataPointerCharet)
-                                    Next
+                                For Each partition_ In deviceCell_.DSD.dsd_LogicalVolumePartitionsDetails
+                                    Dim dataPointerCharet As New DataVisualization.Charting.DataPoint()
+                                    dataPointerCharet.XValue = partition_.PartitionLength
+                                    dataPointerCharet.YValues = New Double() {partition_.PartitionLength}
+                                    Chart3.Series(0).Points.Add(dataPointerCharet)
                                 Next
                             Catch ex As Exception
                             End Try
@@ -360,7 +356,7 @@ Partial Public Class DSTBench
                     cuentaunidades += 1
                     ' Brackets are stripped from vendor and product, and the drive index is placed
                     ' after the final '|'.
-                    CMB_PhysicalIndex.Items.Add(deviceCell_.DSD.dsd_Vendor.Replace("(", "").Replace(")", "") & " " & IIf(IsNothing(deviceCell_.DSD.dsd_Product), "", deviceCell_.DSD.dsd_Product.Replace("(", "").Replace(")", "")) & "   (DeviceIndex -->) |" & deviceCell_.DSD.dsd_PhysicalDriveIndex & "")
+                    CMB_PhysicalIndex.Items.Add(deviceCell_.DSD.dsd_Vendor.Replace("(", "").Replace(")", "") & " " & If(IsNothing(deviceCell_.DSD.dsd_Product), "", deviceCell_.DSD.dsd_Product.Replace("(", "").Replace(")", "")) & "   (DeviceIndex -->) |" & deviceCell_.DSD.dsd_PhysicalDriveIndex & "")
                 End If
                 dugh += 1
             Next
@@ -383,6 +379,7 @@ Partial Public Class DSTBench
             ToogleOnOffFooterIcon(True)
 
         Catch ex As Exception
+            Console.WriteLine("Unable to display the storage devices: " & ex.Message)
         End Try
     End Sub
 

@@ -95,7 +95,7 @@ Partial Public Class DSTBench
 
             ' Style is applied only when a series is first created. A later skin change leaves
             ' existing series styled as they were.
-            If CurrentSkin = Skinning.SkinManager.skn_e_SkinName.Light Then
+            If CurrentSkin = Skinning.SkinManager.skn_e_SkinName.Standard Then
                 If Chart_RealTime.Series.FindByName("ActiveTime") Is Nothing Then
                     Chart_RealTime.Series.Add("ActiveTime")
                     Chart_RealTime.Series("ActiveTime").ChartType = SeriesChartType.Spline
@@ -175,7 +175,7 @@ Partial Public Class DSTBench
 
             area.AxisY2.Minimum = 0
             area.AxisY2.MajorGrid.Enabled = False
-            If CurrentSkin = Skinning.SkinManager.skn_e_SkinName.Light Then
+            If CurrentSkin = Skinning.SkinManager.skn_e_SkinName.Standard Then
                 area.AxisY.LabelStyle.ForeColor = Color.Black
                 area.AxisY2.LabelStyle.ForeColor = Color.Black
             Else
@@ -220,16 +220,16 @@ Partial Public Class DSTBench
             area.AxisY2.Maximum = yAxisMax
             area.AxisY2.Interval = yAxisMax / 4
 
-            ' Thresholds match SpeedToString below: under 1 MB/s, 1024 MB/s and above, or in
-            ' between.
+            ' The axis holds MB/s, so its labels say MB/s at every scale; SpeedToString below
+            ' gives the titles in KB/s, MB/s or GB/s.
             If yAxisMax < 1 Then
                 area.AxisY2.LabelStyle.Format = "0.00' MB/s'"
             ElseIf yAxisMax >= 1024 Then
-                area.AxisY2.LabelStyle.Format = "0.00, 'GB/s'"
+                area.AxisY2.LabelStyle.Format = "0.00' MB/s'"
             Else
                 area.AxisY2.LabelStyle.Format = "0.00' MB/s'"
             End If
-            If CurrentSkin = Skinning.SkinManager.skn_e_SkinName.Light Then
+            If CurrentSkin = Skinning.SkinManager.skn_e_SkinName.Standard Then
                 area.AxisY2.LabelStyle.ForeColor = Color.Black
             Else
                 area.AxisY2.LabelStyle.ForeColor = Color.WhiteSmoke
@@ -251,17 +251,21 @@ Partial Public Class DSTBench
 
             Dim speedInfoString = "R: " & SpeedToString(readSpeedValue) & " | W: " & SpeedToString(writeSpeedValue)
 
-            ' Titles are rebuilt every call, so clearing keeps them from piling up.
+            ' Titles are rebuilt every call, in the skin's text colour, so clearing (and freeing
+            ' their fonts) keeps them from piling up.
+            For Each oldTitle As Title In Chart_RealTime.Titles
+                oldTitle.Font.Dispose()
+            Next
             Chart_RealTime.Titles.Clear()
-            Chart_RealTime.Titles.Add(New Title() With {.Text = currentInfo, .Alignment = ContentAlignment.TopRight, .Font = New Font("Segoe UI", 9, FontStyle.Bold), .ForeColor = Color.DimGray})
-            Chart_RealTime.Titles.Add(New Title() With {.Text = speedInfoString, .Alignment = ContentAlignment.TopLeft, .Font = New Font("Segoe UI", 9, FontStyle.Regular), .ForeColor = Color.Black})
+            Chart_RealTime.Titles.Add(New Title() With {.Text = currentInfo, .Alignment = ContentAlignment.TopRight, .Font = New Font("Segoe UI", 9, FontStyle.Bold), .ForeColor = If(CurrentSkin = Skinning.SkinManager.skn_e_SkinName.Standard, Color.DimGray, Color.WhiteSmoke)})
+            Chart_RealTime.Titles.Add(New Title() With {.Text = speedInfoString, .Alignment = ContentAlignment.TopLeft, .Font = New Font("Segoe UI", 9, FontStyle.Regular), .ForeColor = If(CurrentSkin = Skinning.SkinManager.skn_e_SkinName.Standard, Color.Black, Color.WhiteSmoke)})
 
-            ' Skin colours go on the titles only on a call where the flag is set. The flag is then
-            ' cleared.
+            ' On a call where the flag is set (after a skin change) the titles are coloured for the
+            ' skin once more. The flag is then cleared.
             If FlagToSetColors_Chart_RealTime Then
 
                 For a As Integer = 0 To Chart_RealTime.Titles.Count - 1
-                    If CurrentSkin = Skinning.SkinManager.skn_e_SkinName.Light Then
+                    If CurrentSkin = Skinning.SkinManager.skn_e_SkinName.Standard Then
                         Chart_RealTime.Titles(a).ForeColor = Color.Black
                     Else
                         Chart_RealTime.Titles(a).ForeColor = Color.WhiteSmoke
@@ -378,7 +382,7 @@ Partial Public Class DSTBench
                     CMB_Partitions.Items.Clear()
 
                     For Each partX As Disk.PARTITION_INFORMATION_EX In lv.LogicalVolumePartitions
-                        TotalVolSize += lv.LogicalVolume_TotalVolumenSize
+                        TotalVolSize = lv.LogicalVolume_TotalVolumenSize
                         partCount += 1
 
                         ' Free percentage is (total − used) × 100 / total, e.g. 500 GB total with
@@ -429,11 +433,13 @@ Partial Public Class DSTBench
 
             TotalLettersByPartitionByVolumeByDisk = Disk.GetDriveLettersForPartitionOfVolume(_diskList(PhysicalDriveIndex).dsd_LogicalVolumes(CMB_Volumes.SelectedIndex).LogicalVolumePartitions(ParCounter), PhysicalDriveIndex, cur_pguid)
 
-            If Not (IsNothing(TotalLettersByPartitionByVolumeByDisk)) And TotalLettersByPartitionByVolumeByDisk.Count > 0 Then
+            If Not (IsNothing(TotalLettersByPartitionByVolumeByDisk)) AndAlso TotalLettersByPartitionByVolumeByDisk.Count > 0 Then
                 TotalLettersByPartition += 1
             End If
 
         Next
+        ' The letters listed are those of the chosen partition.
+        TotalLettersByPartitionByVolumeByDisk = If(Disk.GetDriveLettersForPartitionOfVolume(_diskList(PhysicalDriveIndex).dsd_LogicalVolumes(CMB_Volumes.SelectedIndex).LogicalVolumePartitions(CMDPartitionSelectedIndex), PhysicalDriveIndex, cur_pguid), New List(Of Char))
 
         CMB_Letters.Items.Clear()
         For Each letter As Char In TotalLettersByPartitionByVolumeByDisk

@@ -49,7 +49,7 @@ Partial Public Class DSTBench
                 Dim Letters As New List(Of Char)
                 For lp1 As Int32 = 0 To .dsd_LogicalVolumes(lv1).LogicalVolumePartitions.Count - 1
                     Letters = BenchData.Disk.GetDriveLettersForPartitionOfVolume(.dsd_LogicalVolumes(lv1).LogicalVolumePartitions(lp1), FIndex, FVolume)
-                    If (Not IsNothing(Letters)) And (Letters.Count > 0) Then
+                    If (Not IsNothing(Letters)) AndAlso (Letters.Count > 0) Then
                         ' A partition counts once, however many letters it has.
                         TotalLettersXEach = TotalLettersXEach + 1
                         TDrivesEach_Letters.Add(String.Join("", New String(Letters.ToArray)) & "")
@@ -58,10 +58,10 @@ Partial Public Class DSTBench
                     End If
                 Next
             Next
-            PhysicalList.Add(0 & "(" & _diskList.Item(0).dsd_LogicalVolumes.Count & ")")
-            LogicalList.Add(0 & "(" & _diskList.Item(0).dsd_LogicalVolumes.Count & ")(" & TotalPartitionsXEach & ")")
+            PhysicalList.Add(.dsd_PhysicalDriveIndex & "(" & .dsd_LogicalVolumes.Count & ")")
+            LogicalList.Add(.dsd_PhysicalDriveIndex & "(" & .dsd_LogicalVolumes.Count & ")(" & TotalPartitionsXEach & ")")
             TotalPartitionsX = TotalPartitionsX + TotalPartitionsXEach
-            PartitionList.Add(0 & "(" & _diskList.Item(0).dsd_LogicalVolumes.Count & ")(" & TotalPartitionsXEach & ")(" & TotalLettersXEach & ")")
+            PartitionList.Add(.dsd_PhysicalDriveIndex & "(" & .dsd_LogicalVolumes.Count & ")(" & TotalPartitionsXEach & ")(" & TotalLettersXEach & ")")
             TotalVolumesSize += .LogicalVolumensSize
             TotalVolumesUsed += .LogicalVolumensUsedSpace
             TotalVolumesFree += .LogicalVolumensFreeSpace
@@ -194,8 +194,8 @@ Partial Public Class DSTBench
         Console.WriteLine("Realtime chart is done.")
     End Sub
     Public Sub DisplayDetails(PhysicalIndex As String)
-        ' Every failure inside is swallowed, so labels filled before the failing step keep the new
-        ' disk's values and later ones keep the old disk's values.
+        ' A failure inside is reported on the console: labels filled before the failing step keep
+        ' the new disk's values and later ones keep the old disk's values.
         Try
             Interceptor = New ddbench_log(Console.Out, DateInterval.Second, 3, 33)
             LastLineD = Now
@@ -213,7 +213,7 @@ Partial Public Class DSTBench
                     MLBL_CommandQueuing.Text = DiskX.dsd_CommandQueueing
                     MLBL_DeviceType.Text = DiskX.dsd_DeviceTypeStr
                     ' GetName returns Nothing for a value that is not a member of the enum; the
-                    ' Replace then throws and the outer Catch ends the whole method silently.
+                    ' Replace then throws and the outer Catch ends the whole method.
                     MLBL_FormFactor.Text = System.Enum.GetName(GetType(BenchData.Disk.STORAGE_DEVICE_FORM_FACTOR), DiskX.dsd_STORAGE_DEVICE_FORM_FACTOR).Replace("FormFactor", "").Replace("_", ".")
                     MLBL_Bus.Text = DiskX.dsd_BusTypeStr
                     ' A zero medium type shows as "Not Specific"; any other value shows as its
@@ -254,9 +254,8 @@ Partial Public Class DSTBench
 
                     'calculate and show pSLC
                     Dim pSLC As Int16 = BenchData.NvmeHelper.GetPSlc(DiskX.dsd_Product, PhysicalIndex)
-                    ' The label text changes only for a positive pSLC; otherwise it keeps whatever
-                    ' it showed before.
-                    If pSLC > 0 Then PslcLabel.Text = "pSLC " & pSLC & " GB"
+                    ' Without a positive pSLC the label shows its plain caption.
+                    If pSLC > 0 Then PslcLabel.Text = "pSLC " & pSLC & " GB" Else PslcLabel.Text = "PSLC"
                     ' Bytes are divided by 1,000,000 (decimal MB, not MiB), matching the × 1000
                     ' applied to pSLC below.
                     Dim vTotal As Double = DiskX.dsd_PhysicallyDiskSize / 1000000
@@ -282,6 +281,7 @@ Partial Public Class DSTBench
                 End If
             Next
         Catch ex As Exception
+            Console.WriteLine("Unable to display the details of device " & PhysicalIndex & ": " & ex.Message)
         End Try
     End Sub
 

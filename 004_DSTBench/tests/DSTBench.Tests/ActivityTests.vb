@@ -219,4 +219,32 @@ Public Class ActivityTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The realtime chart's titles and speed axis are written dark on the Standard skin and light
+    ''' on the Dark skin, on every redraw and not only on the one after the skin is set.
+    ''' </summary>
+    <Fact>
+    Public Sub RealtimeChartTextFollowsTheSkin()
+        Dim service As Process = StartService()
+        Try
+            Using form = Opened()
+                Dim chart = Find(Of Chart)(form, "Chart_RealTime")
+                Dim top = Find(Of TabControl)(form, "CTCTop")
+                top.SelectedTab = top.TabPages("TabPageCFG")
+                Dim toggle = Find(Of Button)(form, "Btn_SetSkin")
+                For Each skin In {(Skinning.SkinManager.skn_e_SkinName.Standard, Color.Black, {Color.DimGray, Color.Black}), (Skinning.SkinManager.skn_e_SkinName.Dark, Color.WhiteSmoke, {Color.WhiteSmoke, Color.WhiteSmoke})}
+                    If form.MySkin.SkinName <> skin.Item1 Then toggle.PerformClick()
+                    Dim plotted = If(chart.Series.FindByName("ActiveTime")?.Points.Count, 0)
+                    WaitFor(Function() chart.Series.FindByName("ActiveTime") IsNot Nothing AndAlso chart.Series("ActiveTime").Points.Count >= plotted + 2, 5)
+                    Assert.Equal(skin.Item2, chart.ChartAreas(0).AxisY2.LabelStyle.ForeColor)
+                    Assert.Equal(skin.Item3, chart.Titles.Select(Function(t) t.ForeColor).ToArray)
+                Next
+                WaitFor(Function() toggle.Visible, 10)
+                toggle.PerformClick()
+            End Using
+        Finally
+            StopService(service)
+        End Try
+    End Sub
+
 End Class

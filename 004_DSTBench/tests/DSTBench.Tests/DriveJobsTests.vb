@@ -244,4 +244,20 @@ Public Class DriveJobsTests
         End Using
     End Sub
 
+    ''' <summary>A device split into two volumes charts each of its partitions once, and counts them so.</summary>
+    <Fact>
+    Public Sub DisplayInfoChartsEachPartitionOnce()
+        Using form = OpenInitialized()
+            ' A second partition of the device, holding a second volume.
+            Dim disk = Cells(form)(0).DSD
+            Dim part As New BenchData.Disk.PARTITION_INFORMATION_EX With {.PartitionLength = 1 << 30, .PartitionInfoUnion = New Byte(127) {}}
+            disk.dsd_LogicalVolumePartitionsDetails.Add(part)
+            disk.dsd_LogicalVolumes.Add(New BenchData.Disk.dsd_LogicalVolumen With {.VolumeGUID = "Second", .LogicalVolumePartitions = {part}.ToList, .LogicalVolume_TotalVolumenSize = 1 << 30})
+            Find(Of Button)(form, "Btn_DisplayInfo").PerformClick()
+            Dim partitions = Cells(form).Sum(Function(c) c.DSD.dsd_LogicalVolumePartitionsDetails.Count)
+            Assert.Equal(partitions, Find(Of DataVisualization.Charting.Chart)(form, "Chart3").Series(0).Points.Count)
+            Assert.Equal(CStr(partitions), Find(Of Label)(form, "Lbl_Info_Right_Row2_Label2").Text)
+        End Using
+    End Sub
+
 End Class
