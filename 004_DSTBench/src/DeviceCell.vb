@@ -133,7 +133,6 @@ Public Class DeviceCell
         myimg = Image.FromStream(fs)
         KNOB.Image = myBitmap
         myimg.Dispose()
-        fs.Close()
     End Sub
     Public Sub New(DData As BenchData.Disk, Optional ByKind As BenchData.DriveCollectionBase.StorageDeviceBy = BenchData.DriveCollectionBase.StorageDeviceBy.PhysicalDriveIndex)
         InitializeComponent()
