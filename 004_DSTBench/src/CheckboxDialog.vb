@@ -42,6 +42,7 @@ Public NotInheritable Class CheckboxDialog
         form.Controls.Add(chk)
 
         form.ShowDialog()
+        form.Dispose()
 
         ' Returns the checkbox state however the dialog was closed, whether by OK or the title-bar
         ' X.

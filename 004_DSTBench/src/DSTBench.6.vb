@@ -465,6 +465,7 @@ Partial Public Class DSTBench
                 ' CMDInserted stays False here, so the next visit to the tab starts another cmd
                 ' process.
                 If targetWindowHandle = IntPtr.Zero Then
+                    If Not cmdProcess.HasExited Then cmdProcess.Kill()
                     Exit Sub
                 End If
                 ' Get current window styles
@@ -615,9 +616,10 @@ Partial Public Class DSTBench
         Try
             ' SelectedIndexChanged also fires when the selection is cleared. SelectedItems(0) then
             ' throws, the empty Catch swallows it, and the grid keeps the previous file's history.
-            ' Failures inside GetHistory are swallowed the same way.
+            ' Failures inside GetHistory are swallowed too, with the grid emptied.
             Dim F As String = FullFileAndPaths.Item(ListView1.SelectedItems.Item(0).Index)
             DGV_USN.AutoGenerateColumns = True
+            DGV_USN.DataSource = Nothing
             DGV_USN.DataSource = BenchData.UsnJournal.GetHistory(F)
 
         Catch ex As Exception

@@ -47,7 +47,7 @@ Partial Public Class DSTBench
         ' Column 10 is the preset-editor link column, the same column SetSkinTPBench casts to
         ' DataGridViewLinkColumn. Grid rows must stay in the same order as Presets, because
         ' RowIndex indexes that list directly.
-        If e.ColumnIndex = 10 Then
+        If e.ColumnIndex = 10 AndAlso e.RowIndex >= 0 Then
             ' A new editor is created on every click, while LnkLbl_PresetEditor reuses the form's
             ' default instance.
             Dim NewPresetEditorForm As New PresetEditor
@@ -65,11 +65,12 @@ Partial Public Class DSTBench
         ' Win32_Processor returns one instance per socket, so the sum is the machine's total
         ' physical core count. For example, two 12-core sockets give 24 and offer ranges up to
         ' "0-15".
-        Dim Wmi As New Management.ManagementObjectSearcher("Select NumberOfCores from Win32_Processor")
         Dim CoresHW As Byte = 0
-        For Each WmiItem As Management.ManagementObject In Wmi.Get
-            CoresHW += WmiItem.Item("NumberOfCores")
-        Next
+        Using Wmi As New Management.ManagementObjectSearcher("Select NumberOfCores from Win32_Processor"), Cores As Management.ManagementObjectCollection = Wmi.Get
+            For Each WmiItem As Management.ManagementObject In Cores
+                CoresHW += WmiItem.Item("NumberOfCores")
+            Next
+        End Using
         ' Items are appended without clearing, so CMB_Cores is expected to be empty when this
         ' runs.
         CMB_Cores.Items.Add("default")
@@ -171,9 +172,9 @@ Partial Public Class DSTBench
     Public Sub TapaBordeCTC()
         ' Removes the strips from a previous call so repeated calls do not stack panels.
         If Not IsNothing(lineaNegra) Then
-            Me.Controls.Remove(lineaNegra)
-            Me.Controls.Remove(lineaIzq)
-            Me.Controls.Remove(lineaDer)
+            lineaNegra.Dispose()
+            lineaIzq.Dispose()
+            lineaDer.Dispose()
         End If
 
         lineaNegra = New Panel
@@ -267,6 +268,8 @@ Partial Public Class DSTBench
         If MySkin.SkinName = Skinning.SkinManager.skn_e_SkinName.None Then
             Panel19.BackgroundImage = Nothing
             Panel13.Visible = True
+            MaterialTabs.DrawMode = TabDrawMode.Normal
+            MaterialTabs.Region = Nothing
 
             MLBL_Info_1.ForeColor = Color.Black
             Lbl_Hiddens.ForeColor = Color.Black

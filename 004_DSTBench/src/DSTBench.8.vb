@@ -177,6 +177,8 @@ Partial Public Class DSTBench
             If MySkin.SkinName = skn_e_SkinName.Standard Then
                 Panel19.BackgroundImage = Nothing
                 Panel13.Visible = True
+                MaterialTabs.DrawMode = TabDrawMode.Normal
+                MaterialTabs.Region = Nothing
                 MLBL_Info_1.ForeColor = Color.Black
                 Lbl_Hiddens.ForeColor = Color.Black
                 TPInfo.BackgroundImage = Nothing
@@ -363,9 +365,9 @@ Partial Public Class DSTBench
             If m.Msg = &H46 Then '' WM_WINDOWPOSCHANGING
                 If Me.WindowState = FormWindowState.Maximized Then
                     Dim position As NativeMethods.WINDOWPOS = CType(Marshal.PtrToStructure(m.LParam, GetType(NativeMethods.WINDOWPOS)), NativeMethods.WINDOWPOS)
-                    ' Bit 2 of flags is SWP_NOSIZE. The size is forced to the primary screen only
+                    ' Flag 1 is SWP_NOSIZE. The size is forced to the primary screen only
                     ' when the pending change would resize a window that is already maximized.
-                    If Not ((position.flags And 2) <> 0) Then
+                    If Not ((position.flags And 1) <> 0) Then
                         position.cx = Screen.PrimaryScreen.Bounds.Width
                         position.cy = Screen.PrimaryScreen.Bounds.Height
                         ' The edited structure must be written back into lParam, or Windows keeps

@@ -13,7 +13,7 @@ Public Class PresetEditor
         ' before the form is shown is overwritten here.
         CreateNewP()
         PropertyGrid1.SelectedObject = C
-        P = New List(Of BenchCommand2)
+        CBI_Bench_Preset_OnSelectedIndexChanged(CBI_Bench_Preset, EventArgs.Empty)
         ' The flag is overwritten with the checkbox state each time the dialog is shown.
         If My.Settings.NotShowMsg_PresetEditor = False Then
             My.Settings.NotShowMsg_PresetEditor = CheckboxDialog.ShowDialog("How it Works the preset editor", "Don't Show Again", _
@@ -48,7 +48,7 @@ Public Class PresetEditor
 
         C = New BenchCommand2
         C.Main = New BenchCommand2.fia_s_Main
-        C.Main.name = Now.ToString("yyyyMMddhhmmss")
+        C.Main.name = Now.ToString("yyyyMMddHHmmss")
         C.Main.numjobs = 1
         C.Main.loops = 1
 
@@ -160,8 +160,8 @@ Public Class PresetEditor
     End Sub
 
     ''' <summary>
-    ''' Every close path runs this, including the title-bar X, not only Save and Exit. An empty P
-    ''' still overwrites the selected preset.
+    ''' Every close path runs this, including the title-bar X, not only Save and Exit. P holds the
+    ''' selected preset's saved commands and those added since, so an untouched preset keeps them.
     ''' </summary>
     Private Sub PresetEditor_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Dim Pa As String = ""
@@ -187,6 +187,20 @@ Public Class PresetEditor
 
 
     Private Sub BtnSaveAndExit_Click(sender As Object, e As EventArgs) Handles BtnSaveAndExit.Click
+        ' The command edited in the grid is added, as Save does; an unedited one is not.
+        If CToAdd Is C Then P.Add(CType(C.Clone(), BenchCommand2))
         Me.Close()
+    End Sub
+
+    Private Sub PropertyGrid1_PropertyValueChanged(s As Object, e As PropertyValueChangedEventArgs) Handles PropertyGrid1.PropertyValueChanged
+        CToAdd = C
+    End Sub
+
+    ''' <summary>
+    ''' Loads the chosen custom preset's saved commands, which the editor adds to.
+    ''' </summary>
+    Private Sub CBI_Bench_Preset_OnSelectedIndexChanged(sender As Object, e As EventArgs) Handles CBI_Bench_Preset.OnSelectedIndexChanged
+        Dim Saved As String = Application.StartupPath & "/presets/custom/" & "custom_preset_" & (CBI_Bench_Preset.SelectedIndex + 1) & ".dstcp"
+        P = BenchPreset.CommandLineToPresets(If(System.IO.File.Exists(Saved), System.IO.File.ReadAllText(Saved), ""))
     End Sub
 End Class

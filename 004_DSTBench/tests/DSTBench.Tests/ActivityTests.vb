@@ -219,4 +219,35 @@ Public Class ActivityTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Back from a skin to the plain look, the tab control shows its tab headers again: no clip
+    ''' region, no owner drawing.
+    ''' </summary>
+    <Fact>
+    Public Sub BackFromASkinTheTabHeadersShowAgain()
+        Dim service As Process = StartService()
+        Try
+            Using form = Opened()
+                Dim tabs = Find(Of TabControl)(form, "MTC")
+                Dim top = Find(Of TabControl)(form, "CTCTop")
+                top.SelectedTab = top.TabPages("TabPageCFG")
+                Dim toggle = Find(Of Button)(form, "Btn_SetSkin")
+                toggle.PerformClick()
+                Assert.NotNull(tabs.Region)
+                WaitFor(Function() toggle.Visible, 10)
+                toggle.PerformClick()
+                Assert.Null(tabs.Region)
+                Assert.Equal(TabDrawMode.Normal, tabs.DrawMode)
+                form.MySkin.SkinName = Skinning.SkinManager.skn_e_SkinName.Dark
+                form.Refresh_Skin_Per_BottomPnl()
+                form.MySkin.SkinName = Skinning.SkinManager.skn_e_SkinName.None
+                form.Refresh_Skin_Per_BottomPnl()
+                Assert.Null(tabs.Region)
+                Assert.Equal(TabDrawMode.Normal, tabs.DrawMode)
+            End Using
+        Finally
+            StopService(service)
+        End Try
+    End Sub
+
 End Class

@@ -158,4 +158,69 @@ Public Class UploadAndPresetTests
         End Try
     End Sub
 
+    ''' <summary>The Custom profile's jobs read back from the saved custom preset of that slot.</summary>
+    Private Shared Function SavedNames(slot As Integer) As String()
+        Return New BenchPreset().GetSetCommands(10, slot, 2, RootLetter, False, 0, 0, 0, "").Select(Function(j) j.Main.name).ToArray
+    End Function
+
+    Private Shared Function OpenEditor(form As Global.DSTBench.DSTBench, slot As Integer) As Global.DSTBench.PresetEditor
+        Dim lnk = Find(Of LinkLabel)(form, "LnkLbl_PresetEditor")
+        Raise(lnk, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(lnk.Links(0)))
+        Dim editor = Application.OpenForms.OfType(Of Global.DSTBench.PresetEditor).Single
+        Find(Of ComboBoxInet.ComboBoxInet)(editor, "CBI_Bench_Preset").SelectedIndex = slot
+        Return editor
+    End Function
+
+    ''' <summary>
+    ''' The editor starts from the chosen preset's saved commands: closed untouched it keeps them,
+    ''' and a command saved to it is added after them.
+    ''' </summary>
+    <Fact>
+    Public Sub PresetEditorAddsToTheChosenPresetsSavedCommands()
+        Dim saved = Path.Combine(Application.StartupPath, "presets", "custom", "custom_preset_3.dstcp")
+        Try
+            File.WriteAllText(saved, BenchPreset.PresetsToCommandLine(New BenchPreset().GetSetCommands(0, 0, 2, RootLetter, False, 0, 0, 0, "").Take(1).ToList))
+            Dim first = SavedNames(2)
+            Using dialogs As New Dialogs, form = OpenInitialized()
+                OpenEditor(form, 2).Close()
+                Assert.Equal(first, SavedNames(2))
+                Dim editor = OpenEditor(form, 2)
+                CType(Find(Of PropertyGrid)(editor, "PropertyGrid1").SelectedObject, BenchCommand2).Main.name = "second"
+                Find(Of Button)(editor, "BtnSave").PerformClick()
+                editor.Close()
+                Assert.Equal(first.Concat({"second"}), SavedNames(2))
+            End Using
+        Finally
+            File.Delete(saved)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SaveAndExitAddsTheCommandEditedInTheGrid()
+        Dim saved = Path.Combine(Application.StartupPath, "presets", "custom", "custom_preset_3.dstcp")
+        Try
+            Using dialogs As New Dialogs, form = OpenInitialized()
+                Dim editor = OpenEditor(form, 2)
+                Find(Of Button)(editor, "BtnDelete").PerformClick()
+                Dim grid = Find(Of PropertyGrid)(editor, "PropertyGrid1")
+                CType(grid.SelectedObject, BenchCommand2).Main.name = "edited"
+                Raise(grid, "OnPropertyValueChanged", New PropertyValueChangedEventArgs(grid.SelectedGridItem, ""))
+                Find(Of Button)(editor, "BtnSaveAndExit").PerformClick()
+                Assert.Equal({"edited"}, SavedNames(2))
+            End Using
+        Finally
+            File.Delete(saved)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClickOnTheEditColumnsHeaderOpensNoEditor()
+        Using dialogs As New Dialogs, form = OpenInitialized()
+            SetField(form, "Presets", New BenchPreset().GetSetCommands(0, 0, 2, RootLetter, False, 0, 0, 0, ""))
+            ' The form's handler, as Windows Forms calls it for the header's content (Mono's grid throws first).
+            Raise(form, "DGV_L_CellContentClick", Find(Of DataGridView)(form, "DGV_L"), New DataGridViewCellEventArgs(10, -1))
+            Assert.Empty(Application.OpenForms.OfType(Of Global.DSTBench.PresetEditor))
+        End Using
+    End Sub
+
 End Class
