@@ -49,6 +49,7 @@ Module Common
     Public Declare Auto Function SetWindowLong Lib "user32.dll" (ByVal hWnd As IntPtr, ByVal nIndex As Integer, ByVal dwNewLong As Integer) As Integer
     Public Declare Function SetParent Lib "user32.dll" (ByVal hWndChild As IntPtr, ByVal hWndNewParent As IntPtr) As IntPtr
     Public Declare Function MoveWindow Lib "user32.dll" (ByVal hWnd As IntPtr, ByVal X As Integer, ByVal Y As Integer, ByVal nWidth As Integer, ByVal nHeight As Integer, ByVal bRepaint As Boolean) As Boolean
+    Public Declare Function DestroyIcon Lib "user32" (ByVal hIcon As IntPtr) As Boolean
     Public Declare Function OpenProcess Lib "kernel32.dll" (ByVal dwDesiredAccess As ProcessAccessFlags, ByVal bInheritHandle As Boolean, ByVal dwProcessId As Integer) As IntPtr
     Public Declare Function GetProcessIoCounters Lib "kernel32.dll" (ByVal hProcess As IntPtr, ByRef lpIoCounters As IO_COUNTERS) As Boolean
     Public Declare Function CloseHandle Lib "kernel32.dll" (ByVal hObject As IntPtr) As Boolean

@@ -606,6 +606,9 @@ Partial Public Class DSTBench
             Dim ico As Icon = Icon.FromHandle(shinfo.hIcon)
             iconBitmap = ico.ToBitmap()
             ImageList1.Images.Add(strFileName.ToString, iconBitmap)
+            ' The bitmap is a copy, so the icon and the shell's handle are freed.
+            ico.Dispose()
+            DestroyIcon(shinfo.hIcon)
         Catch ex As Exception
             MessageBox.Show(ex.Message + ex.Source)
         End Try

@@ -1,4 +1,4 @@
-/* Stand-in for Windows' shell32.dll SHGetFileInfo, which 004_DSTBench's disk-usage tab declares
+/* Stand-in for Windows' shell32.dll SHGetFileInfo (and user32's DestroyIcon), which 004_DSTBench's disk-usage tab declares
  * to get a file's small icon (SHGFI_ICON | SHGFI_SMALLICON). There is no shell icon store here:
  * the icon is a blank placeholder, 16x16 for SHGFI_SMALLICON and 32x32 otherwise, made through
  * libgdiplus, whose image handle is what Mono's Icon.FromHandle takes as an HICON. Only the
@@ -13,11 +13,12 @@
 
 typedef struct { void *hIcon; int32_t iIcon; uint32_t dwAttributes; } SHFILEINFO_HEAD;
 
+static int (*disposeImage)(void *);
+
 uintptr_t SHGetFileInfo(const void *path, uint32_t attributes, SHFILEINFO_HEAD *info, uint32_t size, uint32_t flags)
 {
     static int (*createBitmap)(int, int, int, int, void *, void **);
     static int (*createIcon)(void *, void **);
-    static int (*disposeImage)(void *);
     void *gdiplus, *bitmap = NULL;
     if (!(flags & SHGFI_ICON) || info == NULL) return 0;
     if (!createIcon && (gdiplus = dlopen("libgdiplus.so.0", RTLD_LAZY))) {
@@ -31,4 +32,10 @@ uintptr_t SHGetFileInfo(const void *path, uint32_t attributes, SHFILEINFO_HEAD *
     createIcon(bitmap, &info->hIcon);
     disposeImage(bitmap);
     return info->hIcon != NULL;
+}
+
+/* user32's DestroyIcon, for the icons made above (DSTBench.exe.config maps that one entry here). */
+int DestroyIcon(void *icon)
+{
+    return icon != NULL && disposeImage != NULL && disposeImage(icon) == 0;
 }
