@@ -156,8 +156,11 @@ Public Class ActivityTests
             IO.File.WriteAllText(Path.Combine(folder, "a.txt"), "a")
             Using form = Opened()
                 Shown.Clear()
-                Find(Of TabControl)(form, "MTC").SelectTab("TPUSN")
-                Dim tree = Find(Of SplitContainer)(form, "SplitContainer1").Panel1.Controls.OfType(Of TreeView)().Last()
+                ' A second visit builds the tree in place of the first's.
+                For Each visit In {"TPUSN", "TPInfo", "TPUSN"}
+                    Find(Of TabControl)(form, "MTC").SelectTab(visit)
+                Next
+                Dim tree = Find(Of SplitContainer)(form, "SplitContainer1").Panel1.Controls.OfType(Of TreeView)().Single()
                 Assert.Empty(tree.Nodes)
                 ' A folder not yet read, as AddAllFolders leaves it.
                 Dim root = tree.Nodes.Add(folder)
