@@ -222,13 +222,7 @@ Partial Public Class DSTBench
 
             ' The axis holds MB/s, so its labels say MB/s at every scale; SpeedToString below
             ' gives the titles in KB/s, MB/s or GB/s.
-            If yAxisMax < 1 Then
-                area.AxisY2.LabelStyle.Format = "0.00' MB/s'"
-            ElseIf yAxisMax >= 1024 Then
-                area.AxisY2.LabelStyle.Format = "0.00' MB/s'"
-            Else
-                area.AxisY2.LabelStyle.Format = "0.00' MB/s'"
-            End If
+            area.AxisY2.LabelStyle.Format = "0.00' MB/s'"
             If CurrentSkin = Skinning.SkinManager.skn_e_SkinName.Standard Then
                 area.AxisY2.LabelStyle.ForeColor = Color.Black
             Else

@@ -216,6 +216,13 @@ Partial Public Class DSTBench
         UP_LastLat = lat
         UP_Pending = False
     End Sub
+    ''' <summary>
+    ''' Microseconds per unit of a fio latency line: "lat (nsec)" gives 0.001, "lat (msec)" 1000,
+    ''' and "lat (usec)" 1.
+    ''' </summary>
+    Private Shared Function UsecPerLatencyUnit(line As String) As Double
+        Return If(line.StartsWith("lat (nsec)"), 0.001, If(line.StartsWith("lat (msec)"), 1000.0, 1.0))
+    End Function
     ' BW/IOPS y la marca de tiempo del rotativo salen de la línea "read:/write:"; la latencia de la "lat (usec):" siguiente.
     Private Sub UP_TrackLine(rawLine As String, RowIndex As Integer)
         ' Until UP_Reset has sized the per-command lists, tracking is off and every line is
@@ -272,7 +279,7 @@ Partial Public Class DSTBench
                 Dim m2 As Match = Regex.Match(line, "avg=([\d.]+)")
                 ' Latency is stored in usec, from the avg field in the unit that the line names
                 ' (fio gives nsec or msec where they suit the value better).
-                If m2.Success Then UP_Commit(Double.Parse(m2.Groups(1).Value, ci) * If(line.StartsWith("lat (nsec)"), 0.001, If(line.StartsWith("lat (msec)"), 1000.0, 1.0)))
+                If m2.Success Then UP_Commit(Double.Parse(m2.Groups(1).Value, ci) * UsecPerLatencyUnit(line))
             End If
         End If
     End Sub

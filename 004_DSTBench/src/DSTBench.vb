@@ -502,7 +502,7 @@ Partial Public Class DSTBench
                                 ' Parse with the invariant culture to avoid culture issues.
                                 Double.TryParse(latencyString, Globalization.NumberStyles.Any, ci, parsedM)
                                 ' In usec, as fio names nsec or msec where they suit the value better.
-                                parsedM *= If(z.StartsWith("lat (nsec)"), 0.001, If(z.StartsWith("lat (msec)"), 1000.0, 1.0))
+                                parsedM *= UsecPerLatencyUnit(z)
 
                                 ' A read latency alone is not shown for mixed jobs. It is held in
                                 ' parsedLat_R until the write latency arrives and the two are
@@ -609,7 +609,7 @@ Partial Public Class DSTBench
                             ' Parse with the invariant culture to avoid culture issues.
                             Double.TryParse(latencyString, Globalization.NumberStyles.Any, ci, parsedM)
                             ' In usec, as fio names nsec or msec where they suit the value better.
-                            parsedM *= If(line.StartsWith("lat (nsec)"), 0.001, If(line.StartsWith("lat (msec)"), 1000.0, 1.0))
+                            parsedM *= UsecPerLatencyUnit(line)
 
                         End If
 

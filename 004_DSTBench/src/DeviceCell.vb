@@ -160,7 +160,6 @@ Public Class DeviceCell
             If DData.dsd_PhysicallyDiskSize > 0 And DData.dsd_PhysicallyUsedSpaces > 0 Then
                 Dim PicWidth As Integer = Pic_BAR_UsedSpace.Width 'NUMERO GRANDE EN REFERENCIA
                 Dim Base As String = CStr(DData.dsd_PhysicallyUsedSpaces)
-                Dim Altura As String = GetMeasureMultiplier(DData.dsd_PhysicallyDiskSize, DData.dsd_PhysicallyUsedSpaces)
                 ' The percentage used, rounded up so that any used space shows. Example: 120,000,000,000
                 ' used of 500,000,000,000 gives 24, and the bar is 8 pixels wide.
                 Used = CInt(Math.Ceiling(Base * 100 / DData.dsd_PhysicallyDiskSize))
