@@ -1,4 +1,4 @@
-/* Stand-in for the Windows kernel32.dll functions that 004_DSTBench's activity monitors declare:
+/* Stand-in for the Windows kernel32.dll functions that DSTBench's activity monitors declare:
  * OpenProcess, GetProcessIoCounters and CloseHandle. A process handle holds the open file
  * /proc/<pid>/io, so OpenProcess fails (returns NULL) where Linux denies reading it, as Windows
  * denies a process that the caller may not query. IO_COUNTERS is filled from that file: like

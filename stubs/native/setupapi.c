@@ -1,4 +1,4 @@
-/* Stand-in for Windows' setupapi.dll (the SetupDi* functions that 003_env's CpuChipsetDetector
+/* Stand-in for Windows' setupapi.dll (the SetupDi* functions that env's CpuChipsetDetector
  * declares): a device information set holds this machine's PCI devices, read from
  * /sys/bus/pci/devices, each with an instance id in the Windows form
  * PCI\VEN_vvvv&DEV_dddd&SUBSYS_ssssvvvv&REV_rr\3&<domain><bus>&0&<devfn>.

@@ -1,4 +1,4 @@
-/* Stand-in for Windows' shell32.dll SHGetFileInfo (and user32's DestroyIcon), which 004_DSTBench's disk-usage tab declares
+/* Stand-in for Windows' shell32.dll SHGetFileInfo (and user32's DestroyIcon), which DSTBench's disk-usage tab declares
  * to get a file's small icon (SHGFI_ICON | SHGFI_SMALLICON). There is no shell icon store here:
  * the icon is a blank placeholder, 16x16 for SHGFI_SMALLICON and 32x32 otherwise, made through
  * libgdiplus, whose image handle is what Mono's Icon.FromHandle takes as an HICON. Only the

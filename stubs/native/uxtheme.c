@@ -1,4 +1,4 @@
-/* Stand-in for Windows' uxtheme.dll SetWindowTheme, which 002_Skins' SkinManager and 004_DSTBench's
+/* Stand-in for Windows' uxtheme.dll SetWindowTheme, which Skinning's SkinManager and DSTBench's
  * form (the progress bar, NativeTreeView) call to switch a control's visual style. Mono's
  * Windows Forms draws its controls itself and has no per-window themes to switch, so the call
  * answers success (S_OK) as the theme change has nothing further to do. Built as libuxtheme.so. */
