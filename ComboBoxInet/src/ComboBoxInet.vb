@@ -15,7 +15,7 @@ Partial Public Class ComboBoxInet
     Private _DSTradius As Integer = 6
     Private _backgroundBrush As SolidBrush = New SolidBrush(SystemColors.Control)
     Private _backgroundColor As Color = SystemColors.ControlDark
-    Private _borderColor2 As Color = SystemColors.Control
+    Private _borderPenColor As Color = SystemColors.Control
     Private _borderPen As Pen = New Pen(ControlPaint.Light(SystemColors.Control, 0), 0)
     Private _borderWidth As Single = 1
     Public Sub New()
@@ -72,7 +72,7 @@ Partial Public Class ComboBoxInet
         ' DropDownList is the style the constructor already set, so the Simple guard in
         ' DropDownStyle lets this through.
         Me.DropDownStyle = ComboBoxStyle.DropDownList
-        ' This sets the painted border pen (_borderColor2), not the _borderColor field used above.
+        ' This sets the painted border pen's colour (_borderPenColor), not the _borderColor field used above.
         Me.BorderColor = Color.White
         Me.BackColor = Color.Transparent
         Me.BackgroundColor = Color.Transparent
@@ -403,14 +403,14 @@ Partial Public Class ComboBoxInet
     End Property
     Property BorderColor As Color
         Get
-            Return _borderColor2
+            Return _borderPenColor
         End Get
         Set(value As Color)
-            _borderColor2 = value
+            _borderPenColor = value
             ' The pen is rebuilt from both BorderColor and BorderWidth, so changing either one
             ' keeps the other.
             _borderPen.Dispose()
-            _borderPen = New Pen(ControlPaint.Light(_borderColor2, 0), _borderWidth)
+            _borderPen = New Pen(ControlPaint.Light(_borderPenColor, 0), _borderWidth)
             Invalidate()
         End Set
     End Property
@@ -421,7 +421,7 @@ Partial Public Class ComboBoxInet
         Set(value As Single)
             _borderWidth = value
             _borderPen.Dispose()
-            _borderPen = New Pen(ControlPaint.Light(_borderColor2, 0), _borderWidth)
+            _borderPen = New Pen(ControlPaint.Light(_borderPenColor, 0), _borderWidth)
             Invalidate()
         End Set
     End Property
