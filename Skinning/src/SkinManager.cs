@@ -92,7 +92,7 @@ namespace Skinning
         /// StatusStrip. Renaming a control on the form, or nesting it differently, breaks this
         /// method.
         /// </summary>
-        public void ChangeSkin(Form FA)
+        public void ChangeSkin(Form form)
         {
             StatusStrip SS;
             ToolStripProgressBar TSPB;
@@ -106,25 +106,25 @@ namespace Skinning
             {
                 try
                 {
-                    ((Panel)GetControlByName(System.Enum.GetNames(typeof(skn_e_controls_Panel))[i], FA)).BackgroundImage
+                    ((Panel)GetControlByName(System.Enum.GetNames(typeof(skn_e_controls_Panel))[i], form)).BackgroundImage
                         = Image.FromFile((AppPath + @"skins/" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName) + @"/" + System.Enum.GetNames(typeof(skn_e_controls_Panel))[i] + ".png"));
                 }
                 catch (Exception ex)
                 {
                     try
                     {
-                        ((Panel)GetControlByName(System.Enum.GetNames(typeof(skn_e_controls_Panel))[i], FA)).BackgroundImage
+                        ((Panel)GetControlByName(System.Enum.GetNames(typeof(skn_e_controls_Panel))[i], form)).BackgroundImage
                         = Image.FromFile((AppPath + @"skins/" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName) + @"/" + System.Enum.GetNames(typeof(skn_e_controls_Panel))[i] + ".gif"));
                     }
                     catch (Exception ex2)
                     {
-                        ((Panel)GetControlByName(System.Enum.GetNames(typeof(skn_e_controls_Panel))[i], FA)).BackgroundImage
+                        ((Panel)GetControlByName(System.Enum.GetNames(typeof(skn_e_controls_Panel))[i], form)).BackgroundImage
                        = null;
                     }
                 }
             }
           
-                SS = ((StatusStrip)(GetControlByName("SSLog", FA)));
+                SS = ((StatusStrip)(GetControlByName("SSLog", form)));
                 if ((SkinName) != skn_e_SkinName.Standard)
                 {
                     SS.BackgroundImage = System.Drawing.Image.FromFile(AppPath + "skins/" + System.Enum.GetName(typeof(skn_e_SkinName), SkinName) + @"/SSLog.png");
@@ -169,11 +169,11 @@ namespace Skinning
 
                 // These two labels are found inside Pnl_DriveList_Bar, not on the form itself.
                 // GetControlByName only searches the form's direct children.
-                Pnl_DriveList_Bar = ((Panel)(GetControlByName("Pnl_DriveList_Bar", FA)));
+                Pnl_DriveList_Bar = ((Panel)(GetControlByName("Pnl_DriveList_Bar", form)));
                 ((Label)(GetControlByNameFromControl("LBL_DisplayInfoOfSelected", Pnl_DriveList_Bar))).ForeColor = (SkinName == skn_e_SkinName.Standard) ? Color.Black : Color.AntiqueWhite;
                 ((Label)(GetControlByNameFromControl("Lbl_SelectAll", Pnl_DriveList_Bar))).ForeColor = (SkinName == skn_e_SkinName.Standard) ? Color.Black : Color.AntiqueWhite;
 
-                Pnl_Main = ((Panel)(GetControlByName("Pnl_Main", FA)));
+                Pnl_Main = ((Panel)(GetControlByName("Pnl_Main", form)));
                 Pnl_Center_Bottom = ((Panel)(GetControlByNameFromControl("Pnl_Center_Bottom", Pnl_Main)));
                 Panel Pnl_Center_Center = ((Panel)(GetControlByNameFromControl("Pnl_Center_Center", Pnl_Main)));
                 Panel Panel_CC_Margin_Left = ((Panel)(GetControlByNameFromControl("Panel_CC_Margin_Left", Pnl_Center_Center)));
@@ -319,10 +319,10 @@ namespace Skinning
         /// Only the form's direct children are searched, not nested ones. The first match wins, and
         /// null is returned when no name matches.
         /// </summary>
-        public static Control GetControlByName(string ControlName, Form FA)
+        public static Control GetControlByName(string ControlName, Form form)
         {
             Control FuncOut = default(Control);
-            foreach (Control C in FA.Controls)
+            foreach (Control C in form.Controls)
             {
                 if (C.Name == ControlName)
                 {
