@@ -321,7 +321,7 @@ namespace Skinning
         /// </summary>
         public static Control GetControlByName(string ControlName, Form form)
         {
-            Control FuncOut = default(Control);
+            Control FuncOut = null;
             foreach (Control C in form.Controls)
             {
                 if (C.Name == ControlName)
@@ -340,7 +340,7 @@ namespace Skinning
         /// </summary>
         public ToolStripStatusLabel GetToolStripStatusLabelByName(string ControlName, StatusStrip SS)
         {
-            ToolStripStatusLabel FuncOut = default(ToolStripStatusLabel);
+            ToolStripStatusLabel FuncOut = null;
             try
             {
                 foreach (ToolStripItem C in SS.Items)
@@ -365,7 +365,7 @@ namespace Skinning
         /// </summary>
         public ToolStripProgressBar GetToolStripProgressBarByName(string ControlName, StatusStrip SS)
         {
-            ToolStripProgressBar FuncOut = default(ToolStripProgressBar);
+            ToolStripProgressBar FuncOut = null;
             try
             {
                 foreach (ToolStripItem C in SS.Items)
@@ -390,7 +390,7 @@ namespace Skinning
         /// </summary>
         public Label GetLabelByName(string ControlName, Panel Pnl)
         {
-            Label FuncOut = default(Label);
+            Label FuncOut = null;
             try
             {
                 foreach (Label C in Pnl.Controls)
@@ -415,7 +415,7 @@ namespace Skinning
         /// </summary>
         public static Control GetControlByNameFromControl(string ControlName, Control CON)
         {
-            Control FuncOut = default(Control);
+            Control FuncOut = null;
             foreach (Control C in CON.Controls)
             {
                 if (C.Name == ControlName)
