@@ -11,24 +11,24 @@ Public Class DeviceCell
         Dim OrderOfMagnitude As Int16 = Capacity.ToString.Length - 1
         If OrderOfMagnitude >= 15 Then 'AQUI EMPIEZAN LOS PETABYTES
             Dim num As Int16 = Capacity / 1000000000000000
-            parseCapacity = CStr(num & " " & "PB")
+            parseCapacity = num & " " & "PB"
         ElseIf OrderOfMagnitude >= 12 Then 'AQUI EMPIEZAN LOS TERABYTES
             Dim Num As Int16 = Capacity / 1000000000000
-            parseCapacity = CStr(Num & " " & "TB")
+            parseCapacity = Num & " " & "TB"
         ElseIf OrderOfMagnitude >= 9 Then 'AQUI EMPIEZAN LOS Gigabytes
             Dim num As Int16 = Capacity / 1000000000
-            parseCapacity = CStr(num & " " & "G.")
+            parseCapacity = num & " " & "G."
         ElseIf OrderOfMagnitude >= 6 Then 'AQUI EMPIEZAN LOS MEGABYTES
             Dim num As Int16 = Capacity / 1000000
-            parseCapacity = CStr(num & " " & "MB")
+            parseCapacity = num & " " & "MB"
         ElseIf OrderOfMagnitude >= 3 Then
             Dim num As Int32 = Capacity / 1000
-            parseCapacity = CStr(num & " " & "KB")
+            parseCapacity = num & " " & "KB"
         ElseIf OrderOfMagnitude >= 1 Then
             Dim num As Int32 = Capacity
-            parseCapacity = CStr(num & " " & "Byte")
+            parseCapacity = num & " " & "Byte"
         ElseIf Capacity >= 0 Then
-            parseCapacity = CStr(Capacity & " " & "Byte")
+            parseCapacity = Capacity & " " & "Byte"
         Else
             Return ("Some Bites")
         End If
@@ -39,19 +39,19 @@ Public Class DeviceCell
         If OrderOfMagnitude >= 15 Then 'AQUI EMPIEZAN LOS PETABYTES
             ' Keeps two decimals with invariant culture, so the decimal separator is always a
             ' period.
-            parseCapacity2Digits = CStr(((Capacity / 1000000000000000).ToString("F2", System.Globalization.CultureInfo.InvariantCulture) & " " & "PB"))
+            parseCapacity2Digits = (Capacity / 1000000000000000).ToString("F2", System.Globalization.CultureInfo.InvariantCulture) & " " & "PB"
         ElseIf OrderOfMagnitude >= 12 Then 'AQUI EMPIEZAN LOS TERABYTES
-            parseCapacity2Digits = CStr(((Capacity / 1000000000000).ToString("F2", System.Globalization.CultureInfo.InvariantCulture) & " " & "TB"))
+            parseCapacity2Digits = (Capacity / 1000000000000).ToString("F2", System.Globalization.CultureInfo.InvariantCulture) & " " & "TB"
         ElseIf OrderOfMagnitude >= 9 Then  'AQUI EMPIEZAN LOS Gigabytes
-            parseCapacity2Digits = CStr((Capacity / 1000000000).ToString("F2", System.Globalization.CultureInfo.InvariantCulture) & " " & "G.")
+            parseCapacity2Digits = (Capacity / 1000000000).ToString("F2", System.Globalization.CultureInfo.InvariantCulture) & " " & "G."
         ElseIf OrderOfMagnitude >= 6 Then  'AQUI EMPIEZAN LOS MEGABYTES
-            parseCapacity2Digits = CStr((Capacity / 1000000).ToString("F2", System.Globalization.CultureInfo.InvariantCulture) & " " & "MB")
+            parseCapacity2Digits = (Capacity / 1000000).ToString("F2", System.Globalization.CultureInfo.InvariantCulture) & " " & "MB"
         ElseIf OrderOfMagnitude >= 3 Then
-            parseCapacity2Digits = CStr((Capacity / 1000).ToString("F2", System.Globalization.CultureInfo.InvariantCulture) & " " & "KB")
+            parseCapacity2Digits = (Capacity / 1000).ToString("F2", System.Globalization.CultureInfo.InvariantCulture) & " " & "KB"
         ElseIf OrderOfMagnitude >= 1 Then
-            parseCapacity2Digits = CStr(Capacity.ToString("F2", System.Globalization.CultureInfo.InvariantCulture) & " " & "Byte")
+            parseCapacity2Digits = Capacity.ToString("F2", System.Globalization.CultureInfo.InvariantCulture) & " " & "Byte"
         ElseIf Capacity >= 0 Then
-            parseCapacity2Digits = CStr(Capacity.ToString("F2", System.Globalization.CultureInfo.InvariantCulture) & " " & "Byte")
+            parseCapacity2Digits = Capacity.ToString("F2", System.Globalization.CultureInfo.InvariantCulture) & " " & "Byte"
         Else
             Return ("Bits")
         End If
