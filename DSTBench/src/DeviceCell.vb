@@ -223,7 +223,6 @@ Public Class DeviceCell
                 Letras = "    " & Letras
             End If
             Lbl_Letters.Text = Letras
-            Dim labelcurrent As Boolean = False
             'AhoraEnla Etiqueta de Factor de Forma'
             Lbl_FormFactor.Text = System.Enum.GetName(GetType(Disk.STORAGE_DEVICE_FORM_FACTOR), (DData.dsd_STORAGE_DEVICE_FORM_FACTOR)).Replace("FormFactor", "").Replace("_", ".")
         Catch ex As Exception
