@@ -11,7 +11,7 @@ Public Class PresetEditor
         CBI_Bench_Preset.SelectedIndex = 0
         ' Load replaces C with a fresh default. A command passed to LoadCommandFromFifaObject
         ' before the form is shown is overwritten here.
-        CreateNewP()
+        CreateNewCommand()
         PropertyGrid1.SelectedObject = C
         CBI_Bench_Preset_OnSelectedIndexChanged(CBI_Bench_Preset, EventArgs.Empty)
         ' The flag is overwritten with the checkbox state each time the dialog is shown.
@@ -44,7 +44,7 @@ Public Class PresetEditor
     ''' Builds the default command shown in the grid. Every group is filled in so the grid has
     ''' something to display under each one.
     ''' </summary>
-    Private Sub CreateNewP()
+    Private Sub CreateNewCommand()
 
         C = New BenchCommand2
         C.Main = New BenchCommand2.fia_s_Main
@@ -146,7 +146,7 @@ Public Class PresetEditor
         CC = CType(C.Clone(), BenchCommand2)
         P.Add(CC)
         MsgBox("ok, command has been added to preset: " & CBI_Bench_Preset.SelectedItem & vbNewLine & "1")
-        CreateNewP()
+        CreateNewCommand()
         ' The grid still holds the old object until it is pointed at the new C.
         PropertyGrid1.SelectedObject = C
     End Sub
@@ -155,7 +155,7 @@ Public Class PresetEditor
         ' Only the in-memory list is cleared. The saved preset changes only when the form closes.
         P = New List(Of BenchCommand2)
         MsgBox("ok, all command has been deleted from preset: " & CBI_Bench_Preset.SelectedItem & vbNewLine & "You can start by adding commands")
-        CreateNewP()
+        CreateNewCommand()
         PropertyGrid1.SelectedObject = C
     End Sub
 
