@@ -1,5 +1,6 @@
 Imports System.Management
 Imports System.IO
+Imports BenchData
 
 ''' <summary>
 ''' Sorts a ready drive into a DriveTypeFull kind. The System.IO drive type is checked first, then
@@ -128,9 +129,9 @@ Public Class DriveClassifier
             End Using
             ' iSCSI and virtual are settled by bus type alone, before media type or usages are
             ' looked at.
-            If BusType = 9 Then
+            If BusType = StorageBus.STORAGE_BUS_TYPE.BusTypeiScsi Then
                 ClassifyDrive = DriveTypeFull.NETWORK
-            ElseIf BusType = 14 Then
+            ElseIf BusType = StorageBus.STORAGE_BUS_TYPE.BusTypeVirtual Then
                 ClassifyDrive = DriveTypeFull.VIRTUAL
             Else
                 ' iSCSI: 9, virtual: 14
@@ -149,12 +150,12 @@ Public Class DriveClassifier
                 End Using
                 ' This is checked before the bus 7 (USB) branch. MediaType 5, or u_NAND on bus 17,
                 ' gives SCM whatever the removable checks below would find.
-                If (MediaType <> 5 AndAlso ((DriveFF = 8 OrElse DriveFF = 14) AndAlso BusType = 17)) OrElse (MediaType = 5 OrElse (u_NAND AndAlso BusType = 17)) Then
+                If (MediaType <> 5 AndAlso ((DriveFF = 8 OrElse DriveFF = 14) AndAlso BusType = StorageBus.STORAGE_BUS_TYPE.BusTypeNvme)) OrElse (MediaType = 5 OrElse (u_NAND AndAlso BusType = StorageBus.STORAGE_BUS_TYPE.BusTypeNvme)) Then
                     ClassifyDrive = DriveTypeFull.SCM
                 Else
                     ' Bus 7 (USB) leads to the USB kinds. Every other bus falls through to the fixed
                     ' hard disk and SSD kinds below.
-                    If BusType = 7 Then
+                    If BusType = StorageBus.STORAGE_BUS_TYPE.BusTypeUsb Then
                         Dim hassm As Boolean = False
                         ' hassm is True only when Capabilities holds a 7. A null array counts as
                         ' holding none.
@@ -197,7 +198,7 @@ Public Class DriveClassifier
                             ' MediaType 3 gives the USB hard disk kinds and 4 the USB SSD kinds.
                             ' Any other value assigns nothing, so the result is SCM.
                             If MediaType = 3 Then
-                                If BusType = 10 Then
+                                If BusType = StorageBus.STORAGE_BUS_TYPE.BusTypeSas Then
                                     ClassifyDrive = DriveTypeFull.USB_HDD_SAS
                                 Else
                                     ClassifyDrive = DriveTypeFull.USB_HDD
@@ -205,7 +206,7 @@ Public Class DriveClassifier
                             ElseIf MediaType = 4 Then
                                 ' Bus 17 picks the NVMe kind. Every other bus picks
                                 ' FLASH_USB_SSD_mSATA.
-                                If BusType = 17 Then
+                                If BusType = StorageBus.STORAGE_BUS_TYPE.BusTypeNvme Then
                                     ClassifyDrive = DriveTypeFull.FLASH_USB_SSD_NVME
                                 Else
                                     ClassifyDrive = DriveTypeFull.FLASH_USB_SSD_mSATA
@@ -217,21 +218,21 @@ Public Class DriveClassifier
                         ' value assigns nothing, so the function returns SCM.
                         If MediaType = 3 Then
                             ' Bus 10 selects the SAS variant.
-                            If BusType = 10 Then
+                            If BusType = StorageBus.STORAGE_BUS_TYPE.BusTypeSas Then
                                 ClassifyDrive = DriveTypeFull.HDD_SAS
                             Else
                                 ClassifyDrive = DriveTypeFull.HDD
                             End If
                         ElseIf MediaType = 4 Then
-                            If BusType = 17 Then
-                                If BusType = 10 Then
+                            If BusType = StorageBus.STORAGE_BUS_TYPE.BusTypeNvme Then
+                                If BusType = StorageBus.STORAGE_BUS_TYPE.BusTypeSas Then
                                     ClassifyDrive = DriveTypeFull.FLASH_SSD_NVME_SAS
                                 Else
                                     ClassifyDrive = DriveTypeFull.FLASH_SSD_NVME
                                 End If
                             Else
                                 'SATA or SAS
-                                If BusType = 10 Then
+                                If BusType = StorageBus.STORAGE_BUS_TYPE.BusTypeSas Then
                                     ClassifyDrive = DriveTypeFull.FLASH_SSD_SATA_SAS
                                 Else
                                     ClassifyDrive = DriveTypeFull.FLASH_SSD_SATA
@@ -272,9 +273,9 @@ Public Class DriveClassifier
                     Capabilities = queryObj("Capabilities")
                 Next
             End Using
-            If BusType = 9 Then
+            If BusType = StorageBus.STORAGE_BUS_TYPE.BusTypeiScsi Then
                 GT_old = DriveTypeFull.NETWORK
-            ElseIf BusType = 14 Then
+            ElseIf BusType = StorageBus.STORAGE_BUS_TYPE.BusTypeVirtual Then
                 GT_old = DriveTypeFull.VIRTUAL
             Else
                 ' iSCSI: 9, virtual: 14
@@ -289,10 +290,10 @@ Public Class DriveClassifier
                         End If
                     Next
                 End Using
-                If (MediaType <> 5 AndAlso ((DriveFF = 8 OrElse DriveFF = 14) AndAlso BusType = 17)) OrElse (MediaType = 5 OrElse (u_NAND AndAlso BusType = 17)) Then
+                If (MediaType <> 5 AndAlso ((DriveFF = 8 OrElse DriveFF = 14) AndAlso BusType = StorageBus.STORAGE_BUS_TYPE.BusTypeNvme)) OrElse (MediaType = 5 OrElse (u_NAND AndAlso BusType = StorageBus.STORAGE_BUS_TYPE.BusTypeNvme)) Then
                     GT_old = DriveTypeFull.SCM
                 Else
-                    If BusType = 7 Then
+                    If BusType = StorageBus.STORAGE_BUS_TYPE.BusTypeUsb Then
                         Dim hassm As Boolean = False
                         If Capabilities IsNot Nothing Then
                             For Each vz As UInt16 In Capabilities
@@ -325,13 +326,13 @@ Public Class DriveClassifier
                             End If
 
                             If MediaType = 3 Then
-                                If BusType = 10 Then
+                                If BusType = StorageBus.STORAGE_BUS_TYPE.BusTypeSas Then
                                     GT_old = DriveTypeFull.USB_HDD_SAS
                                 Else
                                     GT_old = DriveTypeFull.USB_HDD
                                 End If
                             ElseIf MediaType = 4 Then
-                                If BusType = 17 Then
+                                If BusType = StorageBus.STORAGE_BUS_TYPE.BusTypeNvme Then
                                     GT_old = DriveTypeFull.FLASH_USB_SSD_NVME
                                 Else
                                     GT_old = DriveTypeFull.FLASH_USB_SSD_mSATA
@@ -340,21 +341,21 @@ Public Class DriveClassifier
                         End If
                     Else
                         If MediaType = 3 Then
-                            If BusType = 10 Then
+                            If BusType = StorageBus.STORAGE_BUS_TYPE.BusTypeSas Then
                                 GT_old = DriveTypeFull.HDD_SAS
                             Else
                                 GT_old = DriveTypeFull.HDD
                             End If
                         ElseIf MediaType = 4 Then
-                            If BusType = 17 Then
-                                If BusType = 10 Then
+                            If BusType = StorageBus.STORAGE_BUS_TYPE.BusTypeNvme Then
+                                If BusType = StorageBus.STORAGE_BUS_TYPE.BusTypeSas Then
                                     GT_old = DriveTypeFull.FLASH_SSD_NVME_SAS
                                 Else
                                     GT_old = DriveTypeFull.FLASH_SSD_NVME
                                 End If
                             Else
                                 'SATA or SAS
-                                If BusType = 10 Then
+                                If BusType = StorageBus.STORAGE_BUS_TYPE.BusTypeSas Then
                                     GT_old = DriveTypeFull.FLASH_SSD_SATA_SAS
                                 Else
                                     GT_old = DriveTypeFull.FLASH_SSD_SATA
