@@ -15,7 +15,6 @@ Partial Public NotInheritable Class CpuSocketCatalog
         Dim key As String = NormalizeName(cpuModel)
         Dim socketList As List(Of String) = Nothing
 
-        ' === 1. Direkt Lookup ===
         If CpuToSockets.TryGetValue(key, socketList) Then
             If socketList IsNot Nothing AndAlso socketList.Count > 1 Then
                 Return "Ambiguous Socket: " & String.Join(" / ", socketList.ToArray())
@@ -26,7 +25,6 @@ Partial Public NotInheritable Class CpuSocketCatalog
             End If
         End If
 
-        ' === 2. CSV fallback ===
         If CSVFile IsNot Nothing AndAlso CSVFile.Trim().Length > 0 Then
             ' The CSV search gets the caller's raw text, not the normalized key.
             Dim socketFromCsv As String = FindSocketInCSV(cpuModel, CSVFile)
@@ -102,14 +100,12 @@ Partial Public NotInheritable Class CpuSocketCatalog
         If csvPath Is Nothing OrElse csvPath.Trim().Length = 0 Then Return Nothing
         If Not System.IO.File.Exists(csvPath) Then Return Nothing
 
-        ' 1️⃣ Modell übernehmen
         Dim model As String = cpuModel
         If model.Length = 0 Then Return Nothing
 
-        ' 2️⃣ Lade alle Zeilen in ein schnelleres Format
         Dim cpuList As New List(Of String)(System.IO.File.ReadAllLines(csvPath))
 
-        ' 3️⃣ Durchsuchen nach "Contains", erste Hit sofort zurückgeben
+        ' Durchsuchen nach "Contains", erste Hit sofort zurückgeben
         For Each line As String In cpuList
             ' A line without a comma is skipped: column 0 is the model text and column 1 the
             ' socket. Quoted fields are not honoured here.
