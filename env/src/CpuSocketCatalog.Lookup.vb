@@ -100,20 +100,17 @@ Partial Public NotInheritable Class CpuSocketCatalog
         If csvPath Is Nothing OrElse csvPath.Trim().Length = 0 Then Return Nothing
         If Not System.IO.File.Exists(csvPath) Then Return Nothing
 
-        Dim model As String = cpuModel
-        If model.Length = 0 Then Return Nothing
-
-        Dim cpuList As New List(Of String)(System.IO.File.ReadAllLines(csvPath))
+        If cpuModel.Length = 0 Then Return Nothing
 
         ' Durchsuchen nach "Contains", erste Hit sofort zurückgeben
-        For Each line As String In cpuList
+        For Each line As String In System.IO.File.ReadAllLines(csvPath)
             ' A line without a comma is skipped: column 0 is the model text and column 1 the
             ' socket. Quoted fields are not honoured here.
             If line.IndexOf(","c) < 0 Then Continue For
             Dim txt As String = line.Split(","c)(0)
             Dim socket As String = line.Split(","c)(1)
             ' Gelöschte Brands aufrufen, vergleiche klein Schreibweise und gebe Erfolgswerte zurück
-            If model.ToLower.Contains(txt.ToLower) Then
+            If cpuModel.ToLower.Contains(txt.ToLower) Then
                 Dim socketOut As String = socket.Trim()
                 ' A matching line with an empty socket column does not end the search; later lines
                 ' are still tried.
@@ -123,7 +120,7 @@ Partial Public NotInheritable Class CpuSocketCatalog
             End If
             ' Second try with the brand words taken out of the entry before it is lowercased, as the
             ' replacements are case-sensitive.
-            If model.ToLower.Contains(RemoveBrand(txt).Trim().ToLower) Then
+            If cpuModel.ToLower.Contains(RemoveBrand(txt).Trim().ToLower) Then
                 Dim socketOut As String = socket.Trim()
                 If socketOut.Length > 0 Then
                     Return socketOut
