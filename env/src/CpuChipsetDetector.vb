@@ -1213,9 +1213,7 @@ Public Class CpuChipsetDetector
             End If
             ' Once the device list has opened, this method returns a CpuChipset with every field
             ' empty rather than Nothing. Nothing is returned only when SetupDiGetClassDevs fails.
-            Dim emptyChipset As CpuChipset = New CpuChipset("", "", "", "", "", "")
-
-            Return emptyChipset
+            Return New CpuChipset("", "", "", "", "", "")
         Finally
             SetupDiDestroyDeviceInfoList(hDevInfo)
         End Try
