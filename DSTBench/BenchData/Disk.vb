@@ -279,7 +279,7 @@ Public Class Disk
         Dim Medium As Byte() = DeviceIo.StorageProperty(dsd_PhysicalDriveIndex, 15, 12)
         If Medium IsNot Nothing AndAlso Medium.Length >= 12 Then
             Dim MediumType As UInteger = BitConverter.ToUInt32(Medium, 8)
-            dsd_MEDIUM_PRODUCT_TYPE = CType(If(MediumType < 8, MediumType, If(MediumType < 128, 8UI, 240UI)), STORAGE_MEDIUM_PRODUCT_TYPE)
+            dsd_MEDIUM_PRODUCT_TYPE = If(MediumType < 8, CType(MediumType, STORAGE_MEDIUM_PRODUCT_TYPE), If(MediumType < 128, STORAGE_MEDIUM_PRODUCT_TYPE.Other, STORAGE_MEDIUM_PRODUCT_TYPE.VendorSpecific))
         End If
         ' STORAGE_TEMPERATURE_DATA_DESCRIPTOR: InfoCount at 12, the first STORAGE_TEMPERATURE_INFO at 24.
         Dim Temperature As Byte() = DeviceIo.StorageProperty(dsd_PhysicalDriveIndex, 52, 1024)
