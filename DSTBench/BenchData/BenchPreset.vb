@@ -97,7 +97,7 @@ Public Class BenchPreset
         New String() {WR("SEQ1M_Q32T4", False, 1048576, 32, 4, 500), WR("RND4K_Q64T4", True, 4096, 64, 4, 256)},
         New String() {WR("SEQ1M_Q32T1", False, 1048576, 32, 1, 1000), WR("RND4K_Q64T4", True, 4096, 64, 4, 256)}}
 
-    Private Const CustomProfile As Integer = 10
+    Private Const CustomProfile As Integer = Profile.pro_e_Profiles.Custom
 
     Private TargetDirectory As String
     Private Realtime As Boolean

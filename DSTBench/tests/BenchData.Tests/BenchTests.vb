@@ -132,7 +132,7 @@ Public Class BenchTests
         File.WriteAllText(Saved, Text)
         Try
             Dim Custom As New BenchPreset
-            Custom.GetSetCommands(10, 1, 2, Letter, False, 0, 0, 0, "")
+            Custom.GetSetCommands(Profile.pro_e_Profiles.Custom, 1, 2, Letter, False, 0, 0, 0, "")
             Assert.Equal(Back.Select(Function(j) j.Main.name), Custom.CommandsFia.Select(Function(j) j.Main.name))
         Finally
             File.Delete(Saved)
