@@ -351,8 +351,7 @@ Public Class BenchCommand2
         AddHandler Proc.Disposed, Sub(sender, e) eng.OnDisposed(e)
         Proc.Start()
         Dim Readers As New List(Of Threading.Thread)
-        For Each Stream As StreamReader In {Proc.StandardOutput, Proc.StandardError}
-            Dim Reader As StreamReader = Stream
+        For Each Reader As StreamReader In {Proc.StandardOutput, Proc.StandardError}
             Readers.Add(New Threading.Thread(Sub()
                                                  Dim Line As String = Reader.ReadLine()
                                                  While Line IsNot Nothing
