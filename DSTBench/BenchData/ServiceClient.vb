@@ -39,8 +39,8 @@ Public NotInheritable Class ServiceClient
 
     ''' <summary>Form-encodes values under the names of t's constructor parameters, each name followed by suffix.</summary>
     Friend Shared Function Encode(t As Type, values As Object(), Optional suffix As String = "") As String
-        Dim names = t.GetConstructors()(0).GetParameters()
-        Return String.Join("&", names.Select(Function(p, i) p.Name & suffix & "=" & Uri.EscapeDataString(Convert.ToString(values(i), CultureInfo.InvariantCulture))))
+        Dim parameters = t.GetConstructors()(0).GetParameters()
+        Return String.Join("&", parameters.Select(Function(p, i) p.Name & suffix & "=" & Uri.EscapeDataString(Convert.ToString(values(i), CultureInfo.InvariantCulture))))
     End Function
 
     ''' <summary>Reads "key=value" lines of an answer.</summary>
