@@ -13,7 +13,7 @@ Public Class EnvTests
         Assert.Equal(CpuInfo("model name"), Global.env.env.CPUModel)
         Dim vendor = CpuInfo("vendor_id")
         Assert.Equal(If(vendor = "AuthenticAMD", "AMD", If(vendor = "GenuineIntel", "Intel", vendor)), Global.env.env.CPUBrandShort)
-        ' As DSTBench.3.vb passes the model to the bench record: an empty brand would throw here.
+        ' As DSTBench.StartAndInfoTab.vb passes the model to the bench record: an empty brand would throw here.
         Dim model = Global.env.env.CPUModel.Replace(Global.env.env.CPUBrand, "").Replace(Global.env.env.CPUBrandShort, "")
         Assert.DoesNotContain(Global.env.env.CPUBrandShort, model)
         Assert.Equal({False, Not Environment.Is64BitOperatingSystem, Environment.Is64BitOperatingSystem},
