@@ -299,7 +299,7 @@ Partial Public Class DSTBench
     ''' This handles the read-activity button. It builds an owned pop-up whose grid ranks processes
     ''' by read share and refreshes every 3000 ms.
     ''' </summary>
-    Private Sub Btn_ShowFileSWriteMostActivity_Click(sender As Object, e As EventArgs) Handles Btn_ShowFileSReadMostActivity.Click
+    Private Sub Btn_ShowFileSReadMostActivity_Click(sender As Object, e As EventArgs) Handles Btn_ShowFileSReadMostActivity.Click
         Dim readMonitor As New ReadActivityMonitor(Nothing)
         Dim popupForm As New Form()
         popupForm.Text = "Showing most read activity process / files"
@@ -353,7 +353,7 @@ Partial Public Class DSTBench
     ''' <summary>
     ''' This handles the write-activity button, with the same layout and timing as the read pop-up.
     ''' </summary>
-    Private Sub Btn_ShowFileSReadMostActivity_Click(sender As Object, e As EventArgs) Handles Btn_ShowFileSWriteMostActivity.Click
+    Private Sub Btn_ShowFileSWriteMostActivity_Click(sender As Object, e As EventArgs) Handles Btn_ShowFileSWriteMostActivity.Click
         Dim writeMonitor As New WriteActivityMonitor(Nothing)
         Dim popupForm As New Form()
         popupForm.Text = "Showing most write activity process / files"
