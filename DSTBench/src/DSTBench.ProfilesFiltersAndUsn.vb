@@ -230,7 +230,7 @@ Partial Public Class DSTBench
             DeviceCell.CheckBox1.Checked = DeviceCellChecksWithoutFilter.Item(i)
         Next
     End Sub
-    Private Sub Lnk_Clear_MediumType_LinkClicked_1(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles Lnk_Clear_MediumType.LinkClicked
+    Private Sub Lnk_Clear_MediumType_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles Lnk_Clear_MediumType.LinkClicked
         ClearAllFilters()
     End Sub
     Sub FilterDiskByMediaType(MPT As BenchData.Disk.STORAGE_MEDIUM_PRODUCT_TYPE)
@@ -291,7 +291,7 @@ Partial Public Class DSTBench
         Scan_Fast(True)
         DisplayInfo(True)
     End Sub
-    Private Sub Lnk_Clear_FormFactor_LinkClicked_1(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles Lnk_Clear_FormFactor.LinkClicked
+    Private Sub Lnk_Clear_FormFactor_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles Lnk_Clear_FormFactor.LinkClicked
         ClearAllFilters()
     End Sub
     Private Sub FilterDiskByFormFactor(FF As BenchData.Disk.STORAGE_DEVICE_FORM_FACTOR)
