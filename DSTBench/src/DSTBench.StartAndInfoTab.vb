@@ -189,7 +189,7 @@ Partial Public Class DSTBench
 
 #Region "DataFill"
 
-    Public Sub CreateChartLabelsIfNotExistsndFillIt()
+    Public Sub FillChartLabels()
         Lbl_Info_Right_Row1_Label1.Text = "Physical Units  -  outer circle" 'Chart1
         ' The counts come from the chart series, so this is only meaningful after DisplayInfo has
         ' filled the charts.
@@ -368,7 +368,7 @@ Partial Public Class DSTBench
             Chart1.Visible = False
 
             MLBL_Info_1.Text = "Total Units Selected #: " & cuentaunidades & " from a total of: " & dugh & " Physical Storage Devices"
-            CreateChartLabelsIfNotExistsndFillIt()
+            FillChartLabels()
             ' With no checked device the method returns before the footer icon is switched on.
             If CMB_PhysicalIndex.Items.Count <= 0 Then
                 MsgBox("You must select at least one storage device. Check the check boxes on the down area of the app, each box represents a storage unique device. If not shown then click on lower right icon, then mark wich devices you want to apply the scan for.")
