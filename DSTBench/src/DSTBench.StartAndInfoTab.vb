@@ -277,27 +277,27 @@ Partial Public Class DSTBench
 
         ' Each row is split on ',', so no field may contain a comma. The last field is the percent
         ' free: a 1000 total with 250 used gives 75, and a total of 0 (nothing checked) gives 0.
-        Dim StrLetro = "PhysicalDevices," & TotalPhysicalDriveCount & "," & CStr(String.Join(" ", TotalLogicalChilds.ToArray)) & "," & BenchData.Tools.ParseCapacity(TotalPhysicalsize, True, False) & "," & BenchData.Tools.ParseCapacity(TotalPhysicalUsed, True, False) & "," & BenchData.Tools.ParseCapacity(TotalPhysicalsize - TotalPhysicalUsed, True, False) & "," & CStr(If(TotalPhysicalsize = 0, 0, ((TotalPhysicalsize - TotalPhysicalUsed) * 100) / TotalPhysicalsize))
-        MGrid.Items.Add(New ListViewItem(StrLetro.Split(",")))
-        Dim StrPartit = "LogicalVolumes," & TotalLogicalVolumes & "," & CStr(String.Join(" ", TotalPartitionChilds.ToArray)) & "," & BenchData.Tools.ParseCapacity(TotalLogicalSize, True, False) & "," & BenchData.Tools.ParseCapacity(TotalLogicalUsed, True, False) & "," & BenchData.Tools.ParseCapacity(TotalLogicalFree, True, False) & "," & CStr(If(TotalLogicalSize = 0, 0, ((TotalLogicalSize - TotalLogicalUsed) * 100) / TotalLogicalSize))
-        MGrid.Items.Add(New ListViewItem(StrPartit.Split(",")))
+        Dim StrPhysicalDevices = "PhysicalDevices," & TotalPhysicalDriveCount & "," & CStr(String.Join(" ", TotalLogicalChilds.ToArray)) & "," & BenchData.Tools.ParseCapacity(TotalPhysicalsize, True, False) & "," & BenchData.Tools.ParseCapacity(TotalPhysicalUsed, True, False) & "," & BenchData.Tools.ParseCapacity(TotalPhysicalsize - TotalPhysicalUsed, True, False) & "," & CStr(If(TotalPhysicalsize = 0, 0, ((TotalPhysicalsize - TotalPhysicalUsed) * 100) / TotalPhysicalsize))
+        MGrid.Items.Add(New ListViewItem(StrPhysicalDevices.Split(",")))
+        Dim StrLogicalVolumes = "LogicalVolumes," & TotalLogicalVolumes & "," & CStr(String.Join(" ", TotalPartitionChilds.ToArray)) & "," & BenchData.Tools.ParseCapacity(TotalLogicalSize, True, False) & "," & BenchData.Tools.ParseCapacity(TotalLogicalUsed, True, False) & "," & BenchData.Tools.ParseCapacity(TotalLogicalFree, True, False) & "," & CStr(If(TotalLogicalSize = 0, 0, ((TotalLogicalSize - TotalLogicalUsed) * 100) / TotalLogicalSize))
+        MGrid.Items.Add(New ListViewItem(StrLogicalVolumes.Split(",")))
 
         ' The Partitions row reuses the logical used space and the logical free percentage.
-        Dim StrVolume = "Partitions," & TotalPartitionCount & "," & CStr(String.Join(" ", TotalDrivesChilds.ToArray)) & "," & BenchData.Tools.ParseCapacity(TotalPartitionsSize, True, False).TrimStart & "," & BenchData.Tools.ParseCapacity(TotalLogicalUsed, True, False) & "," & BenchData.Tools.ParseCapacity(TotalPartitionsSize - TotalLogicalUsed, True, False) & "," & CStr(If(TotalLogicalSize = 0, 0, ((TotalLogicalSize - TotalLogicalUsed) * 100) / TotalLogicalSize))
-        MGrid.Items.Add(New ListViewItem(StrVolume.Split(",")))
+        Dim StrPartitions = "Partitions," & TotalPartitionCount & "," & CStr(String.Join(" ", TotalDrivesChilds.ToArray)) & "," & BenchData.Tools.ParseCapacity(TotalPartitionsSize, True, False).TrimStart & "," & BenchData.Tools.ParseCapacity(TotalLogicalUsed, True, False) & "," & BenchData.Tools.ParseCapacity(TotalPartitionsSize - TotalLogicalUsed, True, False) & "," & CStr(If(TotalLogicalSize = 0, 0, ((TotalLogicalSize - TotalLogicalUsed) * 100) / TotalLogicalSize))
+        MGrid.Items.Add(New ListViewItem(StrPartitions.Split(",")))
 
         Dim TotalDriveLetters As List(Of String) = TotalLetters.Trim.ToCharArray.Select(Function(c) c.ToString()).ToList
         Dim spacefordriveletters As List(Of BenchData.Disk.dsd_DriveLetterInfo) = BenchData.Disk.GetSpaceForDriveLetters(TotalDriveLetters)
         Dim DrivelettersTotalSpace As Long = 0
         Dim DrivelettersUsedSpace As Long = 0
-        Dim DrivelettersFreeFree As Long = 0
+        Dim DrivelettersFreeSpace As Long = 0
         For Each DriveLetterInfo In spacefordriveletters
             DrivelettersTotalSpace += DriveLetterInfo.TotalBytes
             DrivelettersUsedSpace += DriveLetterInfo.UsedBytes
-            DrivelettersFreeFree += DriveLetterInfo.FreeBytes
+            DrivelettersFreeSpace += DriveLetterInfo.FreeBytes
         Next
         ' The leading space after the count stays inside the third column's text.
-        Dim StrDriveLetters = "DriveLetters," & TotalLetterCount & ", " & CStr(String.Join(" ", TotalLetters.Trim.ToCharArray.Select(Function(c) c.ToString()).ToArray)) & " no childs," & BenchData.Tools.ParseCapacity(DrivelettersTotalSpace, True, False) & "," & BenchData.Tools.ParseCapacity(DrivelettersUsedSpace, True, False) & "," & BenchData.Tools.ParseCapacity(DrivelettersFreeFree, True, False) & "," & CStr(If(DrivelettersTotalSpace = 0, 0, ((DrivelettersTotalSpace - DrivelettersUsedSpace) * 100) / DrivelettersTotalSpace))
+        Dim StrDriveLetters = "DriveLetters," & TotalLetterCount & ", " & CStr(String.Join(" ", TotalLetters.Trim.ToCharArray.Select(Function(c) c.ToString()).ToArray)) & " no childs," & BenchData.Tools.ParseCapacity(DrivelettersTotalSpace, True, False) & "," & BenchData.Tools.ParseCapacity(DrivelettersUsedSpace, True, False) & "," & BenchData.Tools.ParseCapacity(DrivelettersFreeSpace, True, False) & "," & CStr(If(DrivelettersTotalSpace = 0, 0, ((DrivelettersTotalSpace - DrivelettersUsedSpace) * 100) / DrivelettersTotalSpace))
         MGrid.Items.Add(New ListViewItem(StrDriveLetters.Split(",")))
     End Sub
     Private Sub LBL_DisplayInfoOfSelected_Click(sender As Object, e As EventArgs) Handles LBL_DisplayInfoOfSelected.Click
@@ -310,7 +310,7 @@ Partial Public Class DSTBench
             Chart2.Series(0).Points.Clear()
             Chart3.Series(0).Points.Clear()
             Dim innerdevicecounterselected As New List(Of BenchData.Disk)
-            Dim dugh As Integer = 0
+            Dim totalUnits As Integer = 0
             Dim cuentaunidades As Integer = 0
             CMB_PhysicalIndex.Items.Clear()
             ' Every device cell is charted, checked or not. Only checked cells go into
@@ -359,7 +359,7 @@ Partial Public Class DSTBench
                     ' after the final '|'.
                     CMB_PhysicalIndex.Items.Add(deviceCell_.DSD.dsd_Vendor.Replace("(", "").Replace(")", "") & " " & If(IsNothing(deviceCell_.DSD.dsd_Product), "", deviceCell_.DSD.dsd_Product.Replace("(", "").Replace(")", "")) & "   (DeviceIndex -->) |" & deviceCell_.DSD.dsd_PhysicalDriveIndex & "")
                 End If
-                dugh += 1
+                totalUnits += 1
             Next
             Chart2.Visible = True
             Panel8.Visible = True
@@ -367,7 +367,7 @@ Partial Public Class DSTBench
             Panel9.Visible = True
             Chart1.Visible = False
 
-            MLBL_Info_1.Text = "Total Units Selected #: " & cuentaunidades & " from a total of: " & dugh & " Physical Storage Devices"
+            MLBL_Info_1.Text = "Total Units Selected #: " & cuentaunidades & " from a total of: " & totalUnits & " Physical Storage Devices"
             FillChartLabels()
             ' With no checked device the method returns before the footer icon is switched on.
             If CMB_PhysicalIndex.Items.Count <= 0 Then
