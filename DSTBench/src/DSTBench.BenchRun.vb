@@ -56,7 +56,7 @@ Partial Public Class DSTBench
         Chart_Bench_Realtime.ChartAreas.Add(area)
 
         ' Seleccionem el tipus de gràfic (Mode de pintar: Line, Bar, Column...
-        Dim selectedType As SeriesChartType = CType(SeriesChartType.Line, SeriesChartType)
+        Dim selectedType As SeriesChartType = SeriesChartType.Line
         If CMB_ChartModel.SelectedItem IsNot Nothing Then
             selectedType = CType(CMB_ChartModel.SelectedItem, SeriesChartType)
         End If

@@ -426,7 +426,7 @@ Partial Public Class DSTBench
             ' Volumes with no partition list are skipped instead of failing.
             If vol.LogicalVolumePartitions Is Nothing Then Continue For
             For Each part As BenchData.Disk.PARTITION_INFORMATION_EX In vol.LogicalVolumePartitions
-                For Each letter As Char In BenchData.Disk.GetDriveLettersForPartitionOfVolume(part, CInt(D.dsd_PhysicalDriveIndex), vol.VolumeGUID)
+                For Each letter As Char In BenchData.Disk.GetDriveLettersForPartitionOfVolume(part, D.dsd_PhysicalDriveIndex, vol.VolumeGUID)
                     If Char.ToUpper(letter) = L Then
                         P = part
                         Return True

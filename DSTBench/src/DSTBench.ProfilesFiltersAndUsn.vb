@@ -72,7 +72,7 @@ Partial Public Class DSTBench
         Dim refreshAction As Action = Sub() RefreshTopProcesses(targetDrive, filesGrid, processReadHistory, processLastReads)
 
 
-        AddHandler refreshTimer.Tick, Sub(s, ev) CType(refreshAction, Action).Invoke()
+        AddHandler refreshTimer.Tick, Sub(s, ev) refreshAction.Invoke()
 
         AddHandler filesGrid.CellContentClick, Sub(s, ev)
                                                    ' Header clicks arrive with index -1. Only cells in
@@ -92,7 +92,7 @@ Partial Public Class DSTBench
                                            refreshTimer.Start()
                                            ' Refreshes once right away so the grid is not empty
                                            ' for the first 3 seconds.
-                                           CType(refreshAction, Action).Invoke()
+                                           refreshAction.Invoke()
                                        End Sub
 
         ' An enabled Forms timer keeps ticking after its window closes, so it is stopped and

@@ -249,7 +249,7 @@ Partial Public Class DSTBench
                             ' partitions that have letters.
                             If Not IsNothing(TotalLettersByPartitionByVolumeByDisk) AndAlso TotalLettersByPartitionByVolumeByDisk.Count > 0 Then
                                 InternalLetterCounter2 += 1
-                                TotalLettersByPartitionsByVolumesByDisks.Add(CStr(String.Join("", New String() {New String(TotalLettersByPartitionByVolumeByDisk.ToArray)}) & ""))
+                                TotalLettersByPartitionsByVolumesByDisks.Add(String.Join("", New String() {New String(TotalLettersByPartitionByVolumeByDisk.ToArray)}) & "")
                                 TotalPartitionsSize += _diskList(i).dsd_LogicalVolumes(j).LogicalVolumePartitions(k).PartitionLength
                             End If
                         Next
@@ -263,7 +263,7 @@ Partial Public Class DSTBench
                     TotalLogicalFree += _diskList(i).LogicalVolumensFreeSpace
                     TotalLetterCount += _diskList(i).dsd_DriveLettersByPhysicalDevice.Count
                     PhysicalDriveChildsLettersAndPartitions = _diskList(i).dsd_DriveLettersByPhysicalDevice.Count
-                    TotalLetters += CStr(String.Join(" ", New String() {New String(_diskList(i).dsd_DriveLettersByPhysicalDevice.ToArray)}))
+                    TotalLetters += String.Join(" ", New String() {New String(_diskList(i).dsd_DriveLettersByPhysicalDevice.ToArray)})
 
                 Catch ex As Exception
 
@@ -277,13 +277,13 @@ Partial Public Class DSTBench
 
         ' Each row is split on ',', so no field may contain a comma. The last field is the percent
         ' free: a 1000 total with 250 used gives 75, and a total of 0 (nothing checked) gives 0.
-        Dim StrPhysicalDevices = "PhysicalDevices," & TotalPhysicalDriveCount & "," & CStr(String.Join(" ", TotalLogicalChilds.ToArray)) & "," & BenchData.Tools.ParseCapacity(TotalPhysicalsize, True, False) & "," & BenchData.Tools.ParseCapacity(TotalPhysicalUsed, True, False) & "," & BenchData.Tools.ParseCapacity(TotalPhysicalsize - TotalPhysicalUsed, True, False) & "," & CStr(If(TotalPhysicalsize = 0, 0, ((TotalPhysicalsize - TotalPhysicalUsed) * 100) / TotalPhysicalsize))
+        Dim StrPhysicalDevices = "PhysicalDevices," & TotalPhysicalDriveCount & "," & String.Join(" ", TotalLogicalChilds.ToArray) & "," & BenchData.Tools.ParseCapacity(TotalPhysicalsize, True, False) & "," & BenchData.Tools.ParseCapacity(TotalPhysicalUsed, True, False) & "," & BenchData.Tools.ParseCapacity(TotalPhysicalsize - TotalPhysicalUsed, True, False) & "," & CStr(If(TotalPhysicalsize = 0, 0, ((TotalPhysicalsize - TotalPhysicalUsed) * 100) / TotalPhysicalsize))
         MGrid.Items.Add(New ListViewItem(StrPhysicalDevices.Split(",")))
-        Dim StrLogicalVolumes = "LogicalVolumes," & TotalLogicalVolumes & "," & CStr(String.Join(" ", TotalPartitionChilds.ToArray)) & "," & BenchData.Tools.ParseCapacity(TotalLogicalSize, True, False) & "," & BenchData.Tools.ParseCapacity(TotalLogicalUsed, True, False) & "," & BenchData.Tools.ParseCapacity(TotalLogicalFree, True, False) & "," & CStr(If(TotalLogicalSize = 0, 0, ((TotalLogicalSize - TotalLogicalUsed) * 100) / TotalLogicalSize))
+        Dim StrLogicalVolumes = "LogicalVolumes," & TotalLogicalVolumes & "," & String.Join(" ", TotalPartitionChilds.ToArray) & "," & BenchData.Tools.ParseCapacity(TotalLogicalSize, True, False) & "," & BenchData.Tools.ParseCapacity(TotalLogicalUsed, True, False) & "," & BenchData.Tools.ParseCapacity(TotalLogicalFree, True, False) & "," & CStr(If(TotalLogicalSize = 0, 0, ((TotalLogicalSize - TotalLogicalUsed) * 100) / TotalLogicalSize))
         MGrid.Items.Add(New ListViewItem(StrLogicalVolumes.Split(",")))
 
         ' The Partitions row reuses the logical used space and the logical free percentage.
-        Dim StrPartitions = "Partitions," & TotalPartitionCount & "," & CStr(String.Join(" ", TotalDrivesChilds.ToArray)) & "," & BenchData.Tools.ParseCapacity(TotalPartitionsSize, True, False).TrimStart & "," & BenchData.Tools.ParseCapacity(TotalLogicalUsed, True, False) & "," & BenchData.Tools.ParseCapacity(TotalPartitionsSize - TotalLogicalUsed, True, False) & "," & CStr(If(TotalLogicalSize = 0, 0, ((TotalLogicalSize - TotalLogicalUsed) * 100) / TotalLogicalSize))
+        Dim StrPartitions = "Partitions," & TotalPartitionCount & "," & String.Join(" ", TotalDrivesChilds.ToArray) & "," & BenchData.Tools.ParseCapacity(TotalPartitionsSize, True, False).TrimStart & "," & BenchData.Tools.ParseCapacity(TotalLogicalUsed, True, False) & "," & BenchData.Tools.ParseCapacity(TotalPartitionsSize - TotalLogicalUsed, True, False) & "," & CStr(If(TotalLogicalSize = 0, 0, ((TotalLogicalSize - TotalLogicalUsed) * 100) / TotalLogicalSize))
         MGrid.Items.Add(New ListViewItem(StrPartitions.Split(",")))
 
         Dim TotalDriveLetters As List(Of String) = TotalLetters.Trim.ToCharArray.Select(Function(c) c.ToString()).ToList
@@ -297,7 +297,7 @@ Partial Public Class DSTBench
             DrivelettersFreeSpace += DriveLetterInfo.FreeBytes
         Next
         ' The leading space after the count stays inside the third column's text.
-        Dim StrDriveLetters = "DriveLetters," & TotalLetterCount & ", " & CStr(String.Join(" ", TotalLetters.Trim.ToCharArray.Select(Function(c) c.ToString()).ToArray)) & " no childs," & BenchData.Tools.ParseCapacity(DrivelettersTotalSpace, True, False) & "," & BenchData.Tools.ParseCapacity(DrivelettersUsedSpace, True, False) & "," & BenchData.Tools.ParseCapacity(DrivelettersFreeSpace, True, False) & "," & CStr(If(DrivelettersTotalSpace = 0, 0, ((DrivelettersTotalSpace - DrivelettersUsedSpace) * 100) / DrivelettersTotalSpace))
+        Dim StrDriveLetters = "DriveLetters," & TotalLetterCount & ", " & String.Join(" ", TotalLetters.Trim.ToCharArray.Select(Function(c) c.ToString()).ToArray) & " no childs," & BenchData.Tools.ParseCapacity(DrivelettersTotalSpace, True, False) & "," & BenchData.Tools.ParseCapacity(DrivelettersUsedSpace, True, False) & "," & BenchData.Tools.ParseCapacity(DrivelettersFreeSpace, True, False) & "," & CStr(If(DrivelettersTotalSpace = 0, 0, ((DrivelettersTotalSpace - DrivelettersUsedSpace) * 100) / DrivelettersTotalSpace))
         MGrid.Items.Add(New ListViewItem(StrDriveLetters.Split(",")))
     End Sub
     Private Sub LBL_DisplayInfoOfSelected_Click(sender As Object, e As EventArgs) Handles LBL_DisplayInfoOfSelected.Click

@@ -34,7 +34,7 @@ Partial Public Class DSTBench
     End Sub
     Private Sub Btn_DisplayInfo_Click(sender As Object, e As EventArgs) Handles Btn_DisplayInfo.Click
 
-        Select Case DirectCast(MaterialTabs, TabControl).SelectedIndex
+        Select Case MaterialTabs.SelectedIndex
             Case 0
 
                 ToogleOnOffFooterIcon(False)
@@ -104,7 +104,7 @@ Partial Public Class DSTBench
                     bthreads = CMB_Threads.SelectedItem
                 End If
 
-                Dim bcore As String = CStr(0)
+                Dim bcore As String = "0"
                 If CMB_Cores.SelectedIndex > 0 And CMB_Cores.SelectedIndex < CMB_Cores.Items.Count - 1 Then
                     bcore = CMB_Cores.SelectedItem
                 End If
@@ -583,7 +583,7 @@ Partial Public Class DSTBench
                             Dim BWpartString As String = parts2(0)
                             ' "BW=480MiB/s (503MB/s)" takes "480MiB/s" and gives 480. KiB/s is
                             ' multiplied by 1/1024 and GiB/s by 1024.
-                            parsedBW = CDbl(Double.Parse(BWpartString.Replace("GiB/s", "").Replace("MiB/s", "").Replace("KiB/s", ""))) * If(BWpartString.Contains("KiB/s"), 0.0009765625, If(BWpartString.Contains("GiB/s"), 1024, 1))
+                            parsedBW = Double.Parse(BWpartString.Replace("GiB/s", "").Replace("MiB/s", "").Replace("KiB/s", "")) * If(BWpartString.Contains("KiB/s"), 0.0009765625, If(BWpartString.Contains("GiB/s"), 1024, 1))
 
                             safetofill = True
 
