@@ -459,7 +459,7 @@ Partial Public Class DSTBench
                     cmdProcess.Refresh()
                     targetWindowHandle = cmdProcess.MainWindowHandle
                     If targetWindowHandle <> IntPtr.Zero Then Exit For
-                    Thread.Sleep(STORAGE_DEVICE_PROTOCOL_SPECIFIC_PROPERTY)
+                    Thread.Sleep(50)
                 Next
 
                 ' CMDInserted stays False here, so the next visit to the tab starts another cmd
