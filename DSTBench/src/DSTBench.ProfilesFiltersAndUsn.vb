@@ -251,9 +251,8 @@ Partial Public Class DSTBench
     End Sub
 
     ''' <summary>
-    ''' Each item passes its raw number, which is converted implicitly to the enum. These calls, the
-    ''' FilterDiskByFormFactor(5) call and passing Tag as a String all compile only with Option
-    ''' Strict Off.
+    ''' Each item passes its raw number, which is converted implicitly to the enum. These calls and
+    ''' passing Tag as a String compile only with Option Strict Off.
     ''' </summary>
     Private Sub SMPT_0_Click(sender As Object, e As EventArgs) Handles MediumTypeButton0.Click
         FilterDiskByMediaType(0)
@@ -322,7 +321,7 @@ Partial Public Class DSTBench
         FilterDiskByFormFactor(BenchData.Disk.STORAGE_DEVICE_FORM_FACTOR.FF_1_8inch)
     End Sub
     Private Sub SFF_5_Click(sender As Object, e As EventArgs) Handles FormFactorButton5.Click
-        FilterDiskByFormFactor(5)
+        FilterDiskByFormFactor(BenchData.Disk.STORAGE_DEVICE_FORM_FACTOR.FF_Embedded)
     End Sub
     Private Sub SFF_6_Click(sender As Object, e As EventArgs) Handles FormFactorButton6.Click
         FilterDiskByFormFactor(BenchData.Disk.STORAGE_DEVICE_FORM_FACTOR.FF_Msata)
