@@ -81,7 +81,7 @@ Partial Public Class DSTBench
         If CoresHW >= 8 Then CMB_Cores.Items.Add("0-7")
         If CoresHW >= 16 Then CMB_Cores.Items.Add("0-15")
         If CoresHW >= 32 Then CMB_Cores.Items.Add("0-31")
-        If CoresHW >= &H30 Then CMB_Cores.Items.Add("0-47")
+        If CoresHW >= 48 Then CMB_Cores.Items.Add("0-47")
         If CoresHW >= 64 Then CMB_Cores.Items.Add("0-63")
         If CoresHW >= 96 Then CMB_Cores.Items.Add("0-95")
         If CoresHW >= 128 Then CMB_Cores.Items.Add("0-127")
@@ -311,14 +311,14 @@ Partial Public Class DSTBench
     Public Sub OLD_SetGridSkin(ByVal Skin As Boolean)
         If Skin Then
             DGV_L.EnableHeadersVisualStyles = False
-            DGV_L.BackgroundColor = Color.FromArgb(30, &H18, &H12)
+            DGV_L.BackgroundColor = Color.FromArgb(30, 24, 18)
             DGV_L.DefaultCellStyle.BackColor = Color.FromArgb(41, 34, 26)
             DGV_L.DefaultCellStyle.ForeColor = Color.FromArgb(235, 220, 200)
             DGV_L.AlternatingRowsDefaultCellStyle.BackColor = Color.FromArgb(35, 29, 22)
             DGV_L.AlternatingRowsDefaultCellStyle.ForeColor = Color.FromArgb(235, 220, 200)
             DGV_L.ColumnHeadersDefaultCellStyle.BackColor = Color.FromArgb(56, 45, 34)
             DGV_L.ColumnHeadersDefaultCellStyle.ForeColor = Color.FromArgb(240, 230, 210)
-            DGV_L.GridColor = Color.FromArgb(65, 52, &H28)
+            DGV_L.GridColor = Color.FromArgb(65, 52, 40)
             DGV_L.DefaultCellStyle.SelectionBackColor = Color.FromArgb(85, 68, 51)
             DGV_L.DefaultCellStyle.SelectionForeColor = Color.White
         Else
@@ -344,7 +344,7 @@ Partial Public Class DSTBench
     Public Sub SetGridSkin(ByVal Skin As Boolean)
         If Skin Then
             DGV_L.EnableHeadersVisualStyles = False
-            DGV_L.BackgroundColor = Color.FromArgb(30, &H18, &H12)
+            DGV_L.BackgroundColor = Color.FromArgb(30, 24, 18)
             DGV_L.DefaultCellStyle.BackColor = Color.FromArgb(41, 34, 26)
             DGV_L.DefaultCellStyle.ForeColor = Color.FromArgb(235, 220, 200)
             DGV_L.AlternatingRowsDefaultCellStyle.BackColor = Color.FromArgb(35, 29, 22)
@@ -354,7 +354,7 @@ Partial Public Class DSTBench
             DGV_L.RowHeadersDefaultCellStyle.BackColor = Color.FromArgb(56, 45, 34)
             DGV_L.RowHeadersDefaultCellStyle.ForeColor = Color.FromArgb(240, 230, 210)
             DGV_L.RowHeadersDefaultCellStyle.SelectionBackColor = Color.FromArgb(85, 68, 51)
-            DGV_L.GridColor = Color.FromArgb(65, 52, &H28)
+            DGV_L.GridColor = Color.FromArgb(65, 52, 40)
             DGV_L.DefaultCellStyle.SelectionBackColor = Color.FromArgb(85, 68, 51)
             DGV_L.DefaultCellStyle.SelectionForeColor = Color.White
         Else
