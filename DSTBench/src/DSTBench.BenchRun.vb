@@ -190,7 +190,7 @@ Partial Public Class DSTBench
     Function GetSecondsETA(entrada As String) As Integer
         Dim regex As New Regex("^\[eta (\d+)m:(\d+)s\]$")
         Dim match As Match = regex.Match(entrada)
-        Dim min, seg, total As Integer
+        Dim min, seg As Integer
 
         If match.Success Then
             min = Convert.ToInt32(match.Groups(1).Value)
@@ -198,8 +198,7 @@ Partial Public Class DSTBench
         Else
             Return -1
         End If
-        total = min * 60 + seg
-        Return total
+        Return min * 60 + seg
     End Function
 
     Private LastRowIndexFound As Int16

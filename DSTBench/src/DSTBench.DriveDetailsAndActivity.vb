@@ -163,9 +163,7 @@ Partial Public Class DSTBench
         AddHandler Interceptor.lWritten, AddressOf OnConsoleLineWritten
         Console.SetOut(Interceptor)
         Console.WriteLine("Getting NVME Details")
-        Dim Result = True
-        Result = False
-        Return Result
+        Return False
     End Function
     Private Sub CMB_PhysicalIndex_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CMB_PhysicalIndex.OnSelectedIndexChanged
         Pnl_SSD_Title.Visible = False

@@ -593,7 +593,6 @@ Partial Public Class DSTBench
     Private Sub AddImages(ByVal strFileName As String)
         Try
             Dim shinfo As New SHFILEINFO()
-            shinfo = New SHFILEINFO()
             ' The strings are preset to the fixed lengths of the SHFILEINFO text fields before the
             ' struct is marshalled.
             shinfo.szDisplayName = New String(vbNullChar, MAX_PATH)
