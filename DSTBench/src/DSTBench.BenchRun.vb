@@ -61,7 +61,7 @@ Partial Public Class DSTBench
             selectedType = CType(CMB_ChartModel.SelectedItem, SeriesChartType)
         End If
 
-        ' 1. Creem series amb atributs
+        ' Creem series amb atributs
         Dim BW_MEAN As New Series("Bandwidth") With {
              .ChartType = selectedType,
              .Color = Color.Blue,
@@ -121,7 +121,7 @@ Partial Public Class DSTBench
             .ChartArea = "MainArea"
         }
 
-        ' 2. afegim les sèries al grafic
+        ' Afegim les sèries al grafic
         Chart_Bench_Realtime.Series.Add(BW_MEAN)
         Chart_Bench_Realtime.Series.Add(I_MEAN)
         Chart_Bench_Realtime.Series.Add(LAT_MEAN)
