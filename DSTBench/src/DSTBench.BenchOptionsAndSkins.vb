@@ -92,11 +92,11 @@ Partial Public Class DSTBench
         Dim CustomSizeToTrans As String = InputBox("Write the size of the file you want to apply for each Thread. Be aware, if you type 100, then if you choose a preset with say 16 Threads, then the total file you'll need free in the selected drive wil be 1600 GB (1.6 TB).",
                                                    "Enter size in GB, only numbers min 1 max 255")
         Try
-            Dim DoItOrNot As Byte
+            Dim ParsedSize As Byte
             ' And evaluates both operands, so non-numeric input makes CByte throw and ends up in
             ' the Catch rather than the Else. Only 1 to 255 is accepted.
-            If Byte.TryParse(CustomSizeToTrans, DoItOrNot) And CByte(CustomSizeToTrans) <> 0 Then
-                CustomSize = DoItOrNot
+            If Byte.TryParse(CustomSizeToTrans, ParsedSize) And CByte(CustomSizeToTrans) <> 0 Then
+                CustomSize = ParsedSize
                 My.Settings.CustomSize = CustomSize
                 ' The last CMB_Size entry is the custom slot. Its caption is replaced with the new
                 ' value, for example "100 GB".

@@ -309,19 +309,19 @@ Partial Public Class DSTBench
             Chart1.Series(0).Points.Clear()
             Chart2.Series(0).Points.Clear()
             Chart3.Series(0).Points.Clear()
-            Dim innerdevicecounterselected As New List(Of BenchData.Disk)
+            Dim listedDisks As New List(Of BenchData.Disk)
             Dim totalUnits As Integer = 0
             Dim cuentaunidades As Integer = 0
             CMB_PhysicalIndex.Items.Clear()
             ' Every device cell is charted, checked or not. Only checked cells go into
             ' CMB_PhysicalIndex.
             For Each deviceCell_ As DeviceCell In FLP_DriveList.Controls
-                innerdevicecounterselected.Add(deviceCell_.DSD)
+                listedDisks.Add(deviceCell_.DSD)
                 ' Chart points are only added while the first top tab is selected. The Count test
                 ' always passes, because an item was just added.
                 Select Case CTCTop.SelectedIndex
                     Case 0
-                        If innerdevicecounterselected.Count > 0 Then
+                        If listedDisks.Count > 0 Then
                             Dim dataPointor As New DataVisualization.Charting.DataPoint()
                             '============================================================================================================================================
 

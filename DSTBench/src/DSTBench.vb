@@ -178,18 +178,18 @@ Partial Public Class DSTBench
                 Console.WriteLine("Preparing commands.. please wait")
 
                 'Checking if there's enought space to run large file size
-                Dim ClusterRequiredSize As Integer = 0
+                Dim RequiredFileCount As Integer = 0
                 Dim TotalClusterSizeRequired As Int64 = 0
                 ' Disk space estimate in GB: file size times jobs, per command. For example, 3
-                ' commands at 4 GB with 2 threads need 3*4*2 = 24 GB. ClusterRequiredSize counts
+                ' commands at 4 GB with 2 threads need 3*4*2 = 24 GB. RequiredFileCount counts
                 ' the files, one per job. IIf evaluates both branches, so SelectedItem and numjobs
                 ' are both read.
                 For i = 0 To Preset.CommandsFia.Count - 1
                     'Update sum of Cluster usage
                     If CMB_Threads.SelectedIndex > 0 Then
-                        ClusterRequiredSize += CMB_Threads.SelectedItem
+                        RequiredFileCount += CMB_Threads.SelectedItem
                     Else
-                        ClusterRequiredSize += Preset.CommandsFia(i).Main.numjobs
+                        RequiredFileCount += Preset.CommandsFia(i).Main.numjobs
                     End If
                     If CMB_Size.SelectedIndex > 0 And CMB_Size.SelectedIndex < 10 Then
                         TotalClusterSizeRequired += CMB_Size.SelectedItem.ToString.Replace(" GB", "") * IIf(CMB_Threads.SelectedIndex > 0, CMB_Threads.SelectedItem, Preset.CommandsFia(i).Main.numjobs)
@@ -219,7 +219,7 @@ Partial Public Class DSTBench
                     ' Ticking the checkbox stores true, so the dialog is skipped on later runs.
                     My.Settings.NotShowMsg_CreationFiles = CheckboxDialog.ShowDialog("File/s creation", "Don't Show Again", "Many temporary files will be created in selected drive " & CMB_Drives.SelectedItem.ToString.Substring(0, 4) & vbNewLine &
                 "This may take some time depending on number of commands, filesize per command and Threads. If a command uses 1GB size and 4 Threads are apply for, then 4*1Gb files are being created for this commmand. Each row defines a command. " & vbNewLine & vbNewLine &
-                "Total size to be created: " & TotalClusterSizeRequired & " GB. max. aprox. ( " & ClusterRequiredSize & " )" & "", 190)
+                "Total size to be created: " & TotalClusterSizeRequired & " GB. max. aprox. ( " & RequiredFileCount & " )" & "", 190)
                 End If
 
                 _waiter = New WaitHandler
