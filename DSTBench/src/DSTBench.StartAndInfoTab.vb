@@ -69,7 +69,7 @@ Partial Public Class DSTBench
             Started = True
             ' This wraps whatever Console.Out is at this moment. From then on, every
             ' Console.WriteLine goes through OnConsoleLineWritten.
-            If Interceptor Is Nothing Then Interceptor = New ddbench_Log(Console.Out, DateInterval.Second, 3, 33)
+            If Interceptor Is Nothing Then Interceptor = New ddbench_log(Console.Out, DateInterval.Second, 3, 33)
             LastLineD = Now()
             RemoveHandler Interceptor.lWritten, AddressOf OnConsoleLineWritten
             AddHandler Interceptor.lWritten, AddressOf OnConsoleLineWritten
@@ -109,7 +109,7 @@ Partial Public Class DSTBench
     Public Sub Initialize()
         ToogleOnOffFooterIcon(False)
         ' Console.Out is already the first interceptor here, so it is kept rather than wrapped again.
-        If Interceptor Is Nothing Then Interceptor = New ddbench_Log(Console.Out, DateInterval.Second, 9, 33)
+        If Interceptor Is Nothing Then Interceptor = New ddbench_log(Console.Out, DateInterval.Second, 9, 33)
         LastLineD = Now()
         RemoveHandler Interceptor.lWritten, AddressOf OnConsoleLineWritten
         AddHandler Interceptor.lWritten, AddressOf OnConsoleLineWritten
