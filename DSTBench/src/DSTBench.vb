@@ -34,7 +34,7 @@ Partial Public Class DSTBench
     End Sub
     Private Sub Btn_DisplayInfo_Click(sender As Object, e As EventArgs) Handles Btn_DisplayInfo.Click
 
-        Select Case DirectCast(MaterialTabs, TabControl).SelectedIndex
+        Select Case MaterialTabs.SelectedIndex
             Case 0
 
                 ToogleOnOffFooterIcon(False)
@@ -104,7 +104,7 @@ Partial Public Class DSTBench
                     bthreads = CMB_Threads.SelectedItem
                 End If
 
-                Dim bcore As String = CStr(0)
+                Dim bcore As String = "0"
                 If CMB_Cores.SelectedIndex > 0 And CMB_Cores.SelectedIndex < CMB_Cores.Items.Count - 1 Then
                     bcore = CMB_Cores.SelectedItem
                 End If
@@ -178,18 +178,18 @@ Partial Public Class DSTBench
                 Console.WriteLine("Preparing commands.. please wait")
 
                 'Checking if there's enought space to run large file size
-                Dim ClusterRequiredSize As Integer = 0
+                Dim RequiredFileCount As Integer = 0
                 Dim TotalClusterSizeRequired As Int64 = 0
                 ' Disk space estimate in GB: file size times jobs, per command. For example, 3
-                ' commands at 4 GB with 2 threads need 3*4*2 = 24 GB. ClusterRequiredSize counts
+                ' commands at 4 GB with 2 threads need 3*4*2 = 24 GB. RequiredFileCount counts
                 ' the files, one per job. IIf evaluates both branches, so SelectedItem and numjobs
                 ' are both read.
                 For i = 0 To Preset.CommandsFia.Count - 1
                     'Update sum of Cluster usage
                     If CMB_Threads.SelectedIndex > 0 Then
-                        ClusterRequiredSize += CMB_Threads.SelectedItem
+                        RequiredFileCount += CMB_Threads.SelectedItem
                     Else
-                        ClusterRequiredSize += Preset.CommandsFia(i).Main.numjobs
+                        RequiredFileCount += Preset.CommandsFia(i).Main.numjobs
                     End If
                     If CMB_Size.SelectedIndex > 0 And CMB_Size.SelectedIndex < 10 Then
                         TotalClusterSizeRequired += CMB_Size.SelectedItem.ToString.Replace(" GB", "") * IIf(CMB_Threads.SelectedIndex > 0, CMB_Threads.SelectedItem, Preset.CommandsFia(i).Main.numjobs)
@@ -219,7 +219,7 @@ Partial Public Class DSTBench
                     ' Ticking the checkbox stores true, so the dialog is skipped on later runs.
                     My.Settings.NotShowMsg_CreationFiles = CheckboxDialog.ShowDialog("File/s creation", "Don't Show Again", "Many temporary files will be created in selected drive " & CMB_Drives.SelectedItem.ToString.Substring(0, 4) & vbNewLine &
                 "This may take some time depending on number of commands, filesize per command and Threads. If a command uses 1GB size and 4 Threads are apply for, then 4*1Gb files are being created for this commmand. Each row defines a command. " & vbNewLine & vbNewLine &
-                "Total size to be created: " & TotalClusterSizeRequired & " GB. max. aprox. ( " & ClusterRequiredSize & " )" & "", 190)
+                "Total size to be created: " & TotalClusterSizeRequired & " GB. max. aprox. ( " & RequiredFileCount & " )" & "", 190)
                 End If
 
                 _waiter = New WaitHandler
@@ -583,7 +583,7 @@ Partial Public Class DSTBench
                             Dim BWpartString As String = parts2(0)
                             ' "BW=480MiB/s (503MB/s)" takes "480MiB/s" and gives 480. KiB/s is
                             ' multiplied by 1/1024 and GiB/s by 1024.
-                            parsedBW = CDbl(Double.Parse(BWpartString.Replace("GiB/s", "").Replace("MiB/s", "").Replace("KiB/s", ""))) * If(BWpartString.Contains("KiB/s"), 0.0009765625, If(BWpartString.Contains("GiB/s"), 1024, 1))
+                            parsedBW = Double.Parse(BWpartString.Replace("GiB/s", "").Replace("MiB/s", "").Replace("KiB/s", "")) * If(BWpartString.Contains("KiB/s"), 0.0009765625, If(BWpartString.Contains("GiB/s"), 1024, 1))
 
                             safetofill = True
 

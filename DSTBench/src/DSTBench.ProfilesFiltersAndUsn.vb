@@ -72,7 +72,7 @@ Partial Public Class DSTBench
         Dim refreshAction As Action = Sub() RefreshTopProcesses(targetDrive, filesGrid, processReadHistory, processLastReads)
 
 
-        AddHandler refreshTimer.Tick, Sub(s, ev) CType(refreshAction, Action).Invoke()
+        AddHandler refreshTimer.Tick, Sub(s, ev) refreshAction.Invoke()
 
         AddHandler filesGrid.CellContentClick, Sub(s, ev)
                                                    ' Header clicks arrive with index -1. Only cells in
@@ -92,7 +92,7 @@ Partial Public Class DSTBench
                                            refreshTimer.Start()
                                            ' Refreshes once right away so the grid is not empty
                                            ' for the first 3 seconds.
-                                           CType(refreshAction, Action).Invoke()
+                                           refreshAction.Invoke()
                                        End Sub
 
         ' An enabled Forms timer keeps ticking after its window closes, so it is stopped and
@@ -230,7 +230,7 @@ Partial Public Class DSTBench
             DeviceCell.CheckBox1.Checked = DeviceCellChecksWithoutFilter.Item(i)
         Next
     End Sub
-    Private Sub Lnk_Clear_MediumType_LinkClicked_1(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles Lnk_Clear_MediumType.LinkClicked
+    Private Sub Lnk_Clear_MediumType_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles Lnk_Clear_MediumType.LinkClicked
         ClearAllFilters()
     End Sub
     Sub FilterDiskByMediaType(MPT As BenchData.Disk.STORAGE_MEDIUM_PRODUCT_TYPE)
@@ -251,9 +251,8 @@ Partial Public Class DSTBench
     End Sub
 
     ''' <summary>
-    ''' Each item passes its raw number, which is converted implicitly to the enum. These calls, the
-    ''' FilterDiskByFormFactor(5) call and passing Tag as a String all compile only with Option
-    ''' Strict Off.
+    ''' Each item passes its raw number, which is converted implicitly to the enum. These calls and
+    ''' passing Tag as a String compile only with Option Strict Off.
     ''' </summary>
     Private Sub SMPT_0_Click(sender As Object, e As EventArgs) Handles MediumTypeButton0.Click
         FilterDiskByMediaType(0)
@@ -291,7 +290,7 @@ Partial Public Class DSTBench
         Scan_Fast(True)
         DisplayInfo(True)
     End Sub
-    Private Sub Lnk_Clear_FormFactor_LinkClicked_1(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles Lnk_Clear_FormFactor.LinkClicked
+    Private Sub Lnk_Clear_FormFactor_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles Lnk_Clear_FormFactor.LinkClicked
         ClearAllFilters()
     End Sub
     Private Sub FilterDiskByFormFactor(FF As BenchData.Disk.STORAGE_DEVICE_FORM_FACTOR)
@@ -322,7 +321,7 @@ Partial Public Class DSTBench
         FilterDiskByFormFactor(BenchData.Disk.STORAGE_DEVICE_FORM_FACTOR.FF_1_8inch)
     End Sub
     Private Sub SFF_5_Click(sender As Object, e As EventArgs) Handles FormFactorButton5.Click
-        FilterDiskByFormFactor(5)
+        FilterDiskByFormFactor(BenchData.Disk.STORAGE_DEVICE_FORM_FACTOR.FF_Embedded)
     End Sub
     Private Sub SFF_6_Click(sender As Object, e As EventArgs) Handles FormFactorButton6.Click
         FilterDiskByFormFactor(BenchData.Disk.STORAGE_DEVICE_FORM_FACTOR.FF_Msata)
@@ -459,7 +458,7 @@ Partial Public Class DSTBench
                     cmdProcess.Refresh()
                     targetWindowHandle = cmdProcess.MainWindowHandle
                     If targetWindowHandle <> IntPtr.Zero Then Exit For
-                    Thread.Sleep(STORAGE_DEVICE_PROTOCOL_SPECIFIC_PROPERTY)
+                    Thread.Sleep(50)
                 Next
 
                 ' CMDInserted stays False here, so the next visit to the tab starts another cmd
@@ -594,7 +593,6 @@ Partial Public Class DSTBench
     Private Sub AddImages(ByVal strFileName As String)
         Try
             Dim shinfo As New SHFILEINFO()
-            shinfo = New SHFILEINFO()
             ' The strings are preset to the fixed lengths of the SHFILEINFO text fields before the
             ' struct is marshalled.
             shinfo.szDisplayName = New String(vbNullChar, MAX_PATH)

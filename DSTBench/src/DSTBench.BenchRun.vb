@@ -56,12 +56,12 @@ Partial Public Class DSTBench
         Chart_Bench_Realtime.ChartAreas.Add(area)
 
         ' Seleccionem el tipus de gràfic (Mode de pintar: Line, Bar, Column...
-        Dim selectedType As SeriesChartType = CType(SeriesChartType.Line, SeriesChartType)
+        Dim selectedType As SeriesChartType = SeriesChartType.Line
         If CMB_ChartModel.SelectedItem IsNot Nothing Then
             selectedType = CType(CMB_ChartModel.SelectedItem, SeriesChartType)
         End If
 
-        ' 1. Creem series amb atributs
+        ' Creem series amb atributs
         Dim BW_MEAN As New Series("Bandwidth") With {
              .ChartType = selectedType,
              .Color = Color.Blue,
@@ -121,7 +121,7 @@ Partial Public Class DSTBench
             .ChartArea = "MainArea"
         }
 
-        ' 2. afegim les sèries al grafic
+        ' Afegim les sèries al grafic
         Chart_Bench_Realtime.Series.Add(BW_MEAN)
         Chart_Bench_Realtime.Series.Add(I_MEAN)
         Chart_Bench_Realtime.Series.Add(LAT_MEAN)
@@ -190,7 +190,7 @@ Partial Public Class DSTBench
     Function GetSecondsETA(entrada As String) As Integer
         Dim regex As New Regex("^\[eta (\d+)m:(\d+)s\]$")
         Dim match As Match = regex.Match(entrada)
-        Dim min, seg, total As Integer
+        Dim min, seg As Integer
 
         If match.Success Then
             min = Convert.ToInt32(match.Groups(1).Value)
@@ -198,8 +198,7 @@ Partial Public Class DSTBench
         Else
             Return -1
         End If
-        total = min * 60 + seg
-        Return total
+        Return min * 60 + seg
     End Function
 
     Private LastRowIndexFound As Int16

@@ -163,9 +163,7 @@ Partial Public Class DSTBench
         AddHandler Interceptor.lWritten, AddressOf OnConsoleLineWritten
         Console.SetOut(Interceptor)
         Console.WriteLine("Getting NVME Details")
-        Dim Result = True
-        Result = False
-        Return Result
+        Return False
     End Function
     Private Sub CMB_PhysicalIndex_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CMB_PhysicalIndex.OnSelectedIndexChanged
         Pnl_SSD_Title.Visible = False
@@ -299,7 +297,7 @@ Partial Public Class DSTBench
     ''' This handles the read-activity button. It builds an owned pop-up whose grid ranks processes
     ''' by read share and refreshes every 3000 ms.
     ''' </summary>
-    Private Sub Btn_ShowFileSWriteMostActivity_Click(sender As Object, e As EventArgs) Handles Btn_ShowFileSReadMostActivity.Click
+    Private Sub Btn_ShowFileSReadMostActivity_Click(sender As Object, e As EventArgs) Handles Btn_ShowFileSReadMostActivity.Click
         Dim readMonitor As New ReadActivityMonitor(Nothing)
         Dim popupForm As New Form()
         popupForm.Text = "Showing most read activity process / files"
@@ -353,7 +351,7 @@ Partial Public Class DSTBench
     ''' <summary>
     ''' This handles the write-activity button, with the same layout and timing as the read pop-up.
     ''' </summary>
-    Private Sub Btn_ShowFileSReadMostActivity_Click(sender As Object, e As EventArgs) Handles Btn_ShowFileSWriteMostActivity.Click
+    Private Sub Btn_ShowFileSWriteMostActivity_Click(sender As Object, e As EventArgs) Handles Btn_ShowFileSWriteMostActivity.Click
         Dim writeMonitor As New WriteActivityMonitor(Nothing)
         Dim popupForm As New Form()
         popupForm.Text = "Showing most write activity process / files"
