@@ -701,7 +701,7 @@ Partial Class DSTBench
         '
         Me.Pic_BottomCntRight.Location = New System.Drawing.Point(0, 0)
         Me.Pic_BottomCntRight.Name = "Pic_BottomCntRight"
-        Me.Pic_BottomCntRight.Size = New System.Drawing.Size(100, STORAGE_DEVICE_PROTOCOL_SPECIFIC_PROPERTY)
+        Me.Pic_BottomCntRight.Size = New System.Drawing.Size(100, 50)
         Me.Pic_BottomCntRight.TabIndex = 0
         Me.Pic_BottomCntRight.TabStop = False
         '
